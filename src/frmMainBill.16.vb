@@ -1,0 +1,147 @@
+Imports System.Data.SQLite
+Imports DevExpress.XtraEditors
+Imports RoomPaymentLite.Support
+
+Partial Public Class frmMainBill
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    ''' <summary>
+    ''' Returns True when at least one column was missing and got added, and False when every column
+    ''' already exists, so running it again changes nothing.
+    ''' </summary>
+    Private Function ProcessBillPayment() As Boolean
+
+        Dim result As Boolean = False
+
+        Try
+
+            ' Each block checks for the column before adding it, so a repeat run skips that
+            ' column. The values are filled in only after the add statement has run.
+            If CheckFieldExist(StringResourceTable.ReadString(8465), StringResourceTable.ReadString(4971)) = False Then
+                strSqlCmd = StringResourceTable.ReadString(8480)
+                AddField(strSqlCmd)
+                UpdateDataField(StringResourceTable.ReadString(8563))
+
+                result = True
+            End If
+
+            If CheckFieldExist(StringResourceTable.ReadString(8465), StringResourceTable.ReadString(4980)) = False Then
+                strSqlCmd = StringResourceTable.ReadString(8630)
+                AddField(strSqlCmd)
+                UpdateDataField(StringResourceTable.ReadString(8713))
+
+                result = True
+            End If
+
+            If CheckFieldExist(StringResourceTable.ReadString(8465), StringResourceTable.ReadString(4989)) = False Then
+                strSqlCmd = StringResourceTable.ReadString(8780)
+                AddField(strSqlCmd)
+                UpdateDataField(StringResourceTable.ReadString(8863))
+
+                result = True
+            End If
+
+            If CheckFieldExist(StringResourceTable.ReadString(8465), StringResourceTable.ReadString(4948)) = False Then
+                strSqlCmd = StringResourceTable.ReadString(8930)
+                AddField(strSqlCmd)
+                UpdateDataField(StringResourceTable.ReadString(9033))
+
+                result = True
+            End If
+
+            If CheckFieldExist(StringResourceTable.ReadString(8465), StringResourceTable.ReadString(4862)) = False Then
+                strSqlCmd = StringResourceTable.ReadString(9106)
+                AddField(strSqlCmd)
+                UpdateDataField(StringResourceTable.ReadString(9215))
+
+                result = True
+            End If
+
+        Catch ex As Exception
+
+            ' An error from CheckFieldExist lands here. Any later columns are then skipped, and
+            ' the result so far is returned.
+            XtraMessageBox.Show(ex.Message, StringResourceTable.ReadString(6475), MessageBoxButtons.OK, MessageBoxIcon.Error)
+
+        End Try
+
+        Return result
+
+    End Function
+
+
+    Public Function CheckFieldExist(ByVal tblName As String, ByVal fldName As String) As Boolean
+        Dim fieldExists As Boolean
+
+        If sqlConnection.State = ConnectionState.Closed Then
+            sqlConnection.Open()
+        End If
+
+        dtTable = New DataTable()
+        strSqlCmd = StringResourceTable.ReadString(9294) & tblName
+
+        sqlAdapter = New SQLiteDataAdapter(strSqlCmd, sqlConnection)
+
+        ' The columns come from the result schema, so the check still works when the table has no
+        ' rows.
+        Dim rowCount As Integer = sqlAdapter.Fill(dtTable)
+
+        Dim colIndex As Integer = dtTable.Columns.IndexOf(fldName)
+
+        If colIndex = -1 Then
+            fieldExists = False
+        Else
+            fieldExists = True
+        End If
+
+        dtTable.Dispose()
+        ' The connection is closed at the end even if it was open on entry.
+        sqlConnection.Close()
+
+        Return fieldExists
+
+    End Function
+
+    Public Sub AddField(ByVal sql As String)
+        Try
+            If sqlConnection.State = ConnectionState.Closed Then
+                sqlConnection.Open()
+            End If
+
+            sqlCommand = New SQLiteCommand(sql, sqlConnection)
+
+            ' Errors are shown to the user and not rethrown, so the caller cannot tell that this
+            ' step failed.
+            Dim affected As Integer = sqlCommand.ExecuteNonQuery()
+            sqlConnection.Close()
+
+        Catch ex As Exception
+
+            XtraMessageBox.Show(ex.Message, StringResourceTable.ReadString(6475), MessageBoxButtons.OK, MessageBoxIcon.Error)
+
+        End Try
+    End Sub
+
+    Public Sub UpdateDataField(ByVal sql As String)
+        Try
+            If sqlConnection.State = ConnectionState.Closed Then
+                sqlConnection.Open()
+            End If
+
+            sqlCommand = New SQLiteCommand(sql, sqlConnection)
+
+            Dim affected As Integer = sqlCommand.ExecuteNonQuery()
+            sqlConnection.Close()
+
+        Catch ex As Exception
+
+            XtraMessageBox.Show(ex.Message, StringResourceTable.ReadString(6475), MessageBoxButtons.OK, MessageBoxIcon.Error)
+
+        End Try
+    End Sub
+
+    Private Sub HandleClick(ByVal sender As Object, ByVal e As EventArgs)
+        ' This blocks until the calculator window is closed.
+        Dim result As DialogResult = My.Forms.frmCalculator.ShowDialog()
+    End Sub
+End Class
