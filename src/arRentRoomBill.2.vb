@@ -13,10 +13,10 @@ Partial Public Class arRentRoomBill
         Dim frm As frmMainBill = My.Forms.frmMainBill
         ' Every grid lookup is offset from _instanceCount, so all four readings come from the
         ' same bill row. CInt throws if a cell holds a value it cannot convert.
-        oldElectric = CInt(frm.dgvBill.Rows(_instanceCount - EmbeddedResource.ReadInt32(11728)).Cells(EmbeddedResource.ReadInt32(11732)).Value)
-        newElectric = CInt(frm.dgvBill.Rows(_instanceCount - EmbeddedResource.ReadInt32(11736)).Cells(EmbeddedResource.ReadInt32(11740)).Value)
-        oldWater = CInt(frm.dgvBill.Rows(_instanceCount - EmbeddedResource.ReadInt32(11744)).Cells(EmbeddedResource.ReadInt32(11748)).Value)
-        newWater = CInt(frm.dgvBill.Rows(_instanceCount - EmbeddedResource.ReadInt32(11752)).Cells(EmbeddedResource.ReadInt32(11756)).Value)
+        oldElectric = CInt(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11728)).Cells(EmbeddedResource.ReadInt32(11732)).Value)
+        newElectric = CInt(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11736)).Cells(EmbeddedResource.ReadInt32(11740)).Value)
+        oldWater = CInt(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11744)).Cells(EmbeddedResource.ReadInt32(11748)).Value)
+        newWater = CInt(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11752)).Cells(EmbeddedResource.ReadInt32(11756)).Value)
 
         ' A reading equal to the first configured value is replaced by the second before it is
         ' printed or subtracted.
@@ -31,13 +31,13 @@ Partial Public Class arRentRoomBill
             Case 0
                 txtContent.Text = StringResourceTable.ReadString(5044)
                 txtQuantity.Text = StringResourceTable.ReadString(20767)
-                txtUnitPrice.Text = Format(CDbl(frm.dgvBill.Rows(_instanceCount - EmbeddedResource.ReadInt32(11796)).Cells(EmbeddedResource.ReadInt32(11800)).Value), StringResourceTable.ReadString(20776))
+                txtUnitPrice.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11796)).Cells(EmbeddedResource.ReadInt32(11800)).Value), StringResourceTable.ReadString(20776))
             Case 2
                 ' When this grid cell matches, the quantity is the meter difference. Otherwise
                 ' the quantity is the fixed string from the table and only the price comes
                 ' from the grid.
-                If frm.dgvBill.Rows(_instanceCount - EmbeddedResource.ReadInt32(11804)).Cells(EmbeddedResource.ReadInt32(11808)).Value = (EmbeddedResource.ReadInt32(11812) <> 0) Then
-                    If frm.chkShowElectricIndex.Checked Then
+                If frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11804)).Cells(EmbeddedResource.ReadInt32(11808)).Value = (EmbeddedResource.ReadInt32(11812) <> 0) Then
+                    If frm.chkPrintElectric.Checked Then
                         txtContent.Text = StringResourceTable.ReadString(20793) & CStr(oldElectric) & StringResourceTable.ReadString(20814) & CStr(newElectric) & StringResourceTable.ReadString(20821)
                     Else
                         txtContent.Text = StringResourceTable.ReadString(20836)
@@ -45,57 +45,57 @@ Partial Public Class arRentRoomBill
                     ' The difference is not clamped. For example, 1250 - 1200 gives 50, and a
                     ' new reading below the old one gives a negative quantity.
                     txtQuantity.Text = Format(newElectric - oldElectric, StringResourceTable.ReadString(20776))
-                    txtUnitPrice.Text = Format(CDbl(frm.dgvBill.Rows(_instanceCount - EmbeddedResource.ReadInt32(11844)).Cells(EmbeddedResource.ReadInt32(11848)).Value), StringResourceTable.ReadString(20776))
+                    txtUnitPrice.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11844)).Cells(EmbeddedResource.ReadInt32(11848)).Value), StringResourceTable.ReadString(20776))
                 Else
-                    If frm.chkShowElectricIndex.Checked Then
+                    If frm.chkPrintElectric.Checked Then
                         txtContent.Text = StringResourceTable.ReadString(20793) & CStr(oldElectric) & StringResourceTable.ReadString(20814) & CStr(newElectric) & StringResourceTable.ReadString(20821)
                     Else
                         txtContent.Text = StringResourceTable.ReadString(20836)
                     End If
                     txtQuantity.Text = StringResourceTable.ReadString(20767)
-                    txtUnitPrice.Text = Format(CDbl(frm.dgvBill.Rows(_instanceCount - EmbeddedResource.ReadInt32(11876)).Cells(EmbeddedResource.ReadInt32(11880)).Value), StringResourceTable.ReadString(20776))
+                    txtUnitPrice.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11876)).Cells(EmbeddedResource.ReadInt32(11880)).Value), StringResourceTable.ReadString(20776))
                 End If
             Case 4
-                If frm.dgvBill.Rows(_instanceCount - EmbeddedResource.ReadInt32(11884)).Cells(EmbeddedResource.ReadInt32(11888)).Value = (EmbeddedResource.ReadInt32(11892) <> 0) Then
-                    If frm.chkShowWaterIndex.Checked Then
+                If frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11884)).Cells(EmbeddedResource.ReadInt32(11888)).Value = (EmbeddedResource.ReadInt32(11892) <> 0) Then
+                    If frm.chkPrintWater.Checked Then
                         txtContent.Text = StringResourceTable.ReadString(20855) & CStr(oldWater) & StringResourceTable.ReadString(20814) & CStr(newWater) & StringResourceTable.ReadString(20821)
                     Else
                         txtContent.Text = StringResourceTable.ReadString(20872)
                     End If
                     txtQuantity.Text = Format(newWater - oldWater, StringResourceTable.ReadString(20776))
-                    txtUnitPrice.Text = Format(CDbl(frm.dgvBill.Rows(_instanceCount - EmbeddedResource.ReadInt32(11924)).Cells(EmbeddedResource.ReadInt32(11928)).Value), StringResourceTable.ReadString(20776))
+                    txtUnitPrice.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11924)).Cells(EmbeddedResource.ReadInt32(11928)).Value), StringResourceTable.ReadString(20776))
                 Else
-                    If frm.chkShowWaterIndex.Checked Then
+                    If frm.chkPrintWater.Checked Then
                         txtContent.Text = StringResourceTable.ReadString(20855) & CStr(oldWater) & StringResourceTable.ReadString(20814) & CStr(newWater) & StringResourceTable.ReadString(20821)
                     Else
                         txtContent.Text = StringResourceTable.ReadString(20872)
                     End If
                     txtQuantity.Text = StringResourceTable.ReadString(20767)
-                    txtUnitPrice.Text = Format(CDbl(frm.dgvBill.Rows(_instanceCount - EmbeddedResource.ReadInt32(11956)).Cells(EmbeddedResource.ReadInt32(11960)).Value), StringResourceTable.ReadString(20776))
+                    txtUnitPrice.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11956)).Cells(EmbeddedResource.ReadInt32(11960)).Value), StringResourceTable.ReadString(20776))
                 End If
             ' Extra services always show the fixed quantity. They take a price from the grid
             ' only when that service is switched on in the settings.
             Case 7
-                txtContent.Text = SettingsModule.Settings.ServiceName1
+                txtContent.Text = SettingsModule.Settings.ExtraText1
                 txtQuantity.Text = StringResourceTable.ReadString(20767)
-                If SettingsModule.Settings.ServiceEnabled1 Then
-                    txtUnitPrice.Text = Format(CDbl(frm.dgvBill.Rows(_instanceCount - EmbeddedResource.ReadInt32(11964)).Cells(EmbeddedResource.ReadInt32(11968)).Value), StringResourceTable.ReadString(20776))
+                If SettingsModule.Settings.ExtraFlag1 Then
+                    txtUnitPrice.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11964)).Cells(EmbeddedResource.ReadInt32(11968)).Value), StringResourceTable.ReadString(20776))
                 Else
                     txtUnitPrice.Text = StringResourceTable.ReadString(20887)
                 End If
             Case 8
-                txtContent.Text = SettingsModule.Settings.ServiceName2
+                txtContent.Text = SettingsModule.Settings.ExtraText2
                 txtQuantity.Text = StringResourceTable.ReadString(20767)
-                If SettingsModule.Settings.ServiceEnabled2 Then
-                    txtUnitPrice.Text = Format(CDbl(frm.dgvBill.Rows(_instanceCount - EmbeddedResource.ReadInt32(11972)).Cells(EmbeddedResource.ReadInt32(11976)).Value), StringResourceTable.ReadString(20776))
+                If SettingsModule.Settings.ExtraFlag2 Then
+                    txtUnitPrice.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11972)).Cells(EmbeddedResource.ReadInt32(11976)).Value), StringResourceTable.ReadString(20776))
                 Else
                     txtUnitPrice.Text = StringResourceTable.ReadString(20887)
                 End If
             Case 9
-                txtContent.Text = SettingsModule.Settings.ServiceName3
+                txtContent.Text = SettingsModule.Settings.ExtraText3
                 txtQuantity.Text = StringResourceTable.ReadString(20767)
-                If SettingsModule.Settings.ServiceEnabled3 Then
-                    txtUnitPrice.Text = Format(CDbl(frm.dgvBill.Rows(_instanceCount - EmbeddedResource.ReadInt32(11980)).Cells(EmbeddedResource.ReadInt32(11984)).Value), StringResourceTable.ReadString(20776))
+                If SettingsModule.Settings.ExtraFlag3 Then
+                    txtUnitPrice.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11980)).Cells(EmbeddedResource.ReadInt32(11984)).Value), StringResourceTable.ReadString(20776))
                 Else
                     txtUnitPrice.Text = StringResourceTable.ReadString(20887)
                 End If
@@ -115,18 +115,18 @@ Partial Public Class arRentRoomBill
             _copyCount = _copyCount + EmbeddedResource.ReadInt32(11992)
         Else
             If (_copyCount < EmbeddedResource.ReadInt32(11996)) = (EmbeddedResource.ReadInt32(12000) <> 0) Then
-                If SettingsModule.Settings.ServiceEnabled1 And _copyCount = EmbeddedResource.ReadInt32(12004) Then
+                If SettingsModule.Settings.ExtraFlag1 And _copyCount = EmbeddedResource.ReadInt32(12004) Then
                     _copyCount = EmbeddedResource.ReadInt32(12008)
                 Else
-                    If SettingsModule.Settings.ServiceEnabled2 And _copyCount = EmbeddedResource.ReadInt32(12012) Then
+                    If SettingsModule.Settings.ExtraFlag2 And _copyCount = EmbeddedResource.ReadInt32(12012) Then
                         _copyCount = EmbeddedResource.ReadInt32(12016)
                     Else
-                        If SettingsModule.Settings.ServiceEnabled2 And _copyCount = EmbeddedResource.ReadInt32(12020) Then
+                        If SettingsModule.Settings.ExtraFlag2 And _copyCount = EmbeddedResource.ReadInt32(12020) Then
                             _copyCount = EmbeddedResource.ReadInt32(12024)
                         Else
                             ' If no branch applies, _copyCount keeps its value, and the next
                             ' call formats the same case again.
-                            If SettingsModule.Settings.ServiceEnabled3 Then _copyCount = EmbeddedResource.ReadInt32(12028)
+                            If SettingsModule.Settings.ExtraFlag3 Then _copyCount = EmbeddedResource.ReadInt32(12028)
                         End If
                     End If
                 End If

@@ -6,7 +6,7 @@ Partial Public Class frmMainBill
 
     ''' <summary>
     ''' Loads bill and layout settings into SettingsModule.Settings and applies the layout
-    ''' choices to ctlMain, ctlToggle, tabMain and ctlSide. Some missing keys are written back,
+    ''' choices to cmbPaperSize, chkPrintCopy, SuperTabControl1 and cmbTabAlign. Some missing keys are written back,
     ''' so a later start reads a stored value instead of taking the default branch again.
     ''' </summary>
     Public Sub SetupBusiness()
@@ -108,60 +108,60 @@ Partial Public Class frmMainBill
                 SettingsModule.Settings.ExtraNumber3 = CDbl(StringResourceTable.ReadString(5599))
             End If
 
-            ' Both an empty key and the matching table value set ctlMain to a fixed value. The
+            ' Both an empty key and the matching table value set cmbPaperSize to a fixed value. The
             ' key is then rewritten from the control's own value, so the file holds what was
             ' actually applied.
             If IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), "") = "" Then
-                ReceiptCache.SetValue(ctlMain, EmbeddedResource.ReadInt32(5032))
-                IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), CStr(ToStringConverter.GetValue(ctlMain)))
+                ReceiptCache.SetValue(cmbPaperSize, EmbeddedResource.ReadInt32(5032))
+                IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), CStr(ToStringConverter.GetValue(cmbPaperSize)))
             ElseIf CDbl(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), "")) = EmbeddedResource.ReadDouble(5036) Then
-                ReceiptCache.SetValue(ctlMain, EmbeddedResource.ReadInt32(5044))
-                IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), CStr(ToStringConverter.GetValue(ctlMain)))
+                ReceiptCache.SetValue(cmbPaperSize, EmbeddedResource.ReadInt32(5044))
+                IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), CStr(ToStringConverter.GetValue(cmbPaperSize)))
             Else
                 ' CInt rounds fractional text to the nearest integer, with halves going to
                 ' even. For example, "2.5" gives 2 and "3.5" gives 4.
-                ReceiptCache.SetValue(ctlMain, CInt(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), "")))
+                ReceiptCache.SetValue(cmbPaperSize, CInt(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), "")))
             End If
 
             ' An empty key sets the toggle but writes nothing back, unlike the keys around it.
-            ' A value matching neither table number leaves ctlToggle unchanged.
+            ' A value matching neither table number leaves chkPrintCopy unchanged.
             If IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "") = "" Then
-                ToggleBox.SetValue(ctlToggle, EmbeddedResource.ReadInt32(5056) <> 0)
+                ToggleBox.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5056) <> 0)
             ElseIf CDbl(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "")) = EmbeddedResource.ReadDouble(5060) Then
-                ToggleBox.SetValue(ctlToggle, EmbeddedResource.ReadInt32(5068) <> 0)
+                ToggleBox.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5068) <> 0)
             ElseIf CDbl(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "")) = EmbeddedResource.ReadDouble(5072) Then
-                ToggleBox.SetValue(ctlToggle, EmbeddedResource.ReadInt32(5080) <> 0)
+                ToggleBox.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5080) <> 0)
             End If
             If IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "") = "" Then
-                ToggleBox.SetValue(ctlToggle, EmbeddedResource.ReadInt32(5092) <> 0)
+                ToggleBox.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5092) <> 0)
             ElseIf CDbl(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "")) = EmbeddedResource.ReadDouble(5096) Then
-                ToggleBox.SetValue(ctlToggle, EmbeddedResource.ReadInt32(5104) <> 0)
+                ToggleBox.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5104) <> 0)
             ElseIf CDbl(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "")) = EmbeddedResource.ReadDouble(5108) Then
-                ToggleBox.SetValue(ctlToggle, EmbeddedResource.ReadInt32(5116) <> 0)
+                ToggleBox.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5116) <> 0)
             End If
 
             ' Each recognised value sets three things together: the tab strip alignment, a
-            ' rewritten key value and ctlSide. Keep them in step when adding a case.
+            ' rewritten key value and cmbTabAlign. Keep them in step when adding a case.
             If IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), "") = "" Then
-                LedgerBox.SetAlignment(tabMain, CType(EmbeddedResource.ReadInt32(5128), eTabStripAlignment))
+                LedgerBox.SetAlignment(SuperTabControl1, CType(EmbeddedResource.ReadInt32(5128), eTabStripAlignment))
                 IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(5132)))
-                ReceiptCache.SetValue(ctlSide, EmbeddedResource.ReadInt32(5136))
+                ReceiptCache.SetValue(cmbTabAlign, EmbeddedResource.ReadInt32(5136))
             ElseIf CDbl(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), "")) = EmbeddedResource.ReadDouble(5140) Then
-                LedgerBox.SetAlignment(tabMain, CType(EmbeddedResource.ReadInt32(5148), eTabStripAlignment))
+                LedgerBox.SetAlignment(SuperTabControl1, CType(EmbeddedResource.ReadInt32(5148), eTabStripAlignment))
                 IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(5152)))
-                ReceiptCache.SetValue(ctlSide, EmbeddedResource.ReadInt32(5156))
+                ReceiptCache.SetValue(cmbTabAlign, EmbeddedResource.ReadInt32(5156))
             ElseIf CDbl(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), "")) = EmbeddedResource.ReadDouble(5160) Then
-                LedgerBox.SetAlignment(tabMain, CType(EmbeddedResource.ReadInt32(5168), eTabStripAlignment))
+                LedgerBox.SetAlignment(SuperTabControl1, CType(EmbeddedResource.ReadInt32(5168), eTabStripAlignment))
                 IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(5172)))
-                ReceiptCache.SetValue(ctlSide, EmbeddedResource.ReadInt32(5176))
+                ReceiptCache.SetValue(cmbTabAlign, EmbeddedResource.ReadInt32(5176))
             ElseIf CDbl(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), "")) = EmbeddedResource.ReadDouble(5180) Then
-                LedgerBox.SetAlignment(tabMain, CType(EmbeddedResource.ReadInt32(5188), eTabStripAlignment))
+                LedgerBox.SetAlignment(SuperTabControl1, CType(EmbeddedResource.ReadInt32(5188), eTabStripAlignment))
                 IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(5192)))
-                ReceiptCache.SetValue(ctlSide, EmbeddedResource.ReadInt32(5196))
+                ReceiptCache.SetValue(cmbTabAlign, EmbeddedResource.ReadInt32(5196))
             ElseIf CDbl(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), "")) = EmbeddedResource.ReadDouble(5200) Then
-                LedgerBox.SetAlignment(tabMain, CType(EmbeddedResource.ReadInt32(5208), eTabStripAlignment))
+                LedgerBox.SetAlignment(SuperTabControl1, CType(EmbeddedResource.ReadInt32(5208), eTabStripAlignment))
                 IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(5212)))
-                ReceiptCache.SetValue(ctlSide, EmbeddedResource.ReadInt32(5216))
+                ReceiptCache.SetValue(cmbTabAlign, EmbeddedResource.ReadInt32(5216))
             End If
 
             ' This reads a third section. ReportText is assigned only on this path, so when

@@ -12,22 +12,22 @@ Partial Public Class frmMainBill
     ''' Builds one preview with a page for every grid row. The bill run for row 0 holds the
     ''' document, and each later bill's first page goes in at index i, so pages follow grid order.
     ''' </summary>
-    Private Sub CreateBillLines(sender As Object, e As EventArgs)
-        If dgv_Ainvoice.Rows.Count > 0 Then
+    Private Sub CreateBillLines(sender As Object, e As EventArgs) Handles ItemPrintAll.Click
+        If dgvData.Rows.Count > 0 Then
             SettingsState.isADO = True
             SettingsState.isLoaisoR = False
             _currentBill = New arRentRoomBill
             _currentBill.Run()
             Dim rentbill As arRentRoomBill
-            For i As Integer = 1 To dgv_Ainvoice.RowCount - 1
+            For i As Integer = 1 To dgvData.RowCount - 1
                 rentbill = New arRentRoomBill
                 rentbill.Run()
                 ' Only page 0 of each later bill is copied, so extra pages of those bills are not
                 ' shown.
                 _currentBill.Document.Pages.Insert(i, rentbill.Document.Pages(0))
-                rptViewer.ReportViewer.Zoom = 1.0F
+                Viewer1.ReportViewer.Zoom = 1.0F
             Next i
-            rptViewer.Document = _currentBill.Document
+            Viewer1.Document = _currentBill.Document
         End If
     End Sub
 
@@ -35,23 +35,23 @@ Partial Public Class frmMainBill
     ''' Adds pages only for ticked rows. pageIndex counts the pages placed so far, so ticked rows
     ''' keep grid order. For example, if rows 0 and 2 are ticked, they become pages 0 and 1.
     ''' </summary>
-    Private Sub BuildBillSchedule(sender As Object, e As EventArgs)
+    Private Sub BuildBillSchedule(sender As Object, e As EventArgs) Handles SuperTabItem2.Click
         Dim checkCell As DataGridViewCheckBoxCell
         Dim pageIndex As Integer
         Dim rentbill As arRentRoomBill
-        If dgv_Ainvoice.Rows.Count > 0 Then
+        If dgvData.Rows.Count > 0 Then
             SettingsState.isADO = True
             SettingsState.isLoaisoR = False
             SettingsState.isADOReOrder = True
-            checkCell = CType(dgv_Ainvoice.Rows(0).Cells(0), DataGridViewCheckBoxCell)
+            checkCell = CType(dgvData.Rows(0).Cells(0), DataGridViewCheckBoxCell)
             pageIndex = 0
-            If dgv_Ainvoice.Rows(0).Cells(0).Value = True Then
+            If dgvData.Rows(0).Cells(0).Value = True Then
                 SettingsState.curRowIndex = 0
                 _currentBill.Run()
                 pageIndex = 1
             End If
-            For i As Integer = 1 To dgv_Ainvoice.RowCount - 1
-                If dgv_Ainvoice.Rows(i).Cells(0).Value = True Then
+            For i As Integer = 1 To dgvData.RowCount - 1
+                If dgvData.Rows(i).Cells(0).Value = True Then
                     ' curRowIndex is set before each Run.
                     SettingsState.curRowIndex = i
                     rentbill = New arRentRoomBill
@@ -60,14 +60,14 @@ Partial Public Class frmMainBill
                     pageIndex += 1
                 End If
             Next i
-            rptViewer.Document = _currentBill.Document
+            Viewer1.Document = _currentBill.Document
         End If
     End Sub
 
     Private Sub ExportBillToPdf(sender As Object, e As EventArgs)
         Dim excel As SaveFileDialog
         Dim pdfExport1 As DataDynamics.ActiveReports.Export.Pdf.PdfExport
-        If dgv_Ainvoice.RowCount <> 0 Then
+        If dgvData.RowCount <> 0 Then
             pdfExport1 = New DataDynamics.ActiveReports.Export.Pdf.PdfExport
             excel = New SaveFileDialog
             With excel
@@ -81,7 +81,7 @@ Partial Public Class frmMainBill
             If excel.ShowDialog() = DialogResult.OK Then
                 ' Exports whatever the viewer shows at this moment, then opens the file with its
                 ' default program.
-                pdfExport1.Export(rptViewer.Document, excel.FileName)
+                pdfExport1.Export(Viewer1.Document, excel.FileName)
                 Dim p = System.Diagnostics.Process.Start(excel.FileName)
             End If
         End If
@@ -94,11 +94,11 @@ Partial Public Class frmMainBill
     Public Function DoSQL(ByVal Sql As String) As Boolean
         Dim tran As Boolean = False
         Dim cmd As SQLiteCommand = New SQLiteCommand()
-        If ImportContext.cnString.State = ConnectionState.Closed Then
-            ImportContext.cnString.Open()
+        If ImportContext.Connection.State = ConnectionState.Closed Then
+            ImportContext.Connection.Open()
         End If
         Try
-            cmd.Connection = ImportContext.cnString
+            cmd.Connection = ImportContext.Connection
             cmd.CommandType = CommandType.Text
             cmd.CommandText = Sql
             Dim i As Integer = cmd.ExecuteNonQuery()
@@ -110,7 +110,7 @@ Partial Public Class frmMainBill
         Return tran
     End Function
 
-    Private Sub RestrictKeyPressToNumbers(sender As Object, e As KeyPressEventArgs)
+    Private Sub RestrictKeyPressToNumbers(sender As Object, e As KeyPressEventArgs) Handles nudValue.KeyPress
         ' Enter (13) is swallowed and turned into a Tab so focus moves on. Other keys are
         ' discarded when IsInRange returns True.
         If Asc(e.KeyChar) = 13 Then
@@ -121,31 +121,31 @@ Partial Public Class frmMainBill
         End If
     End Sub
 
-    Private Sub OpenUserGuide(sender As Object, e As EventArgs)
+    Private Sub OpenUserGuide(sender As Object, e As EventArgs) Handles itemAbout.Click, lblDeveloper.Click
         Dim p = System.Diagnostics.Process.Start("https://help.example/user-guide")
     End Sub
 
-    Private Sub OpenReleaseNotes(sender As Object, e As EventArgs)
+    Private Sub OpenReleaseNotes(sender As Object, e As EventArgs) Handles lblHtml.Click
         Dim p = System.Diagnostics.Process.Start("https://help.example/release-notes")
     End Sub
 
-    Private Sub OpenSupportPage(sender As Object, e As EventArgs)
+    Private Sub OpenSupportPage(sender As Object, e As EventArgs) Handles lblEmail.Click
         Dim p = System.Diagnostics.Process.Start("https://help.example/support")
     End Sub
 
-    Private Sub OnFormLoad(sender As Object, e As EventArgs)
+    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
         InitializeBillGrid()
         KhoiDongSQL(Me)
         FillPeriodItems()
-        grBangGia(dgv_Ainvoice)
-        btn_editBill.Enabled = False
-        btnEdit.Enabled = True
-        rptViewer.Document.Pages.Clear()
+        grBangGia(dgvData)
+        itemEdit.Enabled = False
+        itemEdit.Enabled = True
+        Viewer1.Document.Pages.Clear()
         LoadBillGrid("Bill")
         bindingNavigator1.BindingSource = bindingSource1
     End Sub
 
-    Private Sub OnRefreshRequested(sender As Object, e As EventArgs)
+    Private Sub OnRefreshRequested(sender As Object, e As EventArgs) Handles itemEdit.Click
         Me.ImportBillFileClick2(sender, e)
     End Sub
 End Class

@@ -5,7 +5,7 @@ Imports RoomPaymentLite.Support
 Partial Public Class frmMainBill
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub ImportBillFileClick(sender As Object, e As EventArgs)
+    Private Sub ImportBillFileClick(sender As Object, e As EventArgs) Handles itemTransfer.Click
         Try
             Dim file = New OpenFileDialog()
             With file
@@ -19,14 +19,14 @@ Partial Public Class frmMainBill
             End With
             If file.ShowDialog() = DialogResult.OK Then
                 Me.Refresh()
-                txtFilePath.Text = file.FileName
+                txtFileName.Text = file.FileName
                 ' The previous file's connection is closed and disposed before reconnecting, so
                 ' its file handle is not left open.
                 If Not IsNothing(ImportContext.Connection) Then
                     ImportContext.Connection.Close()
                     ImportContext.Connection.Dispose()
                 End If
-                ImportContext.Connect(file.FileName)
+                ImportContext.OpenDatabase(file.FileName)
                 ' Open is called only when the connection is closed, because opening an already
                 ' open connection throws.
                 If ImportContext.Connection.State = ConnectionState.Closed Then ImportContext.Connection.Open()
@@ -36,15 +36,15 @@ Partial Public Class frmMainBill
                 Using adapter As New SQLiteDataAdapter(StringResourceTable.ReadString(8314), ImportContext.Connection)
                     Dim count As Integer = adapter.Fill(ImportContext.Table)
                 End Using
-                InvDGV.Rows.Clear()
+                dgvData.Rows.Clear()
                 Dim reader = ImportContext.Table.CreateDataReader()
                 Dim rowIndex As Integer = 0
                 If reader.HasRows Then
                     ' Rows.Add(count) creates every row up front so rowIndex can address them in
                     ' read order. The HasRows guard matters because Rows.Add with zero throws.
-                    InvDGV.Rows.Add(ImportContext.Table.Rows.Count)
+                    dgvData.Rows.Add(ImportContext.Table.Rows.Count)
                     While reader.Read()
-                        With InvDGV
+                        With dgvData
                             .Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(5536)).Value = reader(StringResourceTable.ReadString(4732)).ToString()
                             .Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(5540)).Value = Trim(reader(StringResourceTable.ReadString(4757)).ToString())
                             ' Val returns 0 for text without a leading number, so an unreadable
@@ -82,7 +82,7 @@ Partial Public Class frmMainBill
             End If
             ' This runs even when the dialog is cancelled, so the bills tab is shown and the
             ' periods refilled either way.
-            tabMain.SelectedTab = tabBills
+            SuperTabControl1.SelectedTab = SuperTabItem1
             FillPeriodItems()
         Catch ex As Exception
             Dim dlg = MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

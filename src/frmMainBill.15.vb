@@ -10,7 +10,7 @@ Partial Public Class frmMainBill
     ''' is reported to the user and not rethrown, so whatever was loaded before the failing step
     ''' stays on screen.
     ''' </summary>
-    Private Sub ImportBillFileClick2(sender As Object, e As EventArgs)
+    Private Sub ImportBillFileClick2(sender As Object, e As EventArgs) Handles btnBrowse.Click
         Dim ofd As OpenFileDialog
         Dim reader As DataTableReader
         Dim rowIndex As Integer
@@ -33,7 +33,7 @@ Partial Public Class frmMainBill
             ' the period list refresh below.
             If Singleton23.Invoke(ofd) = EmbeddedResource.ReadInt32(5664) Then
                 InvoiceVault.Invoke(Me)
-                Holder67.Invoke(txtImportFile, Holder111.Invoke(ofd))
+                Holder67.Invoke(txtFileName, Holder111.Invoke(ofd))
 
                 ' Deals with the connection still held from a previous file before OpenDatabase
                 ' replaces it on ImportContext.
@@ -131,8 +131,8 @@ Partial Public Class frmMainBill
                 ' Both labels are read from rows of the first period table fetched by index. The
                 ' labels depend on that table having those rows.
                 periodTable = Holder38.Invoke(InstanceHolder103.Invoke(ImportContext.PeriodData), EmbeddedResource.ReadInt32(5780))
-                Holder28.Invoke(lblPeriodFrom, SingletonHolder061.Execute("", StringConverter2.Invoke(InstanceHolder029.Invoke(ColumnCellGetter.Invoke(RowSource.Invoke(periodTable), EmbeddedResource.ReadInt32(5784)), StringResourceTable.ReadString(8429)))))
-                Holder67.Invoke(lblPeriodTo, SingletonHolder061.Execute("", StringConverter2.Invoke(InstanceHolder029.Invoke(ColumnCellGetter.Invoke(RowSource.Invoke(periodTable), EmbeddedResource.ReadInt32(5788)), StringResourceTable.ReadString(8448)))))
+                Holder28.Invoke(Label2, SingletonHolder061.Execute("", StringConverter2.Invoke(InstanceHolder029.Invoke(ColumnCellGetter.Invoke(RowSource.Invoke(periodTable), EmbeddedResource.ReadInt32(5784)), StringResourceTable.ReadString(8429)))))
+                Holder67.Invoke(Label5, SingletonHolder061.Execute("", StringConverter2.Invoke(InstanceHolder029.Invoke(ColumnCellGetter.Invoke(RowSource.Invoke(periodTable), EmbeddedResource.ReadInt32(5788)), StringResourceTable.ReadString(8448)))))
                 periodTable = DataTableHolder.Value
 
                 ' The bill amounts are recalculated only after the grid rows and period labels are
@@ -143,7 +143,7 @@ Partial Public Class frmMainBill
 
             ' These run even when the dialog was cancelled, so the period list is refreshed on
             ' every call.
-            InstanceHolder076.Invoke(ctlPeriodTarget, ctlPeriodSource)
+            InstanceHolder076.Invoke(txtYear, cmbYear)
             FillPeriodItems()
             InvoiceVault.Invoke(Me)
         Catch exc As Exception

@@ -73,14 +73,14 @@ Partial Public Class frmMainBill
     Public Function CheckFieldExist(ByVal tblName As String, ByVal fldName As String) As Boolean
         Dim fieldExists As Boolean
 
-        If sqlConnection.State = ConnectionState.Closed Then
-            sqlConnection.Open()
+        If ImportContext.Connection.State = ConnectionState.Closed Then
+            ImportContext.Connection.Open()
         End If
 
         dtTable = New DataTable()
         strSqlCmd = StringResourceTable.ReadString(9294) & tblName
 
-        sqlAdapter = New SQLiteDataAdapter(strSqlCmd, sqlConnection)
+        sqlAdapter = New SQLiteDataAdapter(strSqlCmd, ImportContext.Connection)
 
         ' The columns come from the result schema, so the check still works when the table has no
         ' rows.
@@ -96,7 +96,7 @@ Partial Public Class frmMainBill
 
         dtTable.Dispose()
         ' The connection is closed at the end even if it was open on entry.
-        sqlConnection.Close()
+        ImportContext.Connection.Close()
 
         Return fieldExists
 
@@ -104,16 +104,16 @@ Partial Public Class frmMainBill
 
     Public Sub AddField(ByVal sql As String)
         Try
-            If sqlConnection.State = ConnectionState.Closed Then
-                sqlConnection.Open()
+            If ImportContext.Connection.State = ConnectionState.Closed Then
+                ImportContext.Connection.Open()
             End If
 
-            sqlCommand = New SQLiteCommand(sql, sqlConnection)
+            sqlCommand = New SQLiteCommand(sql, ImportContext.Connection)
 
             ' Errors are shown to the user and not rethrown, so the caller cannot tell that this
             ' step failed.
             Dim affected As Integer = sqlCommand.ExecuteNonQuery()
-            sqlConnection.Close()
+            ImportContext.Connection.Close()
 
         Catch ex As Exception
 
@@ -124,14 +124,14 @@ Partial Public Class frmMainBill
 
     Public Sub UpdateDataField(ByVal sql As String)
         Try
-            If sqlConnection.State = ConnectionState.Closed Then
-                sqlConnection.Open()
+            If ImportContext.Connection.State = ConnectionState.Closed Then
+                ImportContext.Connection.Open()
             End If
 
-            sqlCommand = New SQLiteCommand(sql, sqlConnection)
+            sqlCommand = New SQLiteCommand(sql, ImportContext.Connection)
 
             Dim affected As Integer = sqlCommand.ExecuteNonQuery()
-            sqlConnection.Close()
+            ImportContext.Connection.Close()
 
         Catch ex As Exception
 
@@ -140,7 +140,7 @@ Partial Public Class frmMainBill
         End Try
     End Sub
 
-    Private Sub HandleClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleClick(ByVal sender As Object, ByVal e As EventArgs) Handles LabelItem3.Click
         ' This blocks until the calculator window is closed.
         Dim result As DialogResult = My.Forms.frmCalculator.ShowDialog()
     End Sub

@@ -11,17 +11,17 @@ Imports RoomPaymentLite.Support
 Partial Public Class frmMainBill
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub ExportBillToSqlite(sender As Object, e As EventArgs)
+    Private Sub ExportBillToSqlite(sender As Object, e As EventArgs) Handles ItemSave.Click
 
-        If dgvListBill.RowCount < 1 Then
+        If dgvData.RowCount < 1 Then
             MessageBox.Show("Hiện không có tờ hóa đơn nào để lưu", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            SetCaption(lblMessage, barTime)
+            SetCaption(LabelItem1, LabelItem2)
             Exit Sub
         End If
 
         Dim oIndex As Integer
-        For oIndex = 0 To dgvListBill.RowCount - 1
-            If dgvListBill.Rows(oIndex).Cells(1).Value = "" Or (IsNothing(dgvListBill.Rows(oIndex).Cells(2).Value) AndAlso (dgvListBill.Rows(oIndex).Cells(2).Value = "" Or IsNothing(dgvListBill.Rows(oIndex).Cells(2).Value))) Then
+        For oIndex = 0 To dgvData.RowCount - 1
+            If dgvData.Rows(oIndex).Cells(1).Value = "" Or (IsNothing(dgvData.Rows(oIndex).Cells(2).Value) AndAlso (dgvData.Rows(oIndex).Cells(2).Value = "" Or IsNothing(dgvData.Rows(oIndex).Cells(2).Value))) Then
                 MessageBox.Show("Hóa đơn thứ " & oIndex + 1 & " không ngày hoặc không có GUID", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
@@ -41,9 +41,9 @@ Partial Public Class frmMainBill
 
         If dialog.ShowDialog() = DialogResult.OK Then
             Try
-                If IsNothing(ImportContext.oConnect) = False Then
-                    ImportContext.oConnect.Close()
-                    ImportContext.oConnect.Dispose()
+                If IsNothing(ImportContext.Connection) = False Then
+                    ImportContext.Connection.Close()
+                    ImportContext.Connection.Dispose()
                 End If
 
                 If File.Exists(dialog.FileName) Then
@@ -80,31 +80,31 @@ Partial Public Class frmMainBill
                     End Using
                 End Using
 
-                ImportContext.OpenConnect(dialog.FileName)
+                ImportContext.OpenDatabase(dialog.FileName)
 
-                For oRow As Integer = 0 To dgvListBill.RowCount - 1
-                    ImportContext.sQuery = "" & dgvListBill.Rows(oRow).Cells(0).Value & "" & "" &
-                        dgvListBill.Rows(oRow).Cells(1).Value & "" & "" &
-                        dgvListBill.Rows(oRow).Cells(2).Value & "" & "" &
-                        dgvListBill.Rows(oRow).Cells(3).Value & "" & "" &
-                        dgvListBill.Rows(oRow).Cells(4).Value & "" & "" &
-                        dgvListBill.Rows(oRow).Cells(5).Value & "" & "" &
-                        BoolToText(CBool(dgvListBill.Rows(oRow).Cells(6).Value)) & "" & "" &
-                        dgvListBill.Rows(oRow).Cells(7).Value & "" & "" &
-                        dgvListBill.Rows(oRow).Cells(8).Value & "" & "" &
-                        dgvListBill.Rows(oRow).Cells(9).Value & "" & "" &
-                        BoolToText(CBool(dgvListBill.Rows(oRow).Cells(10).Value)) & "" & "" &
-                        dgvListBill.Rows(oRow).Cells(11).Value & "" & "" &
-                        dgvListBill.Rows(oRow).Cells(12).Value & "" & "" &
-                        dgvListBill.Rows(oRow).Cells(13).Value & "" & ""
-                    ExecuteSql(ImportContext.sQuery)
+                For oRow As Integer = 0 To dgvData.RowCount - 1
+                    ImportContext.sQuery = "" & dgvData.Rows(oRow).Cells(0).Value & "" & "" &
+                        dgvData.Rows(oRow).Cells(1).Value & "" & "" &
+                        dgvData.Rows(oRow).Cells(2).Value & "" & "" &
+                        dgvData.Rows(oRow).Cells(3).Value & "" & "" &
+                        dgvData.Rows(oRow).Cells(4).Value & "" & "" &
+                        dgvData.Rows(oRow).Cells(5).Value & "" & "" &
+                        BoolToText(CBool(dgvData.Rows(oRow).Cells(6).Value)) & "" & "" &
+                        dgvData.Rows(oRow).Cells(7).Value & "" & "" &
+                        dgvData.Rows(oRow).Cells(8).Value & "" & "" &
+                        dgvData.Rows(oRow).Cells(9).Value & "" & "" &
+                        BoolToText(CBool(dgvData.Rows(oRow).Cells(10).Value)) & "" & "" &
+                        dgvData.Rows(oRow).Cells(11).Value & "" & "" &
+                        dgvData.Rows(oRow).Cells(12).Value & "" & "" &
+                        dgvData.Rows(oRow).Cells(13).Value & "" & ""
+                    DoSQL(ImportContext.sQuery)
 
                     ImportContext.sQuery = "" & cboTimKiem.Text & "" & nudValue.Value & ""
                 Next
 
-                ExecuteSql(ImportContext.sQuery)
+                DoSQL(ImportContext.sQuery)
 
-                txtFilePath.Text = dialog.FileName
+                txtFileName.Text = dialog.FileName
 
                 frmFinish.ShowDialog()
 
@@ -114,7 +114,7 @@ Partial Public Class frmMainBill
             End Try
         End If
 
-        SetCaption(lblMessage, barTime)
+        SetCaption(LabelItem1, LabelItem2)
 
     End Sub
 

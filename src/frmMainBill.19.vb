@@ -14,7 +14,7 @@ Partial Public Class frmMainBill
         End If
     End Function
 
-    Private Sub ImportBillButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ImportBillButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles itemImportCSV.Click
         Dim ofd As OpenFileDialog
         ofd = fncOpenFileDialog()
         With ofd
@@ -35,13 +35,13 @@ Partial Public Class frmMainBill
                 ' it was, and FileName still holds the empty string set above.
                 Call CalculateBillAmounts()
                 Call FillPeriodItems()
-                txtImportFile.Text = .FileName
+                txtFileName.Text = .FileName
             Catch ex As Exception
                 Dim dlgResult As DialogResult
                 dlgResult = ShowMessageError(ex.Message, STR_MAINBILL_ImportActionFailed, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
             ' This runs after both success and a reported error, so the bill tab is always shown.
-            tabMainBill.SelectedTab = tabPageBill
+            SuperTabControl1.SelectedTab = SuperTabItem1
         End With
     End Sub
 
@@ -79,18 +79,18 @@ Partial Public Class frmMainBill
         'loop through all data
         Using writer As System.IO.StreamWriter = New System.IO.StreamWriter(strFilename, True)
             For iRowSdt As Integer = 0 To sdt.Rows.Count - 1
-                dgvMainRent.Rows.Add()
+                dgvData.Rows.Add()
                 ' Only oBillSetting.ColumnCount columns are copied. The file must have at least
                 ' that many, or Item throws.
                 For iColumnSdt As Integer = 0 To oBillSetting.ColumnCount - 1
                     ' Rows(iRowSdt) is the row just added only if the grid started empty.
-                    dgvMainRent.Rows(iRowSdt).Cells(iColumnSdt).Value = sdt.Rows(iRowSdt).Item(iColumnSdt).ToString()
+                    dgvData.Rows(iRowSdt).Cells(iColumnSdt).Value = sdt.Rows(iRowSdt).Item(iColumnSdt).ToString()
                 Next
             Next
         End Using
     End Sub
 
-    Private Sub HandleFirstShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub HandleFirstShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFileName.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Suppressing the key stops Enter from reaching the control, so focus moves instead.
             e.SuppressKeyPress = CTrue
@@ -98,20 +98,20 @@ Partial Public Class frmMainBill
         End If
     End Sub
 
-    Private Sub PrintBillReport_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PrintBillReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPrintBillReport.Click
         ' Stored as CStr(Boolean), giving "True" or "False", while the status options store 1 or
         ' 0.
         IniFile.WriteIniValue(_settingsSection, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyPrintReport, CStr(chkPrintBillReport.Checked))
     End Sub
 
-    Private Sub HandleSecondShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub HandleSecondShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbMonth.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = CTrue
             SendKeys.Send(STR_MAINBILL_NextControlKey)
         End If
     End Sub
 
-    Private Sub ApplyCheckedStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ApplyCheckedStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkApplyChecked.Click
         If chkApplyChecked.Checked Then
             IniFile.WriteIniValue(_settingsSection, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyChecked, CStr(1))
         Else
@@ -119,28 +119,28 @@ Partial Public Class frmMainBill
         End If
     End Sub
 
-    Private Sub HandleThirdShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub HandleThirdShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbYear.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = CTrue
             SendKeys.Send(STR_MAINBILL_NextControlKey)
         End If
     End Sub
 
-    Private Sub HandleFourthShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub HandleFourthShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbPaperSize.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = CTrue
             SendKeys.Send(STR_MAINBILL_NextControlKey)
         End If
     End Sub
 
-    Private Sub HandleFifthShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub HandleFifthShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtpDatePrint.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = CTrue
             SendKeys.Send(STR_MAINBILL_NextControlKey)
         End If
     End Sub
 
-    Private Sub ApplyPaidStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ApplyPaidStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkApplyPaid.Click
         If chkApplyPaid.Checked Then
             IniFile.WriteIniValue(_settingsSection, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyPaid, CStr(1))
         Else
@@ -148,7 +148,7 @@ Partial Public Class frmMainBill
         End If
     End Sub
 
-    Private Sub ApplyUnpaidStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ApplyUnpaidStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkApplyUnpaid.Click
         If chkApplyUnpaid.Checked Then
             IniFile.WriteIniValue(_settingsSection, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyUnpaid, CStr(1))
         Else
@@ -156,15 +156,15 @@ Partial Public Class frmMainBill
         End If
     End Sub
 
-    Private Sub DeleteSelectedGridRow_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DeleteSelectedGridRow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMoveUp.Click
         Dim iColumn As Integer
         Dim dgvRow As DataGridViewRow
         Dim iRow As Integer
         Dim gridRows As DataGridViewRowCollection
 
-        If dgvMainRent.RowCount <> CZero Then
+        If dgvData.RowCount <> CZero Then
             Try
-                With dgvMainRent
+                With dgvData
                     ' Moves the selected row up one place. The top row cannot move, so it returns
                     ' early.
                     iRow = .SelectedCells(0).OwningRow.Index

@@ -7,15 +7,15 @@ Partial Public Class frmMainBill
     ''' <summary>
     ''' Moves the selected bill line one place down.
     ''' </summary>
-    Private Sub btDelItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btDelItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMoveDown.Click
 
-        If dgvRoomBill.RowCount = 0 Then
+        If dgvData.RowCount = 0 Then
 
             Exit Sub
         End If
 
         Try
-            Dim grid As DataGridViewX = dgvRoomBill
+            Dim grid As DataGridViewX = dgvData
             Dim nIndex As Integer = grid.SelectedCells(0).OwningRow.Index
 
             ' The last row has nothing below it, so it stays in place.
@@ -46,21 +46,21 @@ Partial Public Class frmMainBill
 
 #Region "Logic"
 
-    Private Sub OnSelectedTabChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.SuperTabStripSelectedTabChangedEventArgs)
+    Private Sub OnSelectedTabChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.SuperTabStripSelectedTabChangedEventArgs) Handles SuperTabControl1.SelectedTabChanged
 
         Select Case SuperTabControl1.SelectedTabIndex
 
             Case 0
 
-                btDelItem.Enabled = True
+                btnMoveUp.Enabled = True
 
-                btDelItem2.Enabled = True
+                btnMoveDown.Enabled = True
 
             ' Any other tab index leaves both buttons unchanged.
             Case 1, 2
-                btDelItem.Enabled = False
+                btnMoveUp.Enabled = False
 
-                btDelItem2.Enabled = False
+                btnMoveDown.Enabled = False
 
         End Select
 

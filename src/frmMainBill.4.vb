@@ -336,20 +336,20 @@ Partial Public Class frmMainBill
         ' The setting becomes 1 or 0 and is compared with a stored number. Each branch reads
         ' its own column index and its own flag, so the two branches may act on different
         ' columns. Both indices must be valid after AddRange.
-        If If(SettingsModule.Settings.ShowFirstExtraColumn, 1, 0) = EmbeddedResource.ReadInt32(3700) Then
+        If If(SettingsModule.Settings.ExtraFlag1, 1, 0) = EmbeddedResource.ReadInt32(3700) Then
             ButtonStateController.Invoke(Holder114.Invoke(InstanceHolder006.Invoke(DepositGate.Invoke(Me)), EmbeddedResource.ReadInt32(3704)), EmbeddedResource.ReadInt32(3708) <> 0)
         Else
             ButtonStateController.Invoke(Holder114.Invoke(InstanceHolder006.Invoke(DepositGate.Invoke(Me)), EmbeddedResource.ReadInt32(3712)), EmbeddedResource.ReadInt32(3716) <> 0)
         End If
         ' Same pattern as the first extra column. The index and the flag both come from the
         ' branch taken, not from the setting alone.
-        If If(SettingsModule.Settings.ShowSecondExtraColumn, 1, 0) = EmbeddedResource.ReadInt32(3720) Then
+        If If(SettingsModule.Settings.ExtraFlag2, 1, 0) = EmbeddedResource.ReadInt32(3720) Then
             ButtonStateController.Invoke(Holder114.Invoke(InstanceHolder006.Invoke(DepositGate.Invoke(Me)), EmbeddedResource.ReadInt32(3724)), EmbeddedResource.ReadInt32(3728) <> 0)
         Else
             ButtonStateController.Invoke(Holder114.Invoke(InstanceHolder006.Invoke(DepositGate.Invoke(Me)), EmbeddedResource.ReadInt32(3732)), EmbeddedResource.ReadInt32(3736) <> 0)
         End If
         ' Same pattern again for the third extra column.
-        If If(SettingsModule.Settings.ShowThirdExtraColumn, 1, 0) = EmbeddedResource.ReadInt32(3740) Then
+        If If(SettingsModule.Settings.ExtraFlag3, 1, 0) = EmbeddedResource.ReadInt32(3740) Then
             ButtonStateController.Invoke(Holder114.Invoke(InstanceHolder006.Invoke(DepositGate.Invoke(Me)), EmbeddedResource.ReadInt32(3744)), EmbeddedResource.ReadInt32(3748) <> 0)
         Else
             ButtonStateController.Invoke(Holder114.Invoke(InstanceHolder006.Invoke(DepositGate.Invoke(Me)), EmbeddedResource.ReadInt32(3752)), EmbeddedResource.ReadInt32(3756) <> 0)

@@ -15,7 +15,7 @@ Partial Public Class frmMainBill
 #Region "Grid Events"
 
     'in updated cost
-    Private Sub HandleGridCellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub HandleGridCellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvData.CellClick
         Try
 
             ' A click on a column header comes with RowIndex -1, which must not reach Rows(...).
@@ -29,7 +29,7 @@ Partial Public Class frmMainBill
                         'Nếu in thêm chỉ số : mở dòng
                         If chkEditData.Checked = True Then
 
-                            grdPayment.Rows(e.RowIndex).ReadOnly = False
+                            dgvData.Rows(e.RowIndex).ReadOnly = False
 
                             'Nếu khong in them chi so: khóa dòng.
                         Else
@@ -38,26 +38,26 @@ Partial Public Class frmMainBill
                             If IS_PRINTED(e.RowIndex) = 1 Then
 
                                 'Rút thăm thì mới được đổi số tiền.
-                                If lbRecommend.Text = String.Empty Then
+                                If LabelX1.Text = String.Empty Then
 
                                     ' The dialog is modal, so frmAmount.cell is written back to
                                     ' the cost cell only after it closes, and only on a printed
                                     ' row.
-                                    frmAmount.cell = grdPayment.Rows(e.RowIndex).Cells(COST_COLUMN).Value
+                                    frmAmount.cell = dgvData.Rows(e.RowIndex).Cells(COST_COLUMN).Value
                                     frmAmount.ShowDialog(Me)
-                                    grdPayment.Rows(e.RowIndex).Cells(COST_COLUMN).Value = frmAmount.cell
+                                    dgvData.Rows(e.RowIndex).Cells(COST_COLUMN).Value = frmAmount.cell
 
                                 End If
 
                             Else
                                 'Chỉ duyệt được những dòng đã contract
-                                Dim getcheck As Integer = grdPayment.Rows(e.RowIndex).Cells(CONTRACT_CHECK_COLUMN).Value
+                                Dim getcheck As Integer = dgvData.Rows(e.RowIndex).Cells(CONTRACT_CHECK_COLUMN).Value
                                 ' Only rows whose contract check is 1 are locked; other rows stay
                                 ' editable.
                                 If getcheck = 1 Then
 
                                     'Dòng sẽ mờ đi thành read only.
-                                    grdPayment.Rows(e.RowIndex).ReadOnly = True
+                                    dgvData.Rows(e.RowIndex).ReadOnly = True
                                 End If
 
                             End If
@@ -80,10 +80,10 @@ Partial Public Class frmMainBill
     End Sub
 
     'Kiểm tra có bấm vào option check hay chưa (nếu không duyệt sẽ không cho nhập số)
-    Private Sub HandleEditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs)
+    Private Sub HandleEditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvData.EditingControlShowing
 
         ' Columns are matched by header text, so renaming a header turns off its key filtering.
-        Dim colName = grdPayment.Columns(grdPayment.CurrentCellAddress.X).HeaderText
+        Dim colName = dgvData.Columns(dgvData.CurrentCellAddress.X).HeaderText
 
         If colName = COLUMN_CH_END _
             OrElse colName = COLUMN_CH_START _
@@ -95,15 +95,16 @@ Partial Public Class frmMainBill
             OrElse colName = COLUMN_CH_START_NUOCDA _
             OrElse colName = COLUMN_PAID_AMOUNT _
             Then
+            AddHandler e.Control.KeyPress, AddressOf ValidateAmountKeyPress
         End If
 
 
     End Sub
 
     'Chỉ cho nhập số và xóa, xuống hàng, sang trang
-    Private Sub FilterKeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub FilterKeyPress(sender As Object, e As KeyPressEventArgs) Handles dgvData.KeyPress
 
-        If grdPayment.Columns(grdPayment.CurrentCellAddress.X).HeaderText = COLUMN_PAID_AMOUNT Then
+        If dgvData.Columns(dgvData.CurrentCellAddress.X).HeaderText = COLUMN_PAID_AMOUNT Then
             ' Each test reads as (Asc(KeyChar) = key) = False, so this block runs for every key
             ' except Down, Tab and Enter.
             If Asc(e.KeyChar) = Keys.Down = False _
@@ -119,9 +120,9 @@ Partial Public Class frmMainBill
 
     Private Sub ValidateAmountKeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
 
-        Dim ind = grdPayment.CurrentCellAddress.X
+        Dim ind = dgvData.CurrentCellAddress.X
 
-        Select Case grdPayment.Columns(grdPayment.CurrentCellAddress.X).HeaderText
+        Select Case dgvData.Columns(dgvData.CurrentCellAddress.X).HeaderText
             Case COLUMN_FIXED_RENTMONEY, _
                 COLUMN_CH_END, _
                 COLUMN_CH_START, _
@@ -154,7 +155,7 @@ Partial Public Class frmMainBill
 
     End Sub
 
-    Private Sub SuppressKeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub SuppressKeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtYear.KeyPress
         'Đầu vào bên lõi chữ số đối với ký tự đặc biệt ngoại trừ :
         'VBKEYBACK : chữ xóa.
         Select Case (e.KeyChar)
@@ -185,10 +186,10 @@ Partial Public Class frmMainBill
 
             ' Each call builds a new report, so the map left by the previous report is cleared
             ' first.
-            rvPrimary.DocumentMap.Nodes.Clear()
-            rvPrimary.ActiveViewIndex = 0
-            rvPrimary.Report = _currentBill
-            _currentBill.SetParams(cbMonth.Text, cbYear.Text)
+            Viewer1.DocumentMap.Nodes.Clear()
+            Viewer1.ActiveViewIndex = 0
+            Viewer1.Report = _currentBill
+            _currentBill.SetParams(cmbMonth.Text, cmbYear.Text)
 
         Catch ex As Exception
             Dim compact As DialogResult = MessageBox.Show(ex.Message)

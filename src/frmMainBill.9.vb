@@ -37,7 +37,7 @@ Partial Public Class frmMainBill
 
 
                 ' Only paper setting 0 exports; any other value ends without writing a file.
-                If intSelectPaperPrint = 0 Then
+                If PrintOption = 0 Then
                     Dim xls As New XlsExport
                     Dim xlsx As New XlsExport
                     xls.Export(Me._currentBill.Document, dlg.FileName)

@@ -84,6 +84,23 @@ Partial Public Class frmMainBill
         InitializeComponent()
     End Sub
 
+    ''' <summary>
+    ''' The report's print option: the paper size picked in the main window.
+    ''' </summary>
+    Public ReadOnly Property PrintOption As Integer
+        Get
+            Return cmbPaperSize.SelectedIndex
+        End Get
+    End Property
+
+    Private Sub itemAdd_Click(sender As Object, e As EventArgs) Handles itemAdd.Click
+        LoadBillGrid(dgvData.Name)
+    End Sub
+
+    Private Sub itemSetup_Click(sender As Object, e As EventArgs) Handles itemSetup.Click
+        My.Forms.frmSetting.ShowDialog(Me)
+    End Sub
+
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

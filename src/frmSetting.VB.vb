@@ -120,12 +120,12 @@ Partial Public Class frmSetting
             ControlLocation.InvokeInstance(lblInfo, pt)
             ' The logo setting is read from a different section than the fields above. When it
             ' passes the test, the stored text is handed to the form's own loader. Otherwise
-            ' picImage gets an image from a path built on ImportContext.Value.
+            ' picImage gets an image from a path built on ImportContext.AppPath.
             _storedText2 = IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6989), StringResourceTable.ReadString(7004), "")
             If If(Holder24.Invoke(_storedText2, "", EmbeddedResource.ReadInt32(9252) <> 0) = EmbeddedResource.ReadInt32(9256), 1, 0) = EmbeddedResource.ReadInt32(9260) Then
                 InstanceHolder040.InvokeInstance(Me, _storedText2)
             Else
-                ImageHolder.InvokeInstance(picImage, SingletonHolder044.Invoke(SingletonHolder061.Invoke(ImportContext.Value, StringResourceTable.ReadString(12608))))
+                ImageHolder.InvokeInstance(picImage, SingletonHolder044.Invoke(SingletonHolder061.Invoke(ImportContext.AppPath, StringResourceTable.ReadString(12608))))
             End If
         Else
             ' Default path, taken when the settings file is not found. Nothing is written to disk

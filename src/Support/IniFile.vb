@@ -4,8 +4,7 @@ Module IniFile
     ''' The W entry points with Unicode marshaling keep non-ASCII section names, keys and values
     ''' intact.
     ''' </summary>
-    Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringW" (ByVal section As String, ByVal key As String, ByVal value As String, ByVal fileName As String) As Integer
-    Private Declare Unicode Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringW" (ByVal section As String, ByVal key As String, ByVal defaultValue As String, ByVal returnedString As String, ByVal size As Integer, ByVal fileName As String) As Integer
+    ' WritePrivateProfileString and GetPrivateProfileString come from the kernel32 stand-in in stubs/Kernel32.
 
     ''' <summary>
     ''' Write Profile String with UniCode
