@@ -9,7 +9,7 @@ Partial Public Class arRentRoomBill
     ''' labels and text boxes, then fills the two value boxes from the grid row picked by
     ''' _instanceCount.
     ''' </summary>
-    Private Sub OnReportStart(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnReportStart(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.ReportStart
         Dim pageSettings As PageSettings = PageSettingsAccessor.Invoke(Me)
         Holder115.Invoke(pageSettings, EmbeddedResource.ReadInt32(11588))
         ' Only print options 0 and 1 have a case. Any other value keeps only the setting applied
@@ -34,17 +34,17 @@ Partial Public Class arRentRoomBill
                 Holder70.Invoke(pageSettings, VoucherBox.Convert(EmbeddedResource.ReadSingle(11648)))
         End Select
         pageSettings = PageSettingsDefaults.Value
-        Singleton11.Invoke(Me.txtLine1, "")
-        Singleton11.Invoke(Me.txtLine2, "")
-        Singleton11.Invoke(Me.txtLine3, "")
-        Singleton11.Invoke(Me.txtLine4, "")
-        Singleton11.Invoke(Me.txtLine5, "")
-        Singleton11.Invoke(Me.txtLine6, "")
-        Holder49.Invoke(Me.lblLine1, "")
-        Singleton11.Invoke(Me.txtLine7, "")
-        Singleton11.Invoke(Me.txtLine8, "")
-        Holder49.Invoke(Me.lblLine2, "")
-        Holder49.Invoke(Me.lblLine3, "")
+        Singleton11.Invoke(Me.txtTitle, "")
+        Singleton11.Invoke(Me.txtTel, "")
+        Singleton11.Invoke(Me.txtAddress1, "")
+        Singleton11.Invoke(Me.txtAddress2, "")
+        Singleton11.Invoke(Me.txtMuniName, "")
+        Singleton11.Invoke(Me.txtCode, "")
+        Holder49.Invoke(Me.lbl17, "")
+        Singleton11.Invoke(Me.txtBegin, "")
+        Singleton11.Invoke(Me.txtLandDept, "")
+        Holder49.Invoke(Me.lbl21, "")
+        Holder49.Invoke(Me.lbl20, "")
         ' The stored value is picked by whether IsActive and IsReprint are set and IsDuplicate is
         ' clear. The branch runs when the picked value is nonzero.
         Dim flag As Boolean = CByte(If(Not (Not SettingsState.IsActive OrElse (Not SettingsState.IsReprint OrElse SettingsState.IsDuplicate)), EmbeddedResource.ReadInt32(11656), EmbeddedResource.ReadInt32(11652))) <> 0
@@ -66,14 +66,14 @@ Partial Public Class arRentRoomBill
                 End If
             End If
         End If
-        Singleton11.Invoke(Me.txtValue1, Holder68.Convert(CellValueGetter.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(DepositGate.Invoke(ApplicationHost.Forms.MainForm)), _instanceCount - EmbeddedResource.ReadInt32(11688))), EmbeddedResource.ReadInt32(11692)))))
-        Singleton11.Invoke(Me.txtValue2, Holder68.Convert(CellValueGetter.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(DepositGate.Invoke(ApplicationHost.Forms.MainForm)), _instanceCount - EmbeddedResource.ReadInt32(11696))), EmbeddedResource.ReadInt32(11700)))))
+        Singleton11.Invoke(Me.txtRoomNumber, Holder68.Convert(CellValueGetter.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(DepositGate.Invoke(ApplicationHost.Forms.MainForm)), _instanceCount - EmbeddedResource.ReadInt32(11688))), EmbeddedResource.ReadInt32(11692)))))
+        Singleton11.Invoke(Me.txtName, Holder68.Convert(CellValueGetter.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(DepositGate.Invoke(ApplicationHost.Forms.MainForm)), _instanceCount - EmbeddedResource.ReadInt32(11696))), EmbeddedResource.ReadInt32(11700)))))
         ' Both counters are reset at each start because OnFetchData counts from _pageIndex.
         _pageIndex = EmbeddedResource.ReadInt32(11704)
         _copyCount = EmbeddedResource.ReadInt32(11708)
     End Sub
 
-    Private Sub OnFetchData(ByVal sender As Object, ByVal e As ActiveReport.FetchEventArgs)
+    Private Sub OnFetchData(ByVal sender As Object, ByVal e As ActiveReport.FetchEventArgs) Handles MyBase.FetchData
         _pageIndex = _pageIndex + EmbeddedResource.ReadInt32(11712)
         ' Each fetch advances _pageIndex before the compare, so the limit is checked against the
         ' already-incremented count.

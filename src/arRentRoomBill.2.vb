@@ -7,8 +7,8 @@ Partial Public Class arRentRoomBill
     ''' Fills one bill line per call. _copyCount picks which line comes next, and _amount keeps
     ''' the total across calls, so this handler must run once per printed line, in order.
     ''' </summary>
-    Private Sub DetailFormat2(ByVal sender As Object, ByVal e As System.EventArgs)
-        txtNo.Text = CStr(_pageIndex) & StringResourceTable.ReadString(5629)
+    Private Sub DetailFormat2(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detail1.Format
+        txtOld1.Text = CStr(_pageIndex) & StringResourceTable.ReadString(5629)
         Dim oldElectric, newElectric, oldWater, newWater As Integer
         Dim frm As frmMainBill = My.Forms.frmMainBill
         ' Every grid lookup is offset from _instanceCount, so all four readings come from the
@@ -29,85 +29,85 @@ Partial Public Class arRentRoomBill
         ' texts, and the amount below is worked from those.
         Select Case _copyCount - EmbeddedResource.ReadInt32(11792)
             Case 0
-                txtContent.Text = StringResourceTable.ReadString(5044)
-                txtQuantity.Text = StringResourceTable.ReadString(20767)
-                txtUnitPrice.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11796)).Cells(EmbeddedResource.ReadInt32(11800)).Value), StringResourceTable.ReadString(20776))
+                txtOld2.Text = StringResourceTable.ReadString(5044)
+                txtRent.Text = StringResourceTable.ReadString(20767)
+                txtNew.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11796)).Cells(EmbeddedResource.ReadInt32(11800)).Value), StringResourceTable.ReadString(20776))
             Case 2
                 ' When this grid cell matches, the quantity is the meter difference. Otherwise
                 ' the quantity is the fixed string from the table and only the price comes
                 ' from the grid.
                 If frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11804)).Cells(EmbeddedResource.ReadInt32(11808)).Value = (EmbeddedResource.ReadInt32(11812) <> 0) Then
                     If frm.chkPrintElectric.Checked Then
-                        txtContent.Text = StringResourceTable.ReadString(20793) & CStr(oldElectric) & StringResourceTable.ReadString(20814) & CStr(newElectric) & StringResourceTable.ReadString(20821)
+                        txtOld2.Text = StringResourceTable.ReadString(20793) & CStr(oldElectric) & StringResourceTable.ReadString(20814) & CStr(newElectric) & StringResourceTable.ReadString(20821)
                     Else
-                        txtContent.Text = StringResourceTable.ReadString(20836)
+                        txtOld2.Text = StringResourceTable.ReadString(20836)
                     End If
                     ' The difference is not clamped. For example, 1250 - 1200 gives 50, and a
                     ' new reading below the old one gives a negative quantity.
-                    txtQuantity.Text = Format(newElectric - oldElectric, StringResourceTable.ReadString(20776))
-                    txtUnitPrice.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11844)).Cells(EmbeddedResource.ReadInt32(11848)).Value), StringResourceTable.ReadString(20776))
+                    txtRent.Text = Format(newElectric - oldElectric, StringResourceTable.ReadString(20776))
+                    txtNew.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11844)).Cells(EmbeddedResource.ReadInt32(11848)).Value), StringResourceTable.ReadString(20776))
                 Else
                     If frm.chkPrintElectric.Checked Then
-                        txtContent.Text = StringResourceTable.ReadString(20793) & CStr(oldElectric) & StringResourceTable.ReadString(20814) & CStr(newElectric) & StringResourceTable.ReadString(20821)
+                        txtOld2.Text = StringResourceTable.ReadString(20793) & CStr(oldElectric) & StringResourceTable.ReadString(20814) & CStr(newElectric) & StringResourceTable.ReadString(20821)
                     Else
-                        txtContent.Text = StringResourceTable.ReadString(20836)
+                        txtOld2.Text = StringResourceTable.ReadString(20836)
                     End If
-                    txtQuantity.Text = StringResourceTable.ReadString(20767)
-                    txtUnitPrice.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11876)).Cells(EmbeddedResource.ReadInt32(11880)).Value), StringResourceTable.ReadString(20776))
+                    txtRent.Text = StringResourceTable.ReadString(20767)
+                    txtNew.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11876)).Cells(EmbeddedResource.ReadInt32(11880)).Value), StringResourceTable.ReadString(20776))
                 End If
             Case 4
                 If frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11884)).Cells(EmbeddedResource.ReadInt32(11888)).Value = (EmbeddedResource.ReadInt32(11892) <> 0) Then
                     If frm.chkPrintWater.Checked Then
-                        txtContent.Text = StringResourceTable.ReadString(20855) & CStr(oldWater) & StringResourceTable.ReadString(20814) & CStr(newWater) & StringResourceTable.ReadString(20821)
+                        txtOld2.Text = StringResourceTable.ReadString(20855) & CStr(oldWater) & StringResourceTable.ReadString(20814) & CStr(newWater) & StringResourceTable.ReadString(20821)
                     Else
-                        txtContent.Text = StringResourceTable.ReadString(20872)
+                        txtOld2.Text = StringResourceTable.ReadString(20872)
                     End If
-                    txtQuantity.Text = Format(newWater - oldWater, StringResourceTable.ReadString(20776))
-                    txtUnitPrice.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11924)).Cells(EmbeddedResource.ReadInt32(11928)).Value), StringResourceTable.ReadString(20776))
+                    txtRent.Text = Format(newWater - oldWater, StringResourceTable.ReadString(20776))
+                    txtNew.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11924)).Cells(EmbeddedResource.ReadInt32(11928)).Value), StringResourceTable.ReadString(20776))
                 Else
                     If frm.chkPrintWater.Checked Then
-                        txtContent.Text = StringResourceTable.ReadString(20855) & CStr(oldWater) & StringResourceTable.ReadString(20814) & CStr(newWater) & StringResourceTable.ReadString(20821)
+                        txtOld2.Text = StringResourceTable.ReadString(20855) & CStr(oldWater) & StringResourceTable.ReadString(20814) & CStr(newWater) & StringResourceTable.ReadString(20821)
                     Else
-                        txtContent.Text = StringResourceTable.ReadString(20872)
+                        txtOld2.Text = StringResourceTable.ReadString(20872)
                     End If
-                    txtQuantity.Text = StringResourceTable.ReadString(20767)
-                    txtUnitPrice.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11956)).Cells(EmbeddedResource.ReadInt32(11960)).Value), StringResourceTable.ReadString(20776))
+                    txtRent.Text = StringResourceTable.ReadString(20767)
+                    txtNew.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11956)).Cells(EmbeddedResource.ReadInt32(11960)).Value), StringResourceTable.ReadString(20776))
                 End If
             ' Extra services always show the fixed quantity. They take a price from the grid
             ' only when that service is switched on in the settings.
             Case 7
-                txtContent.Text = SettingsModule.Settings.ExtraText1
-                txtQuantity.Text = StringResourceTable.ReadString(20767)
+                txtOld2.Text = SettingsModule.Settings.ExtraText1
+                txtRent.Text = StringResourceTable.ReadString(20767)
                 If SettingsModule.Settings.ExtraFlag1 Then
-                    txtUnitPrice.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11964)).Cells(EmbeddedResource.ReadInt32(11968)).Value), StringResourceTable.ReadString(20776))
+                    txtNew.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11964)).Cells(EmbeddedResource.ReadInt32(11968)).Value), StringResourceTable.ReadString(20776))
                 Else
-                    txtUnitPrice.Text = StringResourceTable.ReadString(20887)
+                    txtNew.Text = StringResourceTable.ReadString(20887)
                 End If
             Case 8
-                txtContent.Text = SettingsModule.Settings.ExtraText2
-                txtQuantity.Text = StringResourceTable.ReadString(20767)
+                txtOld2.Text = SettingsModule.Settings.ExtraText2
+                txtRent.Text = StringResourceTable.ReadString(20767)
                 If SettingsModule.Settings.ExtraFlag2 Then
-                    txtUnitPrice.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11972)).Cells(EmbeddedResource.ReadInt32(11976)).Value), StringResourceTable.ReadString(20776))
+                    txtNew.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11972)).Cells(EmbeddedResource.ReadInt32(11976)).Value), StringResourceTable.ReadString(20776))
                 Else
-                    txtUnitPrice.Text = StringResourceTable.ReadString(20887)
+                    txtNew.Text = StringResourceTable.ReadString(20887)
                 End If
             Case 9
-                txtContent.Text = SettingsModule.Settings.ExtraText3
-                txtQuantity.Text = StringResourceTable.ReadString(20767)
+                txtOld2.Text = SettingsModule.Settings.ExtraText3
+                txtRent.Text = StringResourceTable.ReadString(20767)
                 If SettingsModule.Settings.ExtraFlag3 Then
-                    txtUnitPrice.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11980)).Cells(EmbeddedResource.ReadInt32(11984)).Value), StringResourceTable.ReadString(20776))
+                    txtNew.Text = Format(CDbl(frm.dgvData.Rows(_instanceCount - EmbeddedResource.ReadInt32(11980)).Cells(EmbeddedResource.ReadInt32(11984)).Value), StringResourceTable.ReadString(20776))
                 Else
-                    txtUnitPrice.Text = StringResourceTable.ReadString(20887)
+                    txtNew.Text = StringResourceTable.ReadString(20887)
                 End If
         End Select
 
         ' Price and quantity are read back from their formatted text. Every string placed in
         ' these boxes, including the fixed ones, must parse with CDbl under the current
         ' culture, or this line throws. For example, 3500 * 50 = 175000.
-        txtAmount.Text = Format(CDbl(txtUnitPrice.Text) * CDbl(txtQuantity.Text), StringResourceTable.ReadString(20776))
+        txtCurr.Text = Format(CDbl(txtNew.Text) * CDbl(txtRent.Text), StringResourceTable.ReadString(20776))
         ' The formatted amount is added rather than the raw product, so the total matches the
         ' sum of the printed lines.
-        _amount += CDbl(txtAmount.Text)
+        _amount += CDbl(txtCurr.Text)
 
         ' Below the first threshold, the next line is a fixed step ahead. Beyond it, the next
         ' line jumps to a service case only if that service is enabled.

@@ -4,20 +4,20 @@ Imports RoomPaymentLite.Support
 Partial Public Class arRentRoomBill
 	Inherits DataDynamics.ActiveReports.ActiveReport
 
-	Private Sub DetailFormat(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub DetailFormat(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader.Format
 		' A bill type matching none of these leaves the title as it was.
 		If SettingsState.BillType = EmbeddedResource.ReadInt32(12032) Then
-			Me.lblTitle.Text = ""
+			Me.txtTitle.Text = ""
 		ElseIf SettingsState.BillType = EmbeddedResource.ReadInt32(12036) Then
-			Me.lblTitle.Text = StringResourceTable.ReadString(20894)
+			Me.txtTitle.Text = StringResourceTable.ReadString(20894)
 		ElseIf SettingsState.BillType = EmbeddedResource.ReadInt32(12040) Then
-			Me.lblTitle.Text = StringResourceTable.ReadString(20909)
+			Me.txtTitle.Text = StringResourceTable.ReadString(20909)
 		End If
 		' An empty contract number clears the label rather than printing the prefix alone.
 		If SettingsModule.Settings.ContractNo = "" Then
-			lbRE.Text = ""
+			txtCode.Text = ""
 		Else
-			lbRE.Text = StringResourceTable.ReadString(20920) & SettingsModule.Settings.ContractNo
+			txtCode.Text = StringResourceTable.ReadString(20920) & SettingsModule.Settings.ContractNo
 		End If
 		If SettingsModule.Settings.ReceiptNo = "" Then
 			lbReceiptNo.Text = ""
@@ -35,22 +35,22 @@ Partial Public Class arRentRoomBill
 		End If
 	End Sub
 
-	Private Sub PageHeaderFormat(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub PageHeaderFormat(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader.Format
 		lblAmount.Text = Format(_amount, StringResourceTable.ReadString(20776))
 		txtAmountText.Text = StringResourceTable.ReadString(21014) & IniFile.ParseDelimitedValue(CStr(_amount)) & StringResourceTable.ReadString(10686)
-		lblCompanyName.Text = SettingsModule.Settings.CompanyName
-		lblCompanyAddress.Text = SettingsModule.Settings.CompanyAddress
-		lblCompanyPhone.Text = SettingsModule.Settings.CompanyPhone
-		txtHeaderLine1.Text = SettingsModule.Settings.HeaderLine1
+		txtMuniName.Text = SettingsModule.Settings.CompanyName
+		txtAddress1.Text = SettingsModule.Settings.CompanyAddress
+		txtTel.Text = SettingsModule.Settings.CompanyPhone
+		txtAddress2.Text = SettingsModule.Settings.HeaderLine1
 		txtHeaderLine2.Text = SettingsModule.Settings.HeaderLine2
 		txtHeaderLine3.Text = SettingsModule.Settings.HeaderLine3
 
 		If SettingsModule.Settings.ShowSignature Then
 			lblSignature.Visible = EmbeddedResource.ReadInt32(12072) <> 0
-			lineSignature.Visible = EmbeddedResource.ReadInt32(12076) <> 0
+			line6.Visible = EmbeddedResource.ReadInt32(12076) <> 0
 		Else
 			lblSignature.Visible = EmbeddedResource.ReadInt32(12080) <> 0
-			lineSignature.Visible = EmbeddedResource.ReadInt32(12084) <> 0
+			line6.Visible = EmbeddedResource.ReadInt32(12084) <> 0
 		End If
 
 		' Whether the logo is tried depends on emptiness matching a stored flag, not on the file
@@ -62,28 +62,28 @@ Partial Public Class arRentRoomBill
 				' Image.FromFile keeps the logo file locked while the image is in use.
 				picLogo.Image = Image.FromFile(ImportContext.AppPath & SettingsModule.Settings.LogoFile)
 				picLogo.Visible = EmbeddedResource.ReadInt32(12100) <> 0
-				txtHeaderLine1.Left = EmbeddedResource.ReadSingle(12104)
+				txtAddress2.Left = EmbeddedResource.ReadSingle(12104)
 				txtHeaderLine2.Left = EmbeddedResource.ReadSingle(12108)
 				txtHeaderLine3.Left = EmbeddedResource.ReadSingle(12112)
 			Else
 				picLogo.Visible = EmbeddedResource.ReadInt32(12116) <> 0
-				txtHeaderLine1.Left = EmbeddedResource.ReadSingle(12120)
+				txtAddress2.Left = EmbeddedResource.ReadSingle(12120)
 				txtHeaderLine2.Left = EmbeddedResource.ReadSingle(12124)
 				txtHeaderLine3.Left = EmbeddedResource.ReadSingle(12128)
 			End If
 		Else
 			picLogo.Visible = EmbeddedResource.ReadInt32(12132) <> 0
-			txtHeaderLine1.Left = EmbeddedResource.ReadSingle(12136)
+			txtAddress2.Left = EmbeddedResource.ReadSingle(12136)
 			txtHeaderLine2.Left = EmbeddedResource.ReadSingle(12140)
 			txtHeaderLine3.Left = EmbeddedResource.ReadSingle(12144)
 		End If
 
-		lblAmountCaption.Visible = EmbeddedResource.ReadInt32(12148) <> 0
+		lbl9.Visible = EmbeddedResource.ReadInt32(12148) <> 0
 		lblAmount.Visible = EmbeddedResource.ReadInt32(12152) <> 0
 		txtAmountText.Visible = EmbeddedResource.ReadInt32(12156) <> 0
 		' These run after the ShowSignature branch, so they set the final visibility of the
 		' signature label and line.
 		lblSignature.Visible = EmbeddedResource.ReadInt32(12160) <> 0
-		lineSignature.Visible = EmbeddedResource.ReadInt32(12164) <> 0
+		line6.Visible = EmbeddedResource.ReadInt32(12164) <> 0
 	End Sub
 End Class

@@ -58,6 +58,15 @@ Partial Public Class arRentRoomBill
         Me.line10 = New DataDynamics.ActiveReports.Line()
         Me.lbl23 = New DataDynamics.ActiveReports.Label()
         Me.Picture1 = New DataDynamics.ActiveReports.Picture()
+        Me.picLogo = New DataDynamics.ActiveReports.Picture()
+        Me.txtHeaderLine2 = New DataDynamics.ActiveReports.TextBox()
+        Me.txtHeaderLine3 = New DataDynamics.ActiveReports.TextBox()
+        Me.lbReceiptNo = New DataDynamics.ActiveReports.Label()
+        Me.lblPayDate = New DataDynamics.ActiveReports.Label()
+        Me.lblAmount = New DataDynamics.ActiveReports.Label()
+        Me.txtAmountText = New DataDynamics.ActiveReports.TextBox()
+        Me.lblRemark = New DataDynamics.ActiveReports.Label()
+        Me.lblSignature = New DataDynamics.ActiveReports.Label()
         CType(Me.txtTitle, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtTel, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtAddress1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -101,6 +110,7 @@ Partial Public Class arRentRoomBill
         'PageHeader
         '
         Me.PageHeader.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.txtTitle, Me.txtTel, Me.txtAddress1, Me.txtAddress2, Me.txtMuniName, Me.lbl1, Me.lbl2, Me.lbl3, Me.lbl4, Me.lbl7, Me.shape1, Me.shape2, Me.txtName, Me.lbl13, Me.lbl12, Me.txtCode, Me.lbl11, Me.txtRoomNumber, Me.txtBegin, Me.lbl10, Me.lbl9, Me.lbl14, Me.lbl15, Me.lbl6, Me.lbl16, Me.crossSectionBox1, Me.cxline1, Me.cxline2, Me.cxline3, Me.cxline4, Me.line6, Me.txtRepairs})
+        Me.PageHeader.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.picLogo, Me.txtHeaderLine2, Me.txtHeaderLine3, Me.lbReceiptNo, Me.lblPayDate, Me.lblAmount, Me.txtAmountText, Me.lblRemark, Me.lblSignature})
         Me.PageHeader.Height = 9.541667!
         Me.PageHeader.Name = "PageHeader"
         '
@@ -458,6 +468,94 @@ Partial Public Class arRentRoomBill
         Me.txtRepairs.Top = 2.875!
         Me.txtRepairs.Width = 0.96875!
         '
+        'picLogo
+        '
+        Me.picLogo.Height = 0.5625!
+        Me.picLogo.Left = 0.0!
+        Me.picLogo.Name = "picLogo"
+        Me.picLogo.Top = 0.0!
+        Me.picLogo.Width = 1.75!
+        '
+        'txtHeaderLine2
+        '
+        Me.txtHeaderLine2.Height = 0.1875!
+        Me.txtHeaderLine2.Left = 0.0!
+        Me.txtHeaderLine2.Name = "txtHeaderLine2"
+        Me.txtHeaderLine2.Style = "font-size: 10pt; ddo-char-set: 186"
+        Me.txtHeaderLine2.Text = ""
+        Me.txtHeaderLine2.Top = 0.625!
+        Me.txtHeaderLine2.Width = 2.5!
+        '
+        'txtHeaderLine3
+        '
+        Me.txtHeaderLine3.Height = 0.1875!
+        Me.txtHeaderLine3.Left = 0.0!
+        Me.txtHeaderLine3.Name = "txtHeaderLine3"
+        Me.txtHeaderLine3.Style = "font-size: 10pt; ddo-char-set: 186"
+        Me.txtHeaderLine3.Text = ""
+        Me.txtHeaderLine3.Top = 0.8125!
+        Me.txtHeaderLine3.Width = 2.5!
+        '
+        'lbReceiptNo
+        '
+        Me.lbReceiptNo.Height = 0.1875!
+        Me.lbReceiptNo.Left = 0.0!
+        Me.lbReceiptNo.Name = "lbReceiptNo"
+        Me.lbReceiptNo.Style = "font-size: 10pt; ddo-char-set: 186"
+        Me.lbReceiptNo.Text = ""
+        Me.lbReceiptNo.Top = 1.0625!
+        Me.lbReceiptNo.Width = 2.5!
+        '
+        'lblPayDate
+        '
+        Me.lblPayDate.Height = 0.1875!
+        Me.lblPayDate.Left = 4.1875!
+        Me.lblPayDate.Name = "lblPayDate"
+        Me.lblPayDate.Style = "font-size: 10pt; ddo-char-set: 186"
+        Me.lblPayDate.Text = ""
+        Me.lblPayDate.Top = 0.8125!
+        Me.lblPayDate.Width = 0.8125!
+        '
+        'lblAmount
+        '
+        Me.lblAmount.Height = 0.1875!
+        Me.lblAmount.Left = 6.875!
+        Me.lblAmount.Name = "lblAmount"
+        Me.lblAmount.Style = "font-size: 10pt; ddo-char-set: 186"
+        Me.lblAmount.Text = ""
+        Me.lblAmount.Top = 0.8125!
+        Me.lblAmount.Width = 0.5!
+        '
+        'txtAmountText
+        '
+        Me.txtAmountText.Height = 0.1875!
+        Me.txtAmountText.Left = 0.4375!
+        Me.txtAmountText.Name = "txtAmountText"
+        Me.txtAmountText.Style = "font-size: 10pt; ddo-char-set: 186"
+        Me.txtAmountText.Text = ""
+        Me.txtAmountText.Top = 2.0625!
+        Me.txtAmountText.Width = 5.0!
+        '
+        'lblRemark
+        '
+        Me.lblRemark.Height = 0.1875!
+        Me.lblRemark.Left = 0.0!
+        Me.lblRemark.Name = "lblRemark"
+        Me.lblRemark.Style = "font-size: 10pt; ddo-char-set: 186"
+        Me.lblRemark.Text = ""
+        Me.lblRemark.Top = 1.25!
+        Me.lblRemark.Width = 2.5!
+        '
+        'lblSignature
+        '
+        Me.lblSignature.Height = 0.1875!
+        Me.lblSignature.Left = 0.0!
+        Me.lblSignature.Name = "lblSignature"
+        Me.lblSignature.Style = "font-size: 10pt; ddo-char-set: 186"
+        Me.lblSignature.Text = ""
+        Me.lblSignature.Top = 8.625!
+        Me.lblSignature.Width = 1.875!
+        '
         'Detail1
         '
         Me.Detail1.ColumnSpacing = 0.0!
@@ -802,4 +900,13 @@ Partial Public Class arRentRoomBill
     Friend WithEvents line10 As DataDynamics.ActiveReports.Line
     Friend WithEvents lbl23 As DataDynamics.ActiveReports.Label
     Friend WithEvents Picture1 As DataDynamics.ActiveReports.Picture
+    Friend WithEvents picLogo As DataDynamics.ActiveReports.Picture
+    Friend WithEvents txtHeaderLine2 As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtHeaderLine3 As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents lbReceiptNo As DataDynamics.ActiveReports.Label
+    Friend WithEvents lblPayDate As DataDynamics.ActiveReports.Label
+    Friend WithEvents lblAmount As DataDynamics.ActiveReports.Label
+    Friend WithEvents txtAmountText As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents lblRemark As DataDynamics.ActiveReports.Label
+    Friend WithEvents lblSignature As DataDynamics.ActiveReports.Label
 End Class

@@ -70,6 +70,8 @@ Partial Public Class arRentRoomBill
     ''' </summary>
     Private Shared _instanceCount As Integer
     Dim _copyCount As Integer
+    Dim _month As String
+    Dim _year As String
 #End Region
 
 #Region "Constructors"
@@ -93,6 +95,14 @@ Partial Public Class arRentRoomBill
         If disposing Then
         End If
         MyBase.Dispose(disposing)
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the month and year of the bills this report prints.
+    ''' </summary>
+    Public Sub SetParams(month As String, year As String)
+        _month = month
+        _year = year
     End Sub
 
 End Class

@@ -10,7 +10,7 @@ Partial Public Class frmSetting
     ''' <summary>
     ''' F5 saves settings and F9 applies the theme to this form; any other key does nothing.
     ''' </summary>
-    Private Sub HandleKeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub HandleKeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Dim numkey As Keys = e.KeyCode
         Select Case numkey
             Case Keys.F5

@@ -3,20 +3,20 @@ Imports RoomPaymentLite.Support
 Partial Class frmSetting
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub OnSettingFormLoad(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSettingFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Runs on every load of the form. If this call throws, the error comes out of the Load
         ' event.
         UtilitySlot.Run(Me)
     End Sub
 
-    Private Sub OnSettingFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub OnSettingFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' BillingGate.Run comes before SingletonHolder024.Apply. If it throws, the exception
         ' leaves this handler and SingletonHolder024.Apply is not reached.
         BillingGate.Run(Me)
         SingletonHolder024.Apply(Me)
     End Sub
 
-    Private Sub OnKeyPressAcceptA(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnKeyPressAcceptA(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
         ' AscW gives the UTF-16 code unit of the character, so the stored Int32 must be a code
         ' unit, not a code-page value from Asc. Each handler reads its own pair of Int32 values, 4
         ' bytes apart: 9420 for the key, then 9424 for the flag.
@@ -30,7 +30,7 @@ Partial Class frmSetting
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptB(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnKeyPressAcceptB(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox5.KeyPress
         ' Works like the first key-press handler, with the key read at 9428 and the flag at 9432.
         If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9428) Then
             InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9432) <> 0)
@@ -38,42 +38,42 @@ Partial Class frmSetting
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptC(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnKeyPressAcceptC(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox6.KeyPress
         If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9436) Then
             InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9440) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptD(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnKeyPressAcceptD(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox7.KeyPress
         If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9444) Then
             InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9448) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptE(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnKeyPressAcceptE(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox8.KeyPress
         If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9452) Then
             InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9456) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptF(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnKeyPressAcceptF(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox9.KeyPress
         If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9460) Then
             InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9464) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptG(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnKeyPressAcceptG(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox10.KeyPress
         If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9468) Then
             InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9472) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyDownAcceptA(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnKeyDownAcceptA(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox1.KeyDown
         ' This handler runs on key down, not key press, so the value compared is not a character.
         ' CInt turns the result of TenantSlot.Run into an Integer for the comparison with the
         ' stored value read at 9476.
@@ -85,50 +85,50 @@ Partial Class frmSetting
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptOrConvertA(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnKeyPressAcceptOrConvertA(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
         If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9484) Then
             InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9488) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         Else
             ' Every key press that is not the matching key still reaches InstanceHolder042.Run.
             ' Its flag is whether the key, after CharConverter.Apply, is in the list from
-            ' Singleton10.Run(txtEntryA). The lookup uses the converted character, so the list
+            ' Singleton10.Run(TextBox1). The lookup uses the converted character, so the list
             ' must hold characters in converted form. The list is fetched again on each press, so
             ' a change to it applies to the next key.
-            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(txtEntryA)))
+            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(TextBox1)))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptOrConvertB(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnKeyPressAcceptOrConvertB(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3.KeyPress
         If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9492) Then
             InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9496) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         Else
-            ' Same steps as the txtEntryA handler, but the list comes from txtEntryB, so each
+            ' Same steps as the TextBox1 handler, but the list comes from TextBox3, so each
             ' field keeps its own allowed characters.
-            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(txtEntryB)))
+            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(TextBox3)))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptH(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnKeyPressAcceptH(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox11.KeyPress
         If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9500) Then
             InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9504) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptOrConvertC(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnKeyPressAcceptOrConvertC(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox4.KeyPress
         If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9508) Then
             InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9512) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         Else
-            ' Uses the list from txtEntryC. A key that matches the stored value at 9508 skips the
+            ' Uses the list from TextBox4. A key that matches the stored value at 9508 skips the
             ' list test.
-            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(txtEntryC)))
+            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(TextBox4)))
         End If
     End Sub
 
-    Private Sub OnKeyDownAcceptB(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnKeyDownAcceptB(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox2.KeyDown
         ' Works like the first key-down handler, with the key read at 9516 and the flag at 9520.
         If CInt(TenantSlot.Run(e)) = EmbeddedResource.ReadInt32(9516) Then
             Holder96.Run(e, EmbeddedResource.ReadInt32(9520) <> 0)
@@ -136,86 +136,86 @@ Partial Class frmSetting
         End If
     End Sub
 
-    Private Sub OnKeyDownAcceptC(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnKeyDownAcceptC(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox3.KeyDown
         If CInt(TenantSlot.Run(e)) = EmbeddedResource.ReadInt32(9524) Then
             Holder96.Run(e, EmbeddedResource.ReadInt32(9528) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptI(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnKeyPressAcceptI(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox15.KeyPress
         If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9532) Then
             InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9536) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptJ(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnKeyPressAcceptJ(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox16.KeyPress
         If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9540) Then
             InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9544) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyDownAcceptD(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnKeyDownAcceptD(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox4.KeyDown
         If CInt(TenantSlot.Run(e)) = EmbeddedResource.ReadInt32(9548) Then
             Holder96.Run(e, EmbeddedResource.ReadInt32(9552) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyDownAcceptE(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnKeyDownAcceptE(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox5.KeyDown
         If CInt(TenantSlot.Run(e)) = EmbeddedResource.ReadInt32(9556) Then
             Holder96.Run(e, EmbeddedResource.ReadInt32(9560) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptK(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnKeyPressAcceptK(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox17.KeyPress
         If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9564) Then
             InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9568) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyDownAcceptF(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnKeyDownAcceptF(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox6.KeyDown
         If CInt(TenantSlot.Run(e)) = EmbeddedResource.ReadInt32(9572) Then
             Holder96.Run(e, EmbeddedResource.ReadInt32(9576) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptOrConvertD(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnKeyPressAcceptOrConvertD(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox12.KeyPress
         If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9580) Then
             InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9584) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         Else
-            ' Uses the list from txtEntryD. The matching key is read at 9580 and the flag at 9584.
-            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(txtEntryD)))
+            ' Uses the list from TextBox12. The matching key is read at 9580 and the flag at 9584.
+            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(TextBox12)))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptOrConvertE(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnKeyPressAcceptOrConvertE(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox13.KeyPress
         If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9588) Then
             InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9592) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         Else
-            ' Uses the list from txtEntryE.
-            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(txtEntryE)))
+            ' Uses the list from TextBox13.
+            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(TextBox13)))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptOrConvertF(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnKeyPressAcceptOrConvertF(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox14.KeyPress
         If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9596) Then
             InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9600) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         Else
-            ' Uses the list from txtEntryF.
-            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(txtEntryF)))
+            ' Uses the list from TextBox14.
+            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(TextBox14)))
         End If
     End Sub
 
-    Private Sub OnKeyDownAcceptG(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnKeyDownAcceptG(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox7.KeyDown
         If CInt(TenantSlot.Run(e)) = EmbeddedResource.ReadInt32(9604) Then
             Holder96.Run(e, EmbeddedResource.ReadInt32(9608) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))

@@ -2,7 +2,7 @@ Imports System.IO
 Partial Public Class frmSetting
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub OnBrowseClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnBrowseClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
         Dim OpenFD As OpenFileDialog
         OpenFD = New OpenFileDialog
 
@@ -47,7 +47,7 @@ Partial Public Class frmSetting
                     ' rejected file leaves the previous choice in place.
                     _currentPicturePath = _selectedFilePath
 
-                    ccPictureEditSignature.Image = Image.FromFile(_selectedFilePath)
+                    PictureBox1.Image = Image.FromFile(_selectedFilePath)
 
                 End If
             End If
@@ -64,14 +64,14 @@ Partial Public Class frmSetting
 
                 _pictureStream = File.OpenRead(IO.Path.Combine(Support.ImportContext.SignPicFolder, PicName.Trim()))
                 Dim TempImg As Image = Image.FromStream(_pictureStream)
-                ccPictureEditSignature.Image = TempImg
+                PictureBox1.Image = TempImg
                 _currentPicturePath = IO.Path.Combine(Support.ImportContext.SignPicFolder, PicName.Trim())
                 _selectedFilePath = _currentPicturePath
             Else
 
                 _pictureStream = File.OpenRead(IO.Path.Combine(Support.ImportContext.SignPicFolder, "emptyBusinessLogo.gif"))
                 Dim TempImg As Image = Image.FromStream(_pictureStream)
-                ccPictureEditSignature.Image = TempImg
+                PictureBox1.Image = TempImg
                 _currentPicturePath = ""
                 _selectedFilePath = ""
 
@@ -80,7 +80,7 @@ Partial Public Class frmSetting
 
             _pictureStream = File.OpenRead(IO.Path.Combine(Support.ImportContext.SignPicFolder, "emptyBusinessLogo.gif"))
             Dim TempImg As Image = Image.FromStream(_pictureStream)
-            ccPictureEditSignature.Image = TempImg
+            PictureBox1.Image = TempImg
             _currentPicturePath = ""
             _selectedFilePath = ""
 
@@ -91,12 +91,12 @@ Partial Public Class frmSetting
 
     End Sub
 
-    Private Sub OnClearPictureClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnClearPictureClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button4.Click
         ' Clearing does nothing until a picture has been chosen or loaded; only _selectedFilePath
         ' is emptied, so GetPictureName then returns an empty name.
-        If Not (_currentPicturePath = "" Or _currentPicturePath.Length = 0) Then
+        If Not (_currentPicturePath = "" OrElse _currentPicturePath.Length = 0) Then
 
-            ccPictureEditSignature.Image = Image.FromFile(IO.Path.Combine(Support.ImportContext.SignPicFolder, "images.png"))
+            PictureBox1.Image = Image.FromFile(IO.Path.Combine(Support.ImportContext.SignPicFolder, "images.png"))
             _selectedFilePath = ""
 
         End If
@@ -127,5 +127,12 @@ Partial Public Class frmSetting
             Dim DR As DialogResult = MessageBox.Show(ex.Message)
         End Try
         Return GetPictureName
+    End Function
+
+    ''' <summary>
+    ''' Puts each part of a message on its own line.
+    ''' </summary>
+    Private Function Seperate(parts As String()) As String
+        Return Join(parts, vbCrLf)
     End Function
 End Class

@@ -37,15 +37,19 @@ Namespace DataDynamics.ActiveReports.Document
         ''' <summary>The unit Width and Height are given in.</summary>
         Public Property Units As Units = Units.Inches
 
-        Public ReadOnly Property Width As Single
+        ''' <summary>
+        ''' Width and Height are whole numbers of Units (callers size bitmaps and rectangles with
+        ''' them), rounded to the nearest.
+        ''' </summary>
+        Public ReadOnly Property Width As Integer
             Get
-                Return If(Units = Units.Pixels, WidthInches * Dpi, WidthInches)
+                Return CInt(Math.Round(If(Units = Units.Pixels, WidthInches * Dpi, WidthInches)))
             End Get
         End Property
 
-        Public ReadOnly Property Height As Single
+        Public ReadOnly Property Height As Integer
             Get
-                Return If(Units = Units.Pixels, HeightInches * Dpi, HeightInches)
+                Return CInt(Math.Round(If(Units = Units.Pixels, HeightInches * Dpi, HeightInches)))
             End Get
         End Property
 

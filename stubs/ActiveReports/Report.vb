@@ -181,3 +181,14 @@ Namespace DataDynamics.ActiveReports
     End Class
 
 End Namespace
+
+Namespace ActiveReports
+
+    ''' <summary>
+    ''' The engine's root namespace, which the program imports; it names the engine.
+    ''' </summary>
+    Public NotInheritable Class Engine
+        Public Const Name As String = "DataDynamics ActiveReports stand-in"
+    End Class
+
+End Namespace
