@@ -66,10 +66,10 @@ Partial Public Class frmMainBill
     Friend WithEvents btnMoveUp As System.Windows.Forms.Button
 
     ''' <summary>
-    ''' Config folder path under the executable's folder. It ends in a backslash so a file name can
-    ''' be appended directly. It is fixed once, when the form is built.
+    ''' The INI file in the Config folder under the executable's folder. It is fixed once, when the
+    ''' form is built.
     ''' </summary>
-    Dim _settingsSection As String = Application.StartupPath & "\Config\"
+    Dim _settingsSection As String = Application.StartupPath & "\Config\RoomPaymentLite.ini"
     ''' <summary>
     ''' A single bill report per form, created before the constructor body runs, so it exists before
     ''' any control does.
