@@ -66,8 +66,8 @@ Partial Public Class arRentRoomBill
                 End If
             End If
         End If
-        Singleton11.Invoke(Me.txtRoomNumber, Holder68.Convert(CellValueGetter.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(DepositGate.Invoke(ApplicationHost.Forms.MainForm)), _instanceCount - EmbeddedResource.ReadInt32(11688))), EmbeddedResource.ReadInt32(11692)))))
-        Singleton11.Invoke(Me.txtName, Holder68.Convert(CellValueGetter.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(DepositGate.Invoke(ApplicationHost.Forms.MainForm)), _instanceCount - EmbeddedResource.ReadInt32(11696))), EmbeddedResource.ReadInt32(11700)))))
+        Singleton11.Invoke(Me.txtRoomNumber, Holder68.Invoke(CellValueGetter.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(DepositGate.Invoke(ApplicationHost.Forms.MainForm)), _instanceCount - EmbeddedResource.ReadInt32(11688))), EmbeddedResource.ReadInt32(11692)))))
+        Singleton11.Invoke(Me.txtName, Holder68.Invoke(CellValueGetter.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(DepositGate.Invoke(ApplicationHost.Forms.MainForm)), _instanceCount - EmbeddedResource.ReadInt32(11696))), EmbeddedResource.ReadInt32(11700)))))
         ' Both counters are reset at each start because OnFetchData counts from _pageIndex.
         _pageIndex = EmbeddedResource.ReadInt32(11704)
         _copyCount = EmbeddedResource.ReadInt32(11708)

@@ -16,7 +16,7 @@ Partial Public Class frmMainBill
 
         ' CInt throws when this value is non-numeric text or falls outside the Integer range, so
         ' an unusable row value fails the whole call instead of producing a partial number.
-        Ag = CInt(Holder91.Invoke(ObjectMath.Invoke(ObjectIndex.Invoke(CellValueGetter.Call(Singleton39.Call(InstanceHolder034.Call(ColumnAccessor2.Call(ControlContainer.Call(DepositGate.Call(Me)), sRow)), EmbeddedResource.ReadInt32(5652)))))))
+        Ag = CInt(Holder91.Invoke(ObjectMath.Invoke(ObjectIndex.Invoke(CellValueGetter.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(DepositGate.Invoke(Me)), sRow)), EmbeddedResource.ReadInt32(5652)))))))
 
         ' The result joins tmpStr first, then str, then the text built from Ag.
         Return TextBuilder.Invoke(tmpStr, str, Holder11.Invoke(SingletonHolder061.Invoke(StringResourceTable.ReadString(8377), Holder04.Invoke(Ag)), EmbeddedResource.ReadInt32(5656)))

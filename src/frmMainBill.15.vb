@@ -22,7 +22,7 @@ Partial Public Class frmMainBill
             DialogFilterSetter.Invoke(dlg, StringResourceTable.ReadString(8195))
             DialogTitleSetter.Invoke(dlg, StringResourceTable.ReadString(8278))
             LedgerVault.Invoke(dlg, StringResourceTable.ReadString(8309))
-            DialogPathSetter.Invoke(dlg, IniFile.NormalizeLineEndings(DefaultDialogFactory.Execute()))
+            DialogPathSetter.Invoke(dlg, IniFile.NormalizeLineEndings(DefaultDialogFactory.Invoke()))
             DialogCheckedSetter.Invoke(dlg, EmbeddedResource.ReadInt32(5660) <> 0)
             dlg = OpenFileDialogHolder.Value
 
@@ -55,7 +55,7 @@ Partial Public Class frmMainBill
                     SettingsFlusher.Execute()
                 End If
 
-                ImportContext.BillTable = DataTableFactory.Execute()
+                ImportContext.BillTable = DataTableFactory.Create()
                 adapter = UtilityCache.Execute(StringResourceTable.ReadString(8314), ImportContext.Connection)
 
                 ' The Finally step on the adapter runs whether or not filling the bill table
@@ -81,7 +81,7 @@ Partial Public Class frmMainBill
                     While ReaderAdvance.Invoke(reader)
                         grid = DepositGate.Invoke(Me)
                         Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5684)), StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4732))))
-                        Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5688)), SingletonHolder088.Execute(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4757)))))
+                        Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5688)), SingletonHolder088.Invoke(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4757)))))
                         ' Most fields go through Holder222 with one of two resource strings before
                         ' ReceiptSlot. Each column keeps its own pairing, so moving a field means
                         ' moving its string too.
@@ -131,8 +131,8 @@ Partial Public Class frmMainBill
                 ' Both labels are read from rows of the first period table fetched by index. The
                 ' labels depend on that table having those rows.
                 periodTable = Holder38.Invoke(InstanceHolder103.Invoke(ImportContext.PeriodData), EmbeddedResource.ReadInt32(5780))
-                Holder28.Invoke(Label2, SingletonHolder061.Execute("", StringConverter2.Invoke(InstanceHolder029.Invoke(ColumnCellGetter.Invoke(RowSource.Invoke(periodTable), EmbeddedResource.ReadInt32(5784)), StringResourceTable.ReadString(8429)))))
-                Holder67.Invoke(Label5, SingletonHolder061.Execute("", StringConverter2.Invoke(InstanceHolder029.Invoke(ColumnCellGetter.Invoke(RowSource.Invoke(periodTable), EmbeddedResource.ReadInt32(5788)), StringResourceTable.ReadString(8448)))))
+                Holder28.Invoke(Label2, SingletonHolder061.Invoke("", StringConverter2.Invoke(InstanceHolder029.Invoke(ColumnCellGetter.Invoke(RowSource.Invoke(periodTable), EmbeddedResource.ReadInt32(5784)), StringResourceTable.ReadString(8429)))))
+                Holder67.Invoke(Label5, SingletonHolder061.Invoke("", StringConverter2.Invoke(InstanceHolder029.Invoke(ColumnCellGetter.Invoke(RowSource.Invoke(periodTable), EmbeddedResource.ReadInt32(5788)), StringResourceTable.ReadString(8448)))))
                 periodTable = DataTableHolder.Value
 
                 ' The bill amounts are recalculated only after the grid rows and period labels are
@@ -151,7 +151,7 @@ Partial Public Class frmMainBill
             ' runs instead of the exception being rethrown.
             SingletonHolder136.Execute(exc)
             ex = exc
-            MessageBoxService.Execute(InstanceHolder005.Invoke(ex), StringResourceTable.ReadString(6475), CType(EmbeddedResource.ReadInt32(5792), MessageBoxButtons), CType(EmbeddedResource.ReadInt32(5796), MessageBoxIcon))
+            MessageBoxService.Show(InstanceHolder005.Invoke(ex), StringResourceTable.ReadString(6475), CType(EmbeddedResource.ReadInt32(5792), MessageBoxButtons), CType(EmbeddedResource.ReadInt32(5796), MessageBoxIcon))
             BillingRef.Execute()
         End Try
     End Sub

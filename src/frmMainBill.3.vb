@@ -62,11 +62,11 @@ Partial Public Class frmMainBill
                 values(EmbeddedResource.ReadInt32(3028)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4837)))
                 ' Flag fields go through an extra conversion before they are placed in the Boolean
                 ' column.
-                values(EmbeddedResource.ReadInt32(3032)) = Singleton14.Invoke(Me, SingletonHolder140.Create(StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4862)))))
+                values(EmbeddedResource.ReadInt32(3032)) = Singleton14.Invoke(Me, SingletonHolder140.Invoke(StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4862)))))
                 values(EmbeddedResource.ReadInt32(3036)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4891)))
                 values(EmbeddedResource.ReadInt32(3040)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4912)))
                 values(EmbeddedResource.ReadInt32(3044)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4929)))
-                values(EmbeddedResource.ReadInt32(3048)) = Singleton14.Invoke(Me, SingletonHolder140.Create(StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4948)))))
+                values(EmbeddedResource.ReadInt32(3048)) = Singleton14.Invoke(Me, SingletonHolder140.Invoke(StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4948)))))
                 values(EmbeddedResource.ReadInt32(3052)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4971)))
                 values(EmbeddedResource.ReadInt32(3056)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4980)))
                 values(EmbeddedResource.ReadInt32(3060)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4989)))

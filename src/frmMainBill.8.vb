@@ -9,7 +9,7 @@ Partial Public Class frmMainBill
         ' Only this one dialog result runs the shutdown steps, in this order. Every other answer
         ' goes to the Else branch.
         If answer = EmbeddedResource.ReadInt32(4580) Then
-            BillingGate.Apply(Me)
+            BillingGate.Invoke(Me)
             SingletonHolder024.Invoke(Me)
             Holder26.Invoke()
         Else
@@ -31,7 +31,7 @@ Partial Public Class frmMainBill
             Case 5
                 ExportBillToSqlite(sender, e)
             Case 7
-                UtilitySlot.Apply(Me)
+                UtilitySlot.Run(Me)
         End Select
 
     End Sub
@@ -53,7 +53,7 @@ Partial Public Class frmMainBill
         End With
 
         InitializeBillGrid()
-        InvoiceVault.Apply(Me)
+        InvoiceVault.Invoke(Me)
         FillPeriodItems()
         ConfigureToolbar()
         ' The date is set after the lists and toolbar are built.

@@ -39,30 +39,30 @@ Partial Public Class frmSetting
 
         c = InstanceHolder147.IsChecked(CheckBox1)
         If c Then
-            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6727), Holder04.FromInt32(EmbeddedResource.ReadInt32(9316)))
+            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6727), Holder04.Invoke(EmbeddedResource.ReadInt32(9316)))
         Else
-            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6727), Holder04.FromInt32(EmbeddedResource.ReadInt32(9320)))
+            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6727), Holder04.Invoke(EmbeddedResource.ReadInt32(9320)))
         End If
 
         c = InstanceHolder147.IsChecked(CheckBox2)
         If c Then
-            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6750), Holder04.FromInt32(EmbeddedResource.ReadInt32(9324)))
+            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6750), Holder04.Invoke(EmbeddedResource.ReadInt32(9324)))
         Else
-            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6750), Holder04.FromInt32(EmbeddedResource.ReadInt32(9328)))
+            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6750), Holder04.Invoke(EmbeddedResource.ReadInt32(9328)))
         End If
 
         c = InstanceHolder147.IsChecked(CheckBox3)
         If c Then
-            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6777), Holder04.FromInt32(EmbeddedResource.ReadInt32(9332)))
+            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6777), Holder04.Invoke(EmbeddedResource.ReadInt32(9332)))
         Else
-            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6777), Holder04.FromInt32(EmbeddedResource.ReadInt32(9336)))
+            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6777), Holder04.Invoke(EmbeddedResource.ReadInt32(9336)))
         End If
 
         c = InstanceHolder147.IsChecked(CheckBox4)
         If c Then
-            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6798), Holder04.FromInt32(EmbeddedResource.ReadInt32(9340)))
+            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6798), Holder04.Invoke(EmbeddedResource.ReadInt32(9340)))
         Else
-            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6798), Holder04.FromInt32(EmbeddedResource.ReadInt32(9344)))
+            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6798), Holder04.Invoke(EmbeddedResource.ReadInt32(9344)))
         End If
 
         IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4971), BoolFormatter.Format(Singleton10.GetValue(TextBox15)))
@@ -71,41 +71,41 @@ Partial Public Class frmSetting
 
         c = InstanceHolder147.IsChecked(CheckBox5)
         If c Then
-            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6832), Holder04.FromInt32(EmbeddedResource.ReadInt32(9348)))
+            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6832), Holder04.Invoke(EmbeddedResource.ReadInt32(9348)))
         Else
-            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6832), Holder04.FromInt32(EmbeddedResource.ReadInt32(9352)))
+            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6832), Holder04.Invoke(EmbeddedResource.ReadInt32(9352)))
         End If
 
         c = InstanceHolder147.IsChecked(CheckBox6)
         If c Then
-            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6847), Holder04.FromInt32(EmbeddedResource.ReadInt32(9356)))
+            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6847), Holder04.Invoke(EmbeddedResource.ReadInt32(9356)))
         Else
-            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6847), Holder04.FromInt32(EmbeddedResource.ReadInt32(9360)))
+            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6847), Holder04.Invoke(EmbeddedResource.ReadInt32(9360)))
         End If
 
         c = InstanceHolder147.IsChecked(CheckBox7)
         If c Then
-            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6862), Holder04.FromInt32(EmbeddedResource.ReadInt32(9364)))
+            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6862), Holder04.Invoke(EmbeddedResource.ReadInt32(9364)))
         Else
-            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6862), Holder04.FromInt32(EmbeddedResource.ReadInt32(9368)))
+            IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6862), Holder04.Invoke(EmbeddedResource.ReadInt32(9368)))
         End If
 
-        c = Holder24.Compare(Singleton10.GetValue(TextBox12), "", EmbeddedResource.ReadInt32(9372) <> 0) = EmbeddedResource.ReadInt32(9376) Or InstanceHolder067.ToInt32(Singleton10.GetValue(TextBox12)) = EmbeddedResource.ReadInt32(9380)
-        If c Then Holder67.SetText(TextBox12, StringResourceTable.ReadString(5599))
+        c = Holder24.Invoke(Singleton10.GetValue(TextBox12), "", EmbeddedResource.ReadInt32(9372) <> 0) = EmbeddedResource.ReadInt32(9376) Or InstanceHolder067.ToInt32(Singleton10.GetValue(TextBox12)) = EmbeddedResource.ReadInt32(9380)
+        If c Then Holder67.Invoke(TextBox12, StringResourceTable.ReadString(5599))
 
-        c = Holder24.Compare(Singleton10.GetValue(TextBox13), "", EmbeddedResource.ReadInt32(9384) <> 0) = EmbeddedResource.ReadInt32(9388) Or InstanceHolder067.ToInt32(Singleton10.GetValue(TextBox13)) = EmbeddedResource.ReadInt32(9392)
-        If c Then Holder67.SetText(TextBox13, StringResourceTable.ReadString(5599))
+        c = Holder24.Invoke(Singleton10.GetValue(TextBox13), "", EmbeddedResource.ReadInt32(9384) <> 0) = EmbeddedResource.ReadInt32(9388) Or InstanceHolder067.ToInt32(Singleton10.GetValue(TextBox13)) = EmbeddedResource.ReadInt32(9392)
+        If c Then Holder67.Invoke(TextBox13, StringResourceTable.ReadString(5599))
 
-        c = Holder24.Compare(Singleton10.GetValue(TextBox14), "", EmbeddedResource.ReadInt32(9396) <> 0) = EmbeddedResource.ReadInt32(9400) Or InstanceHolder067.ToInt32(Singleton10.GetValue(TextBox14)) = EmbeddedResource.ReadInt32(9404)
-        If c Then Holder67.SetText(TextBox14, StringResourceTable.ReadString(5599))
+        c = Holder24.Invoke(Singleton10.GetValue(TextBox14), "", EmbeddedResource.ReadInt32(9396) <> 0) = EmbeddedResource.ReadInt32(9400) Or InstanceHolder067.ToInt32(Singleton10.GetValue(TextBox14)) = EmbeddedResource.ReadInt32(9404)
+        If c Then Holder67.Invoke(TextBox14, StringResourceTable.ReadString(5599))
 
         IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6877), ReceiptSlot.ValueOrDefault(Singleton10.GetValue(TextBox12), StringResourceTable.ReadString(5599)))
         IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6894), ReceiptSlot.ValueOrDefault(Singleton10.GetValue(TextBox13), StringResourceTable.ReadString(5599)))
         IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6911), ReceiptSlot.ValueOrDefault(Singleton10.GetValue(TextBox14), StringResourceTable.ReadString(5599)))
         IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6989), StringResourceTable.ReadString(7004), GetPictureName())
 
-        Dim formResult As DialogResult = DialogResultReader.Read(ApplicationHost.Forms.MainForm)
-        SettingsFlusher.Flush()
+        Dim formResult As DialogResult = DialogResultReader.Invoke(ApplicationHost.Forms.MainForm)
+        SettingsFlusher.Execute()
         SettingsState.IsChanged = EmbeddedResource.ReadInt32(9408) <> 0
         UtilitySlot.Run(Me)
         Dim dgre As DialogResult = MessageBoxService.Show(StringResourceTable.ReadString(12659), StringResourceTable.ReadString(9414), CType(EmbeddedResource.ReadInt32(9412), MessageBoxButtons), CType(EmbeddedResource.ReadInt32(9416), MessageBoxIcon))

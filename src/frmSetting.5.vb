@@ -10,20 +10,20 @@ Partial Class frmSetting
     End Sub
 
     Private Sub OnSettingFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' BillingGate.Run comes before SingletonHolder024.Apply. If it throws, the exception
-        ' leaves this handler and SingletonHolder024.Apply is not reached.
-        BillingGate.Run(Me)
-        SingletonHolder024.Apply(Me)
+        ' BillingGate.Invoke comes before SingletonHolder024.Invoke. If it throws, the exception
+        ' leaves this handler and SingletonHolder024.Invoke is not reached.
+        BillingGate.Invoke(Me)
+        SingletonHolder024.Invoke(Me)
     End Sub
 
     Private Sub OnKeyPressAcceptA(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
         ' AscW gives the UTF-16 code unit of the character, so the stored Int32 must be a code
         ' unit, not a code-page value from Asc. Each handler reads its own pair of Int32 values, 4
         ' bytes apart: 9420 for the key, then 9424 for the flag.
-        If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9420) Then
+        If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9420) Then
             ' The stored Int32 becomes a flag through <> 0, so any non-zero value passes True and
             ' only 0 passes False.
-            InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9424) <> 0)
+            InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9424) <> 0)
             ' All the key handlers pass the same entry, 7783, so changing that one string changes
             ' what every field does after its key.
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
@@ -32,43 +32,43 @@ Partial Class frmSetting
 
     Private Sub OnKeyPressAcceptB(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox5.KeyPress
         ' Works like the first key-press handler, with the key read at 9428 and the flag at 9432.
-        If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9428) Then
-            InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9432) <> 0)
+        If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9428) Then
+            InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9432) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
     Private Sub OnKeyPressAcceptC(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox6.KeyPress
-        If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9436) Then
-            InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9440) <> 0)
+        If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9436) Then
+            InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9440) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
     Private Sub OnKeyPressAcceptD(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox7.KeyPress
-        If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9444) Then
-            InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9448) <> 0)
+        If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9444) Then
+            InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9448) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
     Private Sub OnKeyPressAcceptE(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox8.KeyPress
-        If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9452) Then
-            InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9456) <> 0)
+        If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9452) Then
+            InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9456) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
     Private Sub OnKeyPressAcceptF(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox9.KeyPress
-        If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9460) Then
-            InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9464) <> 0)
+        If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9460) Then
+            InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9464) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
     Private Sub OnKeyPressAcceptG(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox10.KeyPress
-        If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9468) Then
-            InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9472) <> 0)
+        If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9468) Then
+            InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9472) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
@@ -79,52 +79,52 @@ Partial Class frmSetting
         ' stored value read at 9476.
         If CInt(TenantSlot.Run(e)) = EmbeddedResource.ReadInt32(9476) Then
             ' Holder96.Run takes the key-down arguments and the flag read at 9480. It plays the
-            ' part that InstanceHolder042.Run plays for key presses.
+            ' part that InstanceHolder042.Invoke plays for key presses.
             Holder96.Run(e, EmbeddedResource.ReadInt32(9480) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
     Private Sub OnKeyPressAcceptOrConvertA(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
-        If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9484) Then
-            InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9488) <> 0)
+        If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9484) Then
+            InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9488) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         Else
-            ' Every key press that is not the matching key still reaches InstanceHolder042.Run.
-            ' Its flag is whether the key, after CharConverter.Apply, is in the list from
-            ' Singleton10.Run(TextBox1). The lookup uses the converted character, so the list
+            ' Every key press that is not the matching key still reaches InstanceHolder042.Invoke.
+            ' Its flag is whether the key, after CharConverter.Convert, is in the list from
+            ' Singleton10.GetValue(TextBox1). The lookup uses the converted character, so the list
             ' must hold characters in converted form. The list is fetched again on each press, so
             ' a change to it applies to the next key.
-            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(TextBox1)))
+            InstanceHolder042.Invoke(e, IniFile.IsCharInList(CharConverter.Convert(InstanceHolder132.Invoke(e)), Singleton10.GetValue(TextBox1)))
         End If
     End Sub
 
     Private Sub OnKeyPressAcceptOrConvertB(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3.KeyPress
-        If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9492) Then
-            InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9496) <> 0)
+        If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9492) Then
+            InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9496) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         Else
             ' Same steps as the TextBox1 handler, but the list comes from TextBox3, so each
             ' field keeps its own allowed characters.
-            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(TextBox3)))
+            InstanceHolder042.Invoke(e, IniFile.IsCharInList(CharConverter.Convert(InstanceHolder132.Invoke(e)), Singleton10.GetValue(TextBox3)))
         End If
     End Sub
 
     Private Sub OnKeyPressAcceptH(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox11.KeyPress
-        If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9500) Then
-            InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9504) <> 0)
+        If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9500) Then
+            InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9504) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
     Private Sub OnKeyPressAcceptOrConvertC(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox4.KeyPress
-        If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9508) Then
-            InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9512) <> 0)
+        If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9508) Then
+            InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9512) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         Else
             ' Uses the list from TextBox4. A key that matches the stored value at 9508 skips the
             ' list test.
-            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(TextBox4)))
+            InstanceHolder042.Invoke(e, IniFile.IsCharInList(CharConverter.Convert(InstanceHolder132.Invoke(e)), Singleton10.GetValue(TextBox4)))
         End If
     End Sub
 
@@ -144,15 +144,15 @@ Partial Class frmSetting
     End Sub
 
     Private Sub OnKeyPressAcceptI(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox15.KeyPress
-        If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9532) Then
-            InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9536) <> 0)
+        If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9532) Then
+            InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9536) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
     Private Sub OnKeyPressAcceptJ(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox16.KeyPress
-        If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9540) Then
-            InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9544) <> 0)
+        If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9540) Then
+            InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9544) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
@@ -172,8 +172,8 @@ Partial Class frmSetting
     End Sub
 
     Private Sub OnKeyPressAcceptK(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox17.KeyPress
-        If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9564) Then
-            InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9568) <> 0)
+        If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9564) Then
+            InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9568) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
@@ -186,32 +186,32 @@ Partial Class frmSetting
     End Sub
 
     Private Sub OnKeyPressAcceptOrConvertD(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox12.KeyPress
-        If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9580) Then
-            InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9584) <> 0)
+        If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9580) Then
+            InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9584) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         Else
             ' Uses the list from TextBox12. The matching key is read at 9580 and the flag at 9584.
-            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(TextBox12)))
+            InstanceHolder042.Invoke(e, IniFile.IsCharInList(CharConverter.Convert(InstanceHolder132.Invoke(e)), Singleton10.GetValue(TextBox12)))
         End If
     End Sub
 
     Private Sub OnKeyPressAcceptOrConvertE(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox13.KeyPress
-        If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9588) Then
-            InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9592) <> 0)
+        If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9588) Then
+            InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9592) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         Else
             ' Uses the list from TextBox13.
-            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(TextBox13)))
+            InstanceHolder042.Invoke(e, IniFile.IsCharInList(CharConverter.Convert(InstanceHolder132.Invoke(e)), Singleton10.GetValue(TextBox13)))
         End If
     End Sub
 
     Private Sub OnKeyPressAcceptOrConvertF(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox14.KeyPress
-        If AscW(InstanceHolder132.Run(e)) = EmbeddedResource.ReadInt32(9596) Then
-            InstanceHolder042.Run(e, EmbeddedResource.ReadInt32(9600) <> 0)
+        If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9596) Then
+            InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9600) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         Else
             ' Uses the list from TextBox14.
-            InstanceHolder042.Run(e, IniFile.IsCharInList(CharConverter.Apply(InstanceHolder132.Run(e)), Singleton10.Run(TextBox14)))
+            InstanceHolder042.Invoke(e, IniFile.IsCharInList(CharConverter.Convert(InstanceHolder132.Invoke(e)), Singleton10.GetValue(TextBox14)))
         End If
     End Sub
 

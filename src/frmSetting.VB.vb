@@ -17,17 +17,17 @@ Partial Public Class frmSetting
         If ReceiptBox.InvokeInstance(Holder75.InvokeInstance(ApplicationHost.Computer), _settingsSection) Then
             ' Text fields 1 to 11 all come from one section. Each missing key shows as an empty
             ' box.
-            Holder67.InvokeInstance(TextBox2, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6605), ""))
-            Holder67.InvokeInstance(TextBox5, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6616), ""))
-            Holder67.InvokeInstance(TextBox6, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6631), ""))
-            Holder67.InvokeInstance(TextBox10, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6642), ""))
-            Holder67.InvokeInstance(TextBox11, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6661), ""))
-            Holder67.InvokeInstance(TextBox1, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(4770), ""))
-            Holder67.InvokeInstance(TextBox3, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(4837), ""))
-            Holder67.InvokeInstance(TextBox4, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(4929), ""))
-            Holder67.InvokeInstance(TextBox7, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6682), ""))
-            Holder67.InvokeInstance(TextBox8, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6697), ""))
-            Holder67.InvokeInstance(TextBox9, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6712), ""))
+            Holder67.Invoke(TextBox2, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6605), ""))
+            Holder67.Invoke(TextBox5, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6616), ""))
+            Holder67.Invoke(TextBox6, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6631), ""))
+            Holder67.Invoke(TextBox10, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6642), ""))
+            Holder67.Invoke(TextBox11, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6661), ""))
+            Holder67.Invoke(TextBox1, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(4770), ""))
+            Holder67.Invoke(TextBox3, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(4837), ""))
+            Holder67.Invoke(TextBox4, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(4929), ""))
+            Holder67.Invoke(TextBox7, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6682), ""))
+            Holder67.Invoke(TextBox8, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6697), ""))
+            Holder67.Invoke(TextBox9, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6712), ""))
             ' The stored text is converted to a number and compared for exact equality. A match
             ' gives the box one fixed state, and any other number gives the other.
             If SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6727), "")) = EmbeddedResource.ReadDouble(8992) Then
@@ -57,9 +57,9 @@ Partial Public Class frmSetting
                 CheckedHolder.InvokeInstance(CheckBox4, EmbeddedResource.ReadInt32(9064) <> 0)
             End If
             ' Fields 12 to 14 and the options that follow come from a second section.
-            Holder67.InvokeInstance(TextBox15, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4971), ""))
-            Holder67.InvokeInstance(TextBox16, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4980), ""))
-            Holder67.InvokeInstance(TextBox17, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4989), ""))
+            Holder67.Invoke(TextBox15, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4971), ""))
+            Holder67.Invoke(TextBox16, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4980), ""))
+            Holder67.Invoke(TextBox17, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4989), ""))
             ' Only three outcomes set CheckBox5: the empty-string comparison, or one of two
             ' numeric values. Any other stored value leaves the box in the state it already had on
             ' the form.
@@ -91,19 +91,19 @@ Partial Public Class frmSetting
             ' a match the saved text is shown; otherwise it shows the same fixed text used when no
             ' file exists.
             If If(Holder24.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6877), ""), "", EmbeddedResource.ReadInt32(9176) <> 0) = EmbeddedResource.ReadInt32(9180), 1, 0) = EmbeddedResource.ReadInt32(9184) Then
-                Holder67.InvokeInstance(TextBox12, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6877), ""))
+                Holder67.Invoke(TextBox12, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6877), ""))
             Else
-                Holder67.InvokeInstance(TextBox12, StringResourceTable.ReadString(5599))
+                Holder67.Invoke(TextBox12, StringResourceTable.ReadString(5599))
             End If
             If If(Holder24.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6894), ""), "", EmbeddedResource.ReadInt32(9188) <> 0) = EmbeddedResource.ReadInt32(9192), 1, 0) = EmbeddedResource.ReadInt32(9196) Then
-                Holder67.InvokeInstance(TextBox13, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6894), ""))
+                Holder67.Invoke(TextBox13, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6894), ""))
             Else
-                Holder67.InvokeInstance(TextBox13, StringResourceTable.ReadString(5599))
+                Holder67.Invoke(TextBox13, StringResourceTable.ReadString(5599))
             End If
             If If(Holder24.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6911), ""), "", EmbeddedResource.ReadInt32(9200) <> 0) = EmbeddedResource.ReadInt32(9204), 1, 0) = EmbeddedResource.ReadInt32(9208) Then
-                Holder67.InvokeInstance(TextBox14, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6911), ""))
+                Holder67.Invoke(TextBox14, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6911), ""))
             Else
-                Holder67.InvokeInstance(TextBox14, StringResourceTable.ReadString(5599))
+                Holder67.Invoke(TextBox14, StringResourceTable.ReadString(5599))
             End If
             ' One Point is reused for every step. It first becomes PictureBox1's size, then is
             ' overwritten with each control's location, so each pair of values must be set
@@ -131,32 +131,32 @@ Partial Public Class frmSetting
             ' Default path, taken when the settings file is not found. Nothing is written to disk
             ' here and only fixed values are shown. PictureBox1, the buttons and Label15 keep their
             ' form positions, and no logo image is loaded on this path.
-            Holder67.InvokeInstance(TextBox2, StringResourceTable.ReadString(7017))
-            Holder67.InvokeInstance(TextBox5, StringResourceTable.ReadString(7100))
-            Holder67.InvokeInstance(TextBox6, StringResourceTable.ReadString(7232))
-            Holder67.InvokeInstance(TextBox10, StringResourceTable.ReadString(7259))
-            Holder67.InvokeInstance(TextBox11, StringResourceTable.ReadString(7282))
-            Holder67.InvokeInstance(TextBox1, StringResourceTable.ReadString(12631))
-            Holder67.InvokeInstance(TextBox3, StringResourceTable.ReadString(5599))
-            Holder67.InvokeInstance(TextBox3, StringResourceTable.ReadString(7323))
-            Holder67.InvokeInstance(TextBox4, StringResourceTable.ReadString(7334))
+            Holder67.Invoke(TextBox2, StringResourceTable.ReadString(7017))
+            Holder67.Invoke(TextBox5, StringResourceTable.ReadString(7100))
+            Holder67.Invoke(TextBox6, StringResourceTable.ReadString(7232))
+            Holder67.Invoke(TextBox10, StringResourceTable.ReadString(7259))
+            Holder67.Invoke(TextBox11, StringResourceTable.ReadString(7282))
+            Holder67.Invoke(TextBox1, StringResourceTable.ReadString(12631))
+            Holder67.Invoke(TextBox3, StringResourceTable.ReadString(5599))
+            Holder67.Invoke(TextBox3, StringResourceTable.ReadString(7323))
+            Holder67.Invoke(TextBox4, StringResourceTable.ReadString(7334))
             CheckedHolder.InvokeInstance(CheckBox1, EmbeddedResource.ReadInt32(9264) <> 0)
             CheckedHolder.InvokeInstance(CheckBox2, EmbeddedResource.ReadInt32(9268) <> 0)
             CheckedHolder.InvokeInstance(CheckBox3, EmbeddedResource.ReadInt32(9272) <> 0)
             CheckedHolder.InvokeInstance(CheckBox4, EmbeddedResource.ReadInt32(9276) <> 0)
-            Holder67.InvokeInstance(TextBox7, StringResourceTable.ReadString(7343))
-            Holder67.InvokeInstance(TextBox8, StringResourceTable.ReadString(7428))
-            Holder67.InvokeInstance(TextBox9, StringResourceTable.ReadString(7545))
+            Holder67.Invoke(TextBox7, StringResourceTable.ReadString(7343))
+            Holder67.Invoke(TextBox8, StringResourceTable.ReadString(7428))
+            Holder67.Invoke(TextBox9, StringResourceTable.ReadString(7545))
             ' Fields 12 to 14 start blank when no file exists, unlike the other text fields.
-            Holder67.InvokeInstance(TextBox15, "")
-            Holder67.InvokeInstance(TextBox16, "")
-            Holder67.InvokeInstance(TextBox17, "")
+            Holder67.Invoke(TextBox15, "")
+            Holder67.Invoke(TextBox16, "")
+            Holder67.Invoke(TextBox17, "")
             CheckedHolder.InvokeInstance(CheckBox5, EmbeddedResource.ReadInt32(9280) <> 0)
             CheckedHolder.InvokeInstance(CheckBox6, EmbeddedResource.ReadInt32(9284) <> 0)
             CheckedHolder.InvokeInstance(CheckBox7, EmbeddedResource.ReadInt32(9288) <> 0)
-            Holder67.InvokeInstance(TextBox12, StringResourceTable.ReadString(5599))
-            Holder67.InvokeInstance(TextBox13, StringResourceTable.ReadString(5599))
-            Holder67.InvokeInstance(TextBox14, StringResourceTable.ReadString(5599))
+            Holder67.Invoke(TextBox12, StringResourceTable.ReadString(5599))
+            Holder67.Invoke(TextBox13, StringResourceTable.ReadString(5599))
+            Holder67.Invoke(TextBox14, StringResourceTable.ReadString(5599))
         End If
     End Sub
 End Class

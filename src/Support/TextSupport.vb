@@ -1,0 +1,312 @@
+Imports Microsoft.VisualBasic.CompilerServices
+
+Namespace Support
+Public Class StringConverter2
+    Public Shared Function Invoke(value As Object) As String
+        Return Conversions.ToString(value)
+    End Function
+End Class
+
+Public Class Holder68
+    Public Shared Function Invoke(value As Object) As String
+        Return Conversions.ToString(value)
+    End Function
+End Class
+
+Public Class SingletonHolder050
+    Public Shared Function Invoke(value As Object) As String
+        Return Conversions.ToString(value)
+    End Function
+End Class
+
+Public Class SingletonHolder035
+    Public Shared Function Invoke(value As Object) As Double
+        Return Conversions.ToDouble(value)
+    End Function
+End Class
+
+Public Class Holder04
+    Public Shared Function Invoke(value As Integer) As String
+        Return Conversions.ToString(value)
+    End Function
+End Class
+
+Public Class ToStringConverter
+    Public Shared Function Invoke(value As Object) As String
+        Return Conversions.ToString(value)
+    End Function
+
+    Public Shared Function GetValue(list As ComboBox) As Integer
+        Return list.SelectedIndex
+    End Function
+End Class
+
+Public Class SingletonHolder096
+    Public Shared Function Invoke(value As String) As Double
+        Return Conversion.Val(value)
+    End Function
+End Class
+
+Public Class Proxy03
+    Public Shared Function Invoke(value As String) As Double
+        Return Conversion.Val(value)
+    End Function
+End Class
+
+Public Class SingletonHolder140
+    Public Shared Function Invoke(value As String) As Byte
+        Return CByte(value)
+    End Function
+End Class
+
+Public Class Proxy01
+    Public Shared Function Invoke(value As String) As Integer
+        Return Strings.Len(value)
+    End Function
+End Class
+
+Public Class Proxy02
+    Public Shared Function Invoke(value As String) As String
+        Return Strings.Trim(value)
+    End Function
+End Class
+
+Public Class SingletonHolder088
+    Public Shared Function Invoke(value As String) As String
+        Return Strings.Trim(value)
+    End Function
+End Class
+
+Public Class Proxy04
+    Public Shared Function Invoke(value As String, start As Integer, length As Integer) As String
+        Return Strings.Mid(value, start, length)
+    End Function
+End Class
+
+Public Class ChargeCache
+    Public Shared Function Apply(value As String, start As Integer, length As Integer) As String
+        Return Strings.Mid(value, start, length)
+    End Function
+End Class
+
+Public Class DepositCache
+    Public Shared Function Invoke(value As String, length As Integer) As String
+        Return Strings.Left(value, length)
+    End Function
+End Class
+
+Public Class Holder11
+    Public Shared Function Invoke(value As String, length As Integer) As String
+        Return Strings.Right(value, length)
+    End Function
+End Class
+
+Public Class Holder172
+    Public Shared Function Invoke(length As Integer) As String
+        Return Strings.Space(length)
+    End Function
+End Class
+
+Public Class SingletonHolder061
+    Public Shared Function Invoke(first As String, second As String) As String
+        Return String.Concat(first, second)
+    End Function
+End Class
+
+Public Class TextBuilder
+    Public Shared Function Invoke(first As String, second As String, third As String) As String
+        Return String.Concat(first, second, third)
+    End Function
+End Class
+
+Public Class Proxy05
+    Public Shared Function Invoke(first As String, second As String, third As String, fourth As String) As String
+        Return String.Concat(first, second, third, fourth)
+    End Function
+End Class
+
+Public Class InstanceHolder019
+    Public Shared Function Invoke(value As String, find As String, replacement As String) As String
+        Return Strings.Replace(value, find, replacement)
+    End Function
+End Class
+
+Public Class Proxy06
+    Public Shared Function Invoke(value As String, find As String, replacement As String, start As Integer, count As Integer, compare As CompareMethod) As String
+        Return Strings.Replace(value, find, replacement, start, count, compare)
+    End Function
+End Class
+
+Public Class Holder37
+    Public Shared Function Invoke(value As String, find As String, compare As CompareMethod) As Integer
+        Return Strings.InStr(value, find, compare)
+    End Function
+End Class
+
+Public Class SingletonHolder111
+    Public Shared Function Invoke(value As String, delimiter As String, limit As Integer, compare As CompareMethod) As String()
+        Return Strings.Split(value, delimiter, limit, compare)
+    End Function
+End Class
+
+Public Class Holder24
+    Public Shared Function Invoke(left As String, right As String, textCompare As Boolean) As Integer
+        Return Operators.CompareString(left, right, textCompare)
+    End Function
+End Class
+
+Public Class Holder112
+    Public Shared Function Invoke(instance As Object, arguments As Object(), argumentNames As String()) As Object
+        Return NewLateBinding.LateIndexGet(instance, arguments, argumentNames)
+    End Function
+End Class
+
+Public Class NameListHolder
+    Public Shared ReadOnly Property Value As String()
+        Get
+            Return Nothing
+        End Get
+    End Property
+End Class
+
+Public Class ObjectArrayFactory
+    Public Shared Function NewArray(length As Integer) As Object()
+        Return New Object(length - 1) {}
+    End Function
+End Class
+
+Public Class StringArrayFactory
+    Public Shared Function NewArray(length As Integer) As String()
+        Return New String(length - 1) {}
+    End Function
+End Class
+
+Public Class Holder212
+    Public Shared Function Invoke() As Date
+        Return DateTime.Now
+    End Function
+End Class
+
+Public Class ReceiptSlot
+    Public Shared Function Invoke(value As Object, format As String) As String
+        Return Strings.Format(value, format)
+    End Function
+
+    Public Shared Function Execute(value As Object) As String
+        Return Conversions.ToString(value)
+    End Function
+
+    Public Shared Function ValueOrDefault(value As String, defaultValue As String) As String
+        Return If(value = "", defaultValue, value)
+    End Function
+End Class
+
+Public Class ObjectIndex
+    Public Shared Function Invoke(value As Object) As String
+        Return Conversions.ToString(value)
+    End Function
+End Class
+
+Public Class ObjectMath
+    Public Shared Function Invoke(value As String) As Double
+        Return Conversion.Val(value)
+    End Function
+End Class
+
+Public Class Holder91
+    Public Shared Function Invoke(value As Double) As Double
+        Return Math.Round(value)
+    End Function
+End Class
+
+Public Class DefaultDialogFactory
+    Public Shared Function Invoke() As String
+        Return Application.StartupPath
+    End Function
+End Class
+
+Public Class TitleSource
+    Public Shared Function Invoke() As String
+        Return Application.ProductVersion
+    End Function
+End Class
+
+Public Class InstanceHolder106
+    Public Shared Sub Apply(form As Form, value As String)
+        form.Text = value
+    End Sub
+End Class
+
+Public Class Holder59
+    Public Shared Sub Invoke(value As Font)
+        ApplicationHost.Forms.MainForm.Font = value
+    End Sub
+End Class
+
+Public Class HeaderSlot
+    Public Shared Sub Apply(picture As PictureBox, value As Image)
+        picture.Image = value
+    End Sub
+End Class
+
+Public Class GuestHolder
+    Public Shared Function Invoke() As Image
+        Return SystemIcons.Information.ToBitmap()
+    End Function
+End Class
+
+Public Class SingletonHolder044
+    Public Shared Function Invoke(fileName As String) As Image
+        Return Image.FromFile(fileName)
+    End Function
+End Class
+
+Public Class ReceiptCache
+    Public Shared Sub SetValue(list As ComboBox, value As Integer)
+        list.SelectedIndex = value
+    End Sub
+End Class
+
+Public Class ToggleBox
+    Public Shared Sub SetValue(box As CheckBox, value As Boolean)
+        box.Checked = value
+    End Sub
+End Class
+
+Public Class LedgerBox
+    Public Shared Sub SetAlignment(tabs As DevComponents.DotNetBar.SuperTabControl, value As DevComponents.DotNetBar.eTabStripAlignment)
+        tabs.TabAlignment = value
+    End Sub
+End Class
+
+Public Class ViewerPart
+    Public Shared Function Apply(viewer As DataDynamics.ActiveReports.Viewer.Viewer) As ToolStrip
+        Return viewer.Toolbar.ToolStrip
+    End Function
+End Class
+
+Public Class ViewerSwitch
+    Public Shared Sub Apply(strip As ToolStrip, value As Boolean)
+        strip.Visible = value
+    End Sub
+End Class
+
+''' <summary>The closing steps' last call: the finalizer of what was disposed is not needed.</summary>
+Public Class SingletonHolder024
+    Public Shared Sub Invoke(value As Object)
+        GC.SuppressFinalize(value)
+    End Sub
+End Class
+
+Public Class Holder26
+    Public Shared Sub Invoke()
+        Application.Exit()
+    End Sub
+End Class
+
+Public Class UtilitySlot
+    Public Shared Sub Run(form As Form)
+        form.Refresh()
+    End Sub
+End Class
+End Namespace
