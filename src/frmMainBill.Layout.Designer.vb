@@ -106,7 +106,7 @@ Partial Public Class frmMainBill
         Me.itemSetup.Name = "itemSetup"
         Me.itemSetup.Text = "Settings"
         Me.itemAbout.Name = "itemAbout"
-        Me.itemAbout.Text = "Calculator"
+        Me.itemAbout.Text = "Help"
         Me.itemClose.Name = "itemClose"
         Me.itemClose.Text = "Close"
         '
@@ -279,6 +279,7 @@ Partial Public Class frmMainBill
         Me.LabelItem1.Name = "LabelItem1"
         Me.LabelItem2.Name = "LabelItem2"
         Me.LabelItem3.Name = "LabelItem3"
+        Me.LabelItem3.Text = "Calculator"
         Me.LabelItem4.Name = "LabelItem4"
         Me.LabelItem5.Name = "LabelItem5"
         Me.lblDB.Name = "lblDB"
