@@ -14,6 +14,7 @@ Partial Public Class frmMainBill
     ''' </summary>
     Private Sub CreateBillLines(sender As Object, e As EventArgs) Handles ItemPrintAll.Click
         If dgvData.Rows.Count > 0 Then
+            My.Forms.frmProcess.Show(Me)
             SettingsState.isADO = True
             SettingsState.isLoaisoR = False
             _currentBill = New arRentRoomBill

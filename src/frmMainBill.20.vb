@@ -33,7 +33,8 @@ Partial Public Class frmMainBill
 
                 grid.Refresh()
 
-                ' Select the same column in the row's new position.
+                ' Select the same column in the row's new position, and only that cell.
+                grid.ClearSelection()
                 grid.Rows(nIndex + 1).Cells(nColumn).Selected = True
 
             End If
