@@ -201,7 +201,7 @@ Partial Public Class frmMainBill
 
 #Region "Visible Chanded"
 
-    Private Sub HandleBillEvent(sender As Object, e As EventArgs)
+    Private Sub HandleBillEvent(sender As Object, e As EventArgs) Handles Viewer1.VisibleChanged
 
     End Sub
 
