@@ -50,21 +50,7 @@ End Namespace
 Namespace DevComponents.DotNetBar.Metro
 
     Public Class MetroToolbar
-        Inherits ToolStrip
-
-        Private ReadOnly _items As SubItemsCollection
-
-        Public Sub New()
-            MyBase.New()
-            GripStyle = ToolStripGripStyle.Hidden
-            _items = New SubItemsCollection(Me, Me)
-        End Sub
-
-        Public Shadows ReadOnly Property Items As SubItemsCollection
-            Get
-                Return _items
-            End Get
-        End Property
+        Inherits DevComponents.DotNetBar.Bar
     End Class
 
 End Namespace
