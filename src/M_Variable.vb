@@ -64,9 +64,9 @@ Module M_Variable
         Return True
     End Function
 
-    ''' <summary>No bill line is marked printed.</summary>
+    ''' <summary>1 when the bill line's second flag, the printed flag, is ticked; else 0.</summary>
     Public Function IS_PRINTED(ByVal rowIndex As Integer) As Integer
-        Return 0
+        Return If(CBool(My.Forms.frmMainBill.dgvData.Rows(rowIndex).Cells(10).Value), 1, 0)
     End Function
 
     Public Function BoolToText(ByVal value As Boolean) As String
