@@ -121,7 +121,7 @@ Partial Public Class arRentRoomBill
                     If SettingsModule.Settings.ExtraFlag2 And _copyCount = EmbeddedResource.ReadInt32(12012) Then
                         _copyCount = EmbeddedResource.ReadInt32(12016)
                     Else
-                        If SettingsModule.Settings.ExtraFlag2 And _copyCount = EmbeddedResource.ReadInt32(12020) Then
+                        If SettingsModule.Settings.ExtraFlag3 And _copyCount = EmbeddedResource.ReadInt32(12020) Then
                             _copyCount = EmbeddedResource.ReadInt32(12024)
                         Else
                             ' If no branch applies, _copyCount keeps its value, and the next

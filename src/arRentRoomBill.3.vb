@@ -45,6 +45,10 @@ Partial Public Class arRentRoomBill
 		txtHeaderLine2.Text = SettingsModule.Settings.HeaderLine2
 		txtHeaderLine3.Text = SettingsModule.Settings.HeaderLine3
 
+		' These run before the ShowSignature branch, which sets the final visibility of the
+		' signature label and line.
+		lblSignature.Visible = EmbeddedResource.ReadInt32(12160) <> 0
+		line6.Visible = EmbeddedResource.ReadInt32(12164) <> 0
 		If SettingsModule.Settings.ShowSignature Then
 			lblSignature.Visible = EmbeddedResource.ReadInt32(12072) <> 0
 			line6.Visible = EmbeddedResource.ReadInt32(12076) <> 0
@@ -59,8 +63,10 @@ Partial Public Class arRentRoomBill
 			' The logo path is the application path joined directly to LogoFile, so LogoFile must
 			' bring its own separator.
 			If File.Exists(ImportContext.AppPath & SettingsModule.Settings.LogoFile) Then
-				' Image.FromFile keeps the logo file locked while the image is in use.
-				picLogo.Image = Image.FromFile(ImportContext.AppPath & SettingsModule.Settings.LogoFile)
+				' The logo is copied and the file released, so it is not left locked by each pass.
+				Using logo As Image = Image.FromFile(ImportContext.AppPath & SettingsModule.Settings.LogoFile)
+					picLogo.Image = New Bitmap(logo)
+				End Using
 				picLogo.Visible = EmbeddedResource.ReadInt32(12100) <> 0
 				txtAddress2.Left = EmbeddedResource.ReadSingle(12104)
 				txtHeaderLine2.Left = EmbeddedResource.ReadSingle(12108)
@@ -81,9 +87,5 @@ Partial Public Class arRentRoomBill
 		lbl9.Visible = EmbeddedResource.ReadInt32(12148) <> 0
 		lblAmount.Visible = EmbeddedResource.ReadInt32(12152) <> 0
 		txtAmountText.Visible = EmbeddedResource.ReadInt32(12156) <> 0
-		' These run after the ShowSignature branch, so they set the final visibility of the
-		' signature label and line.
-		lblSignature.Visible = EmbeddedResource.ReadInt32(12160) <> 0
-		line6.Visible = EmbeddedResource.ReadInt32(12164) <> 0
 	End Sub
 End Class

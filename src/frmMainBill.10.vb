@@ -31,19 +31,19 @@ Partial Public Class frmMainBill
             SettingsModule.Settings.Text8 = IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6712), "")
 
             ' Each flag is true or false depending on whether the stored number equals a fixed
-            ' table value. Any other number takes the Else branch, so the flag is always
-            ' assigned.
-            If CDbl(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6727), "")) = EmbeddedResource.ReadDouble(4804) Then
+            ' table value; a missing key reads as 0. Any other number takes the Else branch, so
+            ' the flag is always assigned.
+            If Val(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6727), "")) = EmbeddedResource.ReadDouble(4804) Then
                 SettingsModule.Settings.Flag1 = EmbeddedResource.ReadInt32(4812) <> 0
             Else
                 SettingsModule.Settings.Flag1 = EmbeddedResource.ReadInt32(4816) <> 0
             End If
-            If CDbl(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6750), "")) = EmbeddedResource.ReadDouble(4820) Then
+            If Val(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6750), "")) = EmbeddedResource.ReadDouble(4820) Then
                 SettingsModule.Settings.Flag2 = EmbeddedResource.ReadInt32(4828) <> 0
             Else
                 SettingsModule.Settings.Flag2 = EmbeddedResource.ReadInt32(4832) <> 0
             End If
-            If CDbl(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6777), "")) = EmbeddedResource.ReadDouble(4836) Then
+            If Val(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6777), "")) = EmbeddedResource.ReadDouble(4836) Then
                 SettingsModule.Settings.Flag3 = EmbeddedResource.ReadInt32(4844) <> 0
             Else
                 SettingsModule.Settings.Flag3 = EmbeddedResource.ReadInt32(4848) <> 0

@@ -46,6 +46,8 @@ Partial Public Class frmMainBill
             SettingsState.isADOReOrder = True
             checkCell = CType(dgvData.Rows(0).Cells(0), DataGridViewCheckBoxCell)
             pageIndex = 0
+            ' A new bill holds the document, so no page of an earlier preview is left in it.
+            _currentBill = New arRentRoomBill
             If dgvData.Rows(0).Cells(0).Value = True Then
                 SettingsState.curRowIndex = 0
                 _currentBill.Run()
@@ -90,9 +92,10 @@ Partial Public Class frmMainBill
 
     ''' <summary>
     ''' Returns True only if the command did not throw. Errors go to a message box and are not
-    ''' raised to the caller. The connection is opened if closed and then left open.
+    ''' raised to the caller. The connection is opened if closed and then left open. The values
+    ''' are passed as the parameters @p0, @p1, ... in their order.
     ''' </summary>
-    Public Function DoSQL(ByVal Sql As String) As Boolean
+    Public Function DoSQL(ByVal Sql As String, ByVal ParamArray values() As Object) As Boolean
         Dim tran As Boolean = False
         Dim cmd As SQLiteCommand = New SQLiteCommand()
         If ImportContext.Connection.State = ConnectionState.Closed Then
@@ -102,11 +105,15 @@ Partial Public Class frmMainBill
             cmd.Connection = ImportContext.Connection
             cmd.CommandType = CommandType.Text
             cmd.CommandText = Sql
+            For n As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & n, values(n))
+            Next
             Dim i As Integer = cmd.ExecuteNonQuery()
-            cmd.Dispose()
             tran = True
         Catch ex As Exception
             MsgBox("Can't execute> " & ex.ToString())
+        Finally
+            cmd.Dispose()
         End Try
         Return tran
     End Function

@@ -50,7 +50,7 @@ Partial Public Class frmMainBill
                             ' Val returns 0 for text without a leading number, so an unreadable
                             ' value shows as a formatted zero instead of throwing.
                             .Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(5544)).Value = Format(Val(reader(StringResourceTable.ReadString(4770)).ToString()), StringResourceTable.ReadString(5599))
-                            .Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(5548)).Value = Format(Val(reader(StringResourceTable.ReadString(4814)).ToString()), StringResourceTable.ReadString(8357))
+                            .Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(5548)).Value = Format(Val(reader(StringResourceTable.ReadString(4787)).ToString()), StringResourceTable.ReadString(8357))
                             .Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(5552)).Value = Format(Val(reader(StringResourceTable.ReadString(4814)).ToString()), StringResourceTable.ReadString(8357))
                             .Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(5556)).Value = Format(Val(reader(StringResourceTable.ReadString(4837)).ToString()), StringResourceTable.ReadString(5599))
                             ' CInt throws on text that is not a whole number, including the empty
@@ -61,7 +61,7 @@ Partial Public Class frmMainBill
                             Else
                                 .Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(5572)).Value = False
                             End If
-                            .Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(5580)).Value = Format(Val(reader(StringResourceTable.ReadString(4912)).ToString()), StringResourceTable.ReadString(8357))
+                            .Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(5580)).Value = Format(Val(reader(StringResourceTable.ReadString(4891)).ToString()), StringResourceTable.ReadString(8357))
                             .Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(5584)).Value = Format(Val(reader(StringResourceTable.ReadString(4912)).ToString()), StringResourceTable.ReadString(8357))
                             .Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(5588)).Value = Format(Val(reader(StringResourceTable.ReadString(4929)).ToString()), StringResourceTable.ReadString(5599))
                             If CInt(reader(StringResourceTable.ReadString(4948)).ToString()) = EmbeddedResource.ReadInt32(5592) Then

@@ -6,8 +6,8 @@ Partial Public Class frmMainBill
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Returns True when at least one column was missing and got added, and False when every column
-    ''' already exists, so running it again changes nothing.
+    ''' Returns True when at least one column was missing and got added and filled, and False when
+    ''' every column already exists, so running it again changes nothing.
     ''' </summary>
     Private Function ProcessBillPayment() As Boolean
 
@@ -16,45 +16,30 @@ Partial Public Class frmMainBill
         Try
 
             ' Each block checks for the column before adding it, so a repeat run skips that
-            ' column. The values are filled in only after the add statement has run.
+            ' column. The values are filled in only after the add statement has succeeded.
             If CheckFieldExist(StringResourceTable.ReadString(8465), StringResourceTable.ReadString(4971)) = False Then
                 strSqlCmd = StringResourceTable.ReadString(8480)
-                AddField(strSqlCmd)
-                UpdateDataField(StringResourceTable.ReadString(8563))
-
-                result = True
+                If AddField(strSqlCmd) AndAlso UpdateDataField(StringResourceTable.ReadString(8563)) Then result = True
             End If
 
             If CheckFieldExist(StringResourceTable.ReadString(8465), StringResourceTable.ReadString(4980)) = False Then
                 strSqlCmd = StringResourceTable.ReadString(8630)
-                AddField(strSqlCmd)
-                UpdateDataField(StringResourceTable.ReadString(8713))
-
-                result = True
+                If AddField(strSqlCmd) AndAlso UpdateDataField(StringResourceTable.ReadString(8713)) Then result = True
             End If
 
             If CheckFieldExist(StringResourceTable.ReadString(8465), StringResourceTable.ReadString(4989)) = False Then
                 strSqlCmd = StringResourceTable.ReadString(8780)
-                AddField(strSqlCmd)
-                UpdateDataField(StringResourceTable.ReadString(8863))
-
-                result = True
+                If AddField(strSqlCmd) AndAlso UpdateDataField(StringResourceTable.ReadString(8863)) Then result = True
             End If
 
             If CheckFieldExist(StringResourceTable.ReadString(8465), StringResourceTable.ReadString(4948)) = False Then
                 strSqlCmd = StringResourceTable.ReadString(8930)
-                AddField(strSqlCmd)
-                UpdateDataField(StringResourceTable.ReadString(9033))
-
-                result = True
+                If AddField(strSqlCmd) AndAlso UpdateDataField(StringResourceTable.ReadString(9033)) Then result = True
             End If
 
             If CheckFieldExist(StringResourceTable.ReadString(8465), StringResourceTable.ReadString(4862)) = False Then
                 strSqlCmd = StringResourceTable.ReadString(9106)
-                AddField(strSqlCmd)
-                UpdateDataField(StringResourceTable.ReadString(9215))
-
-                result = True
+                If AddField(strSqlCmd) AndAlso UpdateDataField(StringResourceTable.ReadString(9215)) Then result = True
             End If
 
         Catch ex As Exception
@@ -102,7 +87,7 @@ Partial Public Class frmMainBill
 
     End Function
 
-    Public Sub AddField(ByVal sql As String)
+    Public Function AddField(ByVal sql As String) As Boolean
         Try
             If ImportContext.Connection.State = ConnectionState.Closed Then
                 ImportContext.Connection.Open()
@@ -110,19 +95,21 @@ Partial Public Class frmMainBill
 
             sqlCommand = New SQLiteCommand(sql, ImportContext.Connection)
 
-            ' Errors are shown to the user and not rethrown, so the caller cannot tell that this
-            ' step failed.
+            ' Errors are shown to the user and not rethrown; the caller learns of a failure from
+            ' the False result.
             Dim affected As Integer = sqlCommand.ExecuteNonQuery()
             ImportContext.Connection.Close()
+            Return True
 
         Catch ex As Exception
 
             XtraMessageBox.Show(ex.Message, StringResourceTable.ReadString(6475), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
-    End Sub
+        Return False
+    End Function
 
-    Public Sub UpdateDataField(ByVal sql As String)
+    Public Function UpdateDataField(ByVal sql As String) As Boolean
         Try
             If ImportContext.Connection.State = ConnectionState.Closed Then
                 ImportContext.Connection.Open()
@@ -132,13 +119,15 @@ Partial Public Class frmMainBill
 
             Dim affected As Integer = sqlCommand.ExecuteNonQuery()
             ImportContext.Connection.Close()
+            Return True
 
         Catch ex As Exception
 
             XtraMessageBox.Show(ex.Message, StringResourceTable.ReadString(6475), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
-    End Sub
+        Return False
+    End Function
 
     Private Sub HandleClick(ByVal sender As Object, ByVal e As EventArgs) Handles LabelItem3.Click
         ' This blocks until the calculator window is closed.

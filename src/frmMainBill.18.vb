@@ -21,7 +21,7 @@ Partial Public Class frmMainBill
 
         Dim oIndex As Integer
         For oIndex = 0 To dgvData.RowCount - 1
-            If dgvData.Rows(oIndex).Cells(1).Value = "" Or (IsNothing(dgvData.Rows(oIndex).Cells(2).Value) AndAlso (dgvData.Rows(oIndex).Cells(2).Value = "" Or IsNothing(dgvData.Rows(oIndex).Cells(2).Value))) Then
+            If dgvData.Rows(oIndex).Cells(1).Value = "" Or (IsNothing(dgvData.Rows(oIndex).Cells(2).Value) OrElse (dgvData.Rows(oIndex).Cells(2).Value = "" Or IsNothing(dgvData.Rows(oIndex).Cells(2).Value))) Then
                 MessageBox.Show("Hóa đơn thứ " & oIndex + 1 & " không ngày hoặc không có GUID", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
@@ -83,26 +83,39 @@ Partial Public Class frmMainBill
                 ImportContext.OpenDatabase(dialog.FileName)
 
                 For oRow As Integer = 0 To dgvData.RowCount - 1
-                    ImportContext.sQuery = "" & dgvData.Rows(oRow).Cells(0).Value & "" & "" &
-                        dgvData.Rows(oRow).Cells(1).Value & "" & "" &
-                        dgvData.Rows(oRow).Cells(2).Value & "" & "" &
-                        dgvData.Rows(oRow).Cells(3).Value & "" & "" &
-                        dgvData.Rows(oRow).Cells(4).Value & "" & "" &
-                        dgvData.Rows(oRow).Cells(5).Value & "" & "" &
-                        BoolToText(CBool(dgvData.Rows(oRow).Cells(6).Value)) & "" & "" &
-                        dgvData.Rows(oRow).Cells(7).Value & "" & "" &
-                        dgvData.Rows(oRow).Cells(8).Value & "" & "" &
-                        dgvData.Rows(oRow).Cells(9).Value & "" & "" &
-                        BoolToText(CBool(dgvData.Rows(oRow).Cells(10).Value)) & "" & "" &
-                        dgvData.Rows(oRow).Cells(11).Value & "" & "" &
-                        dgvData.Rows(oRow).Cells(12).Value & "" & "" &
-                        dgvData.Rows(oRow).Cells(13).Value & "" & ""
-                    DoSQL(ImportContext.sQuery)
+                    ImportContext.sQuery = "" & "@p0" & "" & "" &
+                        "@p1" & "" & "" &
+                        "@p2" & "" & "" &
+                        "@p3" & "" & "" &
+                        "@p4" & "" & "" &
+                        "@p5" & "" & "" &
+                        "@p6" & "" & "" &
+                        "@p7" & "" & "" &
+                        "@p8" & "" & "" &
+                        "@p9" & "" & "" &
+                        "@p10" & "" & "" &
+                        "@p11" & "" & "" &
+                        "@p12" & "" & "" &
+                        "@p13" & "" & ""
+                    DoSQL(ImportContext.sQuery, dgvData.Rows(oRow).Cells(0).Value,
+                        dgvData.Rows(oRow).Cells(1).Value,
+                        dgvData.Rows(oRow).Cells(2).Value,
+                        dgvData.Rows(oRow).Cells(3).Value,
+                        dgvData.Rows(oRow).Cells(4).Value,
+                        dgvData.Rows(oRow).Cells(5).Value,
+                        BoolToText(CBool(dgvData.Rows(oRow).Cells(6).Value)),
+                        dgvData.Rows(oRow).Cells(7).Value,
+                        dgvData.Rows(oRow).Cells(8).Value,
+                        dgvData.Rows(oRow).Cells(9).Value,
+                        BoolToText(CBool(dgvData.Rows(oRow).Cells(10).Value)),
+                        dgvData.Rows(oRow).Cells(11).Value,
+                        dgvData.Rows(oRow).Cells(12).Value,
+                        dgvData.Rows(oRow).Cells(13).Value)
 
-                    ImportContext.sQuery = "" & cboTimKiem.Text & "" & nudValue.Value & ""
+                    ImportContext.sQuery = "" & "@p0" & "" & "@p1" & ""
                 Next
 
-                DoSQL(ImportContext.sQuery)
+                DoSQL(ImportContext.sQuery, cboTimKiem.Text, nudValue.Value)
 
                 txtFileName.Text = dialog.FileName
 

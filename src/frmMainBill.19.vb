@@ -48,46 +48,47 @@ Partial Public Class frmMainBill
     Private Sub ImportBillFile(ByVal strFilename As String)
         Dim reader As System.IO.StreamReader
         reader = New System.IO.StreamReader(strFilename)
-        ' The first line only sets how many columns the table has. It is never added as a data
-        ' row.
-        Dim strLine As String = reader.ReadLine
-
-        Dim arrtest As String()
         Dim sdt As DataTable = fncDataTable()
-        ' A header with N tab-separated fields gives N unnamed columns. Each later line must have
-        ' no more than N fields, or assigning ItemArray throws.
-        arrtest = strLine.Split(CChar(vbTab))
-        For Each part As String In arrtest
-            sdt.Columns.Add(New DataColumn)
-        Next
+        Try
+            ' The first line only sets how many columns the table has. It is never added as a data
+            ' row.
+            Dim strLine As String = reader.ReadLine
 
-        'read the rest of rows
-        Do
-            strLine = reader.ReadLine
-            ' ReadLine returns Nothing at end of file, and Nothing compares equal to String.Empty
-            ' in VB. Reading therefore stops at the first blank line or at the end of the file.
-            If strLine = String.Empty Then
-                Exit Do
-            End If
-            Dim sdr As DataRow = sdt.NewRow
-            sdr.ItemArray = strLine.Split(CChar(vbTab))
-            sdt.Rows.Add(sdr)
-        Loop
+            Dim arrtest As String()
+            ' A header with N tab-separated fields gives N unnamed columns. Each later line must have
+            ' no more than N fields, or assigning ItemArray throws.
+            arrtest = strLine.Split(CChar(vbTab))
+            For Each part As String In arrtest
+                sdt.Columns.Add(New DataColumn)
+            Next
 
-        reader.Close()
+            'read the rest of rows
+            Do
+                strLine = reader.ReadLine
+                ' ReadLine returns Nothing at end of file, and Nothing compares equal to String.Empty
+                ' in VB. Reading therefore stops at the first blank line or at the end of the file.
+                If strLine = String.Empty Then
+                    Exit Do
+                End If
+                Dim sdr As DataRow = sdt.NewRow
+                sdr.ItemArray = strLine.Split(CChar(vbTab))
+                sdt.Rows.Add(sdr)
+            Loop
+
+        Finally
+            reader.Close()
+        End Try
 
         'loop through all data
-        Using writer As System.IO.StreamWriter = New System.IO.StreamWriter(strFilename, True)
-            For iRowSdt As Integer = 0 To sdt.Rows.Count - 1
-                dgvData.Rows.Add()
-                ' Only oBillSetting.ColumnCount columns are copied. The file must have at least
-                ' that many, or Item throws.
-                For iColumnSdt As Integer = 0 To oBillSetting.ColumnCount - 1
-                    ' Rows(iRowSdt) is the row just added only if the grid started empty.
-                    dgvData.Rows(iRowSdt).Cells(iColumnSdt).Value = sdt.Rows(iRowSdt).Item(iColumnSdt).ToString()
-                Next
+        For iRowSdt As Integer = 0 To sdt.Rows.Count - 1
+            dgvData.Rows.Add()
+            ' Only oBillSetting.ColumnCount columns are copied. The file must have at least
+            ' that many, or Item throws.
+            For iColumnSdt As Integer = 0 To oBillSetting.ColumnCount - 1
+                ' Rows(iRowSdt) is the row just added only if the grid started empty.
+                dgvData.Rows(iRowSdt).Cells(iColumnSdt).Value = sdt.Rows(iRowSdt).Item(iColumnSdt).ToString()
             Next
-        End Using
+        Next
     End Sub
 
     Private Sub HandleFirstShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFileName.KeyDown
@@ -183,6 +184,7 @@ Partial Public Class frmMainBill
                     .Rows(iRow - 1).Cells(iColumn).Selected = True
                 End With
             Catch ex As Exception
+                MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub

@@ -40,7 +40,7 @@ Partial Public Class frmMainBill
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

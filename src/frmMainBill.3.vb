@@ -46,36 +46,39 @@ Partial Public Class frmMainBill
         ImportContext.Command = CommandFactory.Create(ImportContext.SqlText, ImportContext.Connection)
         ImportContext.Reader = ReaderFactory.Invoke(ImportContext.Command)
         counter = EmbeddedResource.ReadInt32(3000)
-        Do While InstanceHolder119.Invoke(ImportContext.Reader)
-            ' Records that fail this check add no row.
-            If Holder1122.Invoke(ImportContext.Reader) Then
-                Dim rows As DataRowCollection = RowSource.Invoke(table)
-                ' The array size must cover every index written below. Each index must match the
-                ' position of its column in the table.
-                values = ObjectArrayFactory.NewArray(EmbeddedResource.ReadInt32(3004))
-                values(EmbeddedResource.ReadInt32(3008)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4732)))
-                values(EmbeddedResource.ReadInt32(3012)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4757)))
-                values(EmbeddedResource.ReadInt32(3016)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4770)))
-                ' Amount fields are read as text and placed into Double columns.
-                values(EmbeddedResource.ReadInt32(3020)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4787)))
-                values(EmbeddedResource.ReadInt32(3024)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4814)))
-                values(EmbeddedResource.ReadInt32(3028)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4837)))
-                ' Flag fields go through an extra conversion before they are placed in the Boolean
-                ' column.
-                values(EmbeddedResource.ReadInt32(3032)) = Singleton14.Invoke(Me, SingletonHolder140.Invoke(StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4862)))))
-                values(EmbeddedResource.ReadInt32(3036)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4891)))
-                values(EmbeddedResource.ReadInt32(3040)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4912)))
-                values(EmbeddedResource.ReadInt32(3044)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4929)))
-                values(EmbeddedResource.ReadInt32(3048)) = Singleton14.Invoke(Me, SingletonHolder140.Invoke(StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4948)))))
-                values(EmbeddedResource.ReadInt32(3052)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4971)))
-                values(EmbeddedResource.ReadInt32(3056)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4980)))
-                values(EmbeddedResource.ReadInt32(3060)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4989)))
-                Dim newRow As DataRow = Holder83.Invoke(rows, values)
-            End If
-            counter = counter + EmbeddedResource.ReadInt32(3064)
-        Loop
-        PaymentHolder.Invoke(ImportContext.Reader)
-        BillingGate.Invoke(ImportContext.Command)
+        Try
+            Do While InstanceHolder119.Invoke(ImportContext.Reader)
+                ' Records that fail this check add no row.
+                If Holder1122.Invoke(ImportContext.Reader) Then
+                    Dim rows As DataRowCollection = RowSource.Invoke(table)
+                    ' The array size must cover every index written below. Each index must match the
+                    ' position of its column in the table.
+                    values = ObjectArrayFactory.NewArray(EmbeddedResource.ReadInt32(3004))
+                    values(EmbeddedResource.ReadInt32(3008)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4732)))
+                    values(EmbeddedResource.ReadInt32(3012)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4757)))
+                    values(EmbeddedResource.ReadInt32(3016)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4770)))
+                    ' Amount fields are read as text and placed into Double columns.
+                    values(EmbeddedResource.ReadInt32(3020)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4787)))
+                    values(EmbeddedResource.ReadInt32(3024)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4814)))
+                    values(EmbeddedResource.ReadInt32(3028)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4837)))
+                    ' Flag fields go through an extra conversion before they are placed in the Boolean
+                    ' column.
+                    values(EmbeddedResource.ReadInt32(3032)) = Singleton14.Invoke(Me, SingletonHolder140.Invoke(StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4862)))))
+                    values(EmbeddedResource.ReadInt32(3036)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4891)))
+                    values(EmbeddedResource.ReadInt32(3040)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4912)))
+                    values(EmbeddedResource.ReadInt32(3044)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4929)))
+                    values(EmbeddedResource.ReadInt32(3048)) = Singleton14.Invoke(Me, SingletonHolder140.Invoke(StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4948)))))
+                    values(EmbeddedResource.ReadInt32(3052)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4971)))
+                    values(EmbeddedResource.ReadInt32(3056)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4980)))
+                    values(EmbeddedResource.ReadInt32(3060)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4989)))
+                    Dim newRow As DataRow = Holder83.Invoke(rows, values)
+                End If
+                counter = counter + EmbeddedResource.ReadInt32(3064)
+            Loop
+        Finally
+            PaymentHolder.Invoke(ImportContext.Reader)
+            BillingGate.Invoke(ImportContext.Command)
+        End Try
         Return table
     End Function
 

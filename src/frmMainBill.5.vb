@@ -11,9 +11,8 @@ Partial Public Class frmMainBill
 
     Private Sub OnBillGridCellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvData.CellClick
         Dim isCustomChecked, isWaterChecked As Boolean
-        ' Clicks on rows with an index below 15 change nothing and skip recalculation. Row 15 and
-        ' later respond.
-        If e.RowIndex >= 15 Then
+        ' Clicks on a header (row or column index -1) change nothing and skip recalculation.
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
 
             If dgvData.Columns(e.ColumnIndex).Name = "Custom" Then
 

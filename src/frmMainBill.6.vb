@@ -26,8 +26,8 @@ Partial Public Class frmMainBill
     End Function
 
     Private Sub ValidateEntry(ByVal columnName As String)
-        If columnName = StringResourceTable.ReadString(5580) Then
-            ' A current row must exist and must not be the uncommitted new row, or Remove throws.
+        ' Without a current row, or on the uncommitted new row, there is nothing to remove.
+        If columnName = StringResourceTable.ReadString(5580) AndAlso dgvData.CurrentRow IsNot Nothing AndAlso Not dgvData.CurrentRow.IsNewRow Then
             dgvData.Rows.Remove(dgvData.CurrentRow)
             CalculateBillAmounts()
         End If

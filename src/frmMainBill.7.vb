@@ -110,8 +110,8 @@ Partial Public Class frmMainBill
             If Asc(e.KeyChar) = Keys.Down = False _
                     And Asc(e.KeyChar) = Keys.Tab = False _
                     And Asc(e.KeyChar) = Keys.Enter = False Then
-                ' Inside the block only Backspace gets through; every other key is swallowed.
-                e.Handled = e.KeyChar <> ChrW(Keys.Back)
+                ' Inside the block only digits and Backspace get through; every other key is swallowed.
+                e.Handled = (e.KeyChar < "0"c OrElse e.KeyChar > "9"c) AndAlso e.KeyChar <> ChrW(Keys.Back)
             End If
         End If
 

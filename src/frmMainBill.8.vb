@@ -91,6 +91,8 @@ Partial Public Class frmMainBill
 
         If DateTime.Now.Year < EmbeddedResource.ReadInt32(4624) Then
             baseYear = DateTime.Now.Year + EmbeddedResource.ReadInt32(4628)
+        Else
+            baseYear = DateTime.Now.Year
         End If
 
         For year = baseYear - EmbeddedResource.ReadInt32(4632) To baseYear + EmbeddedResource.ReadInt32(4636) Step EmbeddedResource.ReadInt32(4640)

@@ -110,6 +110,8 @@ Partial Public Class frmMainBill
                     VariableKey.KeyStorageFolder = key
 
                     blImage.Save(key & "image-from-doc" & ts & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                    g.Dispose()
+                    blImage.Dispose()
                     ts += 1
 
                 Next

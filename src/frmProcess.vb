@@ -15,9 +15,9 @@ Public Class frmProcess
     End Sub
 
     Private Sub frmProcess_Closing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Every close request is cancelled, so the form is only ever hidden, including by the
-        ' timer's Close().
-        e.Cancel = True
+        ' Only the user's own close is cancelled, and only while the progress runs; the timer's
+        ' Close(), the owner's close and an application exit go through.
+        e.Cancel = e.CloseReason = CloseReason.UserClosing AndAlso ProgressTimer.Enabled
     End Sub
 
     Private Sub frmProcess_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load

@@ -31,25 +31,26 @@ Partial Public Class frmSetting
                 Exit Sub
             Else
                 ' ตรวดสอบขนาด Picture 
-                Dim im As Image = Image.FromFile(_selectedFilePath)
-                ' Exceeding either limit rejects the image; 56 × 169 itself is accepted.
-                If im.Height > 56 Or im.Width > 169 Then
-                    Dim Ar(5) As String
-                    Ar(0) = "Image size must be at a balanced height and width."
-                    Ar(1) = Format(im.Height, "#,##0.##")
-                    Ar(2) = "The maximum height of not more than 56 pixels."
-                    Ar(3) = Format(im.Width, "#,##0.##")
-                    Ar(4) = "The maximum width of not more than 169 pixels."
-                    Dim DR As DialogResult = MessageBox.Show(Seperate(Ar), "Warning", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                    Exit Sub
-                Else
-                    ' Both paths change only after type, size and dimension checks pass, so a
-                    ' rejected file leaves the previous choice in place.
-                    _currentPicturePath = _selectedFilePath
+                Using im As Image = Image.FromFile(_selectedFilePath)
+                    ' Exceeding either limit rejects the image; 56 × 169 itself is accepted.
+                    If im.Height > 56 Or im.Width > 169 Then
+                        Dim Ar(5) As String
+                        Ar(0) = "Image size must be at a balanced height and width."
+                        Ar(1) = Format(im.Height, "#,##0.##")
+                        Ar(2) = "The maximum height of not more than 56 pixels."
+                        Ar(3) = Format(im.Width, "#,##0.##")
+                        Ar(4) = "The maximum width of not more than 169 pixels."
+                        Dim DR As DialogResult = MessageBox.Show(Seperate(Ar), "Warning", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Exit Sub
+                    Else
+                        ' Both paths change only after type, size and dimension checks pass, so a
+                        ' rejected file leaves the previous choice in place.
+                        _currentPicturePath = _selectedFilePath
 
-                    PictureBox1.Image = Image.FromFile(_selectedFilePath)
+                        PictureBox1.Image = Image.FromFile(_selectedFilePath)
 
-                End If
+                    End If
+                End Using
             End If
 
         End If
@@ -63,14 +64,14 @@ Partial Public Class frmSetting
             If File.Exists(IO.Path.Combine(Support.ImportContext.SignPicFolder, PicName.Trim())) = True Then
 
                 _pictureStream = File.OpenRead(IO.Path.Combine(Support.ImportContext.SignPicFolder, PicName.Trim()))
-                Dim TempImg As Image = Image.FromStream(_pictureStream)
+                Dim TempImg As Image = New Bitmap(Image.FromStream(_pictureStream))
                 PictureBox1.Image = TempImg
                 _currentPicturePath = IO.Path.Combine(Support.ImportContext.SignPicFolder, PicName.Trim())
                 _selectedFilePath = _currentPicturePath
             Else
 
                 _pictureStream = File.OpenRead(IO.Path.Combine(Support.ImportContext.SignPicFolder, "emptyBusinessLogo.gif"))
-                Dim TempImg As Image = Image.FromStream(_pictureStream)
+                Dim TempImg As Image = New Bitmap(Image.FromStream(_pictureStream))
                 PictureBox1.Image = TempImg
                 _currentPicturePath = ""
                 _selectedFilePath = ""
@@ -79,13 +80,14 @@ Partial Public Class frmSetting
         Else
 
             _pictureStream = File.OpenRead(IO.Path.Combine(Support.ImportContext.SignPicFolder, "emptyBusinessLogo.gif"))
-            Dim TempImg As Image = Image.FromStream(_pictureStream)
+            Dim TempImg As Image = New Bitmap(Image.FromStream(_pictureStream))
             PictureBox1.Image = TempImg
             _currentPicturePath = ""
             _selectedFilePath = ""
 
         End If
 
+        ' The shown image is a copy, so it does not need the stream, which is closed here.
         _pictureStream.Close()
 
 
@@ -123,8 +125,10 @@ Partial Public Class frmSetting
             _selectedFilePath = Nothing
 
         Catch ex As Exception
-            ' A failed copy is only reported; the name is still returned.
+            ' A failed copy is reported and no name is returned, so the setting does not point
+            ' to a file that is not in the folder.
             Dim DR As DialogResult = MessageBox.Show(ex.Message)
+            GetPictureName = ""
         End Try
         Return GetPictureName
     End Function

@@ -20,7 +20,10 @@ Public Class BillDataTests
                 For c As Integer = 0 To 13
                     frm.dgvData.Columns.Add("c" & c, "c" & c)
                 Next
-                CallOn(frm, GetType(frmMainBill), "ImportBillFile", file)
+                ' Another program holding the file open for reading does not stop the import.
+                Using other As New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.Read)
+                    CallOn(frm, GetType(frmMainBill), "ImportBillFile", file)
+                End Using
                 Assert.Equal(2, frm.dgvData.Rows.Count)
                 Assert.Equal("a0", frm.dgvData.Rows(0).Cells(0).Value)
                 Assert.Equal("b13", frm.dgvData.Rows(1).Cells(13).Value)
@@ -37,10 +40,10 @@ Public Class BillDataTests
             Using frm As New frmMainBill()
                 ImportContext.OpenDatabase(file)
                 Assert.True(frm.DoSQL("CREATE TABLE bill(a TEXT)"))
-                Assert.True(frm.DoSQL("INSERT INTO bill(a) VALUES('r1')"))
-                frm.AddField("ALTER TABLE bill ADD COLUMN b INTEGER")
+                Assert.True(frm.DoSQL("INSERT INTO bill(a) VALUES(@p0)", "r'1"))
+                Assert.True(frm.AddField("ALTER TABLE bill ADD COLUMN b INTEGER"))
                 Assert.Equal(ConnectionState.Closed, ImportContext.Connection.State)
-                frm.UpdateDataField("UPDATE bill SET b = 5")
+                Assert.True(frm.UpdateDataField("UPDATE bill SET b = 5"))
                 Assert.Equal(ConnectionState.Closed, ImportContext.Connection.State)
                 ImportContext.Connection.Dispose()
             End Using
@@ -48,7 +51,7 @@ Public Class BillDataTests
                 cn.Open()
                 Using cmd As New SQLiteCommand("SELECT a, b FROM bill", cn), reader As SQLiteDataReader = cmd.ExecuteReader()
                     Assert.True(reader.Read())
-                    Assert.Equal("r1", reader.GetString(0))
+                    Assert.Equal("r'1", reader.GetString(0))
                     Assert.Equal(5L, reader.GetInt64(1))
                     Assert.False(reader.Read())
                 End Using
@@ -56,6 +59,17 @@ Public Class BillDataTests
         Finally
             IO.File.Delete(file)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub SaveStopsAtARowWithoutADate()
+        Using frm As frmMainBill = BillWindow("A", "GUID", "DATE")
+            For Each row As DataGridViewRow In frm.dgvData.Rows
+                row.Cells(2).Value = "01/12/2026"
+            Next
+            frm.dgvData.Rows(1).Cells(2).Value = ""
+            Assert.Equal({"Thông báo"}, DismissedCaptions(Sub() CallOn(frm.ItemSave, GetType(DevComponents.DotNetBar.BaseItem), "OnClick", EventArgs.Empty)))
+        End Using
     End Sub
 
     <Fact>

@@ -20,6 +20,22 @@ Friend Module Hidden
         Next
         Return frm
     End Function
+
+    ''' <summary>Runs action while a timer closes each modal window that opens, and returns their captions.</summary>
+    Function DismissedCaptions(action As Action) As List(Of String)
+        Dim captions As New List(Of String)
+        Using timer As New Timer With {.Interval = 200}
+            AddHandler timer.Tick, Sub()
+                                       For Each modal As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                           captions.Add(modal.Text)
+                                           modal.Close()
+                                       Next
+                                   End Sub
+            timer.Start()
+            action()
+        End Using
+        Return captions
+    End Function
 End Module
 
 Public Class GridEditingTests
@@ -90,10 +106,29 @@ Public Class GridEditingTests
             Assert.True(press("ValidateAmountKeyPress", "a"c))
             Assert.False(press("FilterKeyPress", ChrW(Keys.Back)))
             Assert.False(press("FilterKeyPress", ChrW(Keys.Enter)))
-            Assert.True(press("FilterKeyPress", "7"c))
+            Assert.False(press("FilterKeyPress", "7"c))
+            Assert.True(press("FilterKeyPress", "a"c))
             grid.CurrentCell = grid.Rows(0).Cells(1)
             Assert.False(press("ValidateAmountKeyPress", "a"c))
             Assert.False(press("FilterKeyPress", "a"c))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CustomCellClickTogglesOnEveryRowAndHeaderClicksChangeNothing()
+        Using frm As frmMainBill = BillWindow("A", "Custom")
+            Dim grid As DataGridView = frm.dgvData
+            For i As Integer = 3 To 15
+                grid.Rows.Add("r" & i, False)
+            Next
+            grid.Rows(0).Cells(1).Value = False
+            Dim click = Function(column As Integer, row As Integer) Record.Exception(
+                Sub() CallOn(frm, GetType(frmMainBill), "OnBillGridCellClick", grid, New DataGridViewCellEventArgs(column, row)))
+            ' The totals that follow the toggle stop at a hidden read.
+            Assert.IsType(Of NotSupportedException)(click(1, 0)?.InnerException)
+            Assert.Equal(True, grid.Rows(0).Cells(1).Value)
+            Assert.Null(click(-1, 15))
+            Assert.Equal(False, grid.Rows(15).Cells(1).Value)
         End Using
     End Sub
 

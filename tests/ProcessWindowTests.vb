@@ -16,6 +16,8 @@ Public Class ProcessWindowTests
             Loop
             Assert.False(form.Visible)
             Assert.InRange(watch.ElapsedMilliseconds, 2000L, 10000L)
+            ' The timer's Close goes through, so the window is closed and disposed.
+            Assert.True(form.IsDisposed)
         End Using
     End Sub
 

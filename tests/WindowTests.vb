@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports Xunit
 
 Public Class WindowTests
@@ -11,6 +12,22 @@ Public Class WindowTests
             frm.SuperTabControl1.SelectedTabIndex = 0
             Assert.True(frm.btnMoveUp.Enabled)
             Assert.True(frm.btnMoveDown.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PreviewOfTickedRowsKeepsNoPageOfAnEarlierPreview()
+        Using frm As New frmMainBill()
+            frm.dgvData.AllowUserToAddRows = False
+            frm.dgvData.Columns.Add(New DataGridViewCheckBoxColumn())
+            frm.dgvData.Rows.Add(False)
+            frm.dgvData.Rows.Add(False)
+            Dim bill = GetType(frmMainBill).GetField("_currentBill", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim earlier As New DataDynamics.ActiveReports.ActiveReport()
+            earlier.Run()
+            bill.GetValue(frm).Document.Pages.Add(earlier.Document.Pages(0))
+            CallOn(frm, GetType(frmMainBill), "BuildBillSchedule", frm.SuperTabItem2, EventArgs.Empty)
+            Assert.Empty(frm.Viewer1.Document.Pages)
         End Using
     End Sub
 

@@ -201,6 +201,7 @@ Module IniFile
         ' treated as not an image; other exceptions, such as a missing file, reach the caller.
         Try
             Dim image As Image = SingletonHolder044.Invoke(fileName)
+            image.Dispose()
         Catch ex As OutOfMemoryException
             Return EmbeddedResource.ReadInt32(10216) <> 0
         End Try
