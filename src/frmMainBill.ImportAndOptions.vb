@@ -102,7 +102,7 @@ Partial Public Class frmMainBill
     Private Sub PrintBillReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPrintBillReport.Click
         ' Stored as CStr(Boolean), giving "True" or "False", while the status options store 1 or
         ' 0.
-        IniFile.WriteIniValue(_settingsSection, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyPrintReport, CStr(chkPrintBillReport.Checked))
+        IniFile.WriteIniValue(_settingsFile, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyPrintReport, CStr(chkPrintBillReport.Checked))
     End Sub
 
     Private Sub HandleSecondShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbMonth.KeyDown
@@ -114,9 +114,9 @@ Partial Public Class frmMainBill
 
     Private Sub ApplyCheckedStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkApplyChecked.Click
         If chkApplyChecked.Checked Then
-            IniFile.WriteIniValue(_settingsSection, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyChecked, CStr(1))
+            IniFile.WriteIniValue(_settingsFile, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyChecked, CStr(1))
         Else
-            IniFile.WriteIniValue(_settingsSection, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyChecked, CStr(0))
+            IniFile.WriteIniValue(_settingsFile, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyChecked, CStr(0))
         End If
     End Sub
 
@@ -143,17 +143,17 @@ Partial Public Class frmMainBill
 
     Private Sub ApplyPaidStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkApplyPaid.Click
         If chkApplyPaid.Checked Then
-            IniFile.WriteIniValue(_settingsSection, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyPaid, CStr(1))
+            IniFile.WriteIniValue(_settingsFile, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyPaid, CStr(1))
         Else
-            IniFile.WriteIniValue(_settingsSection, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyPaid, CStr(0))
+            IniFile.WriteIniValue(_settingsFile, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyPaid, CStr(0))
         End If
     End Sub
 
     Private Sub ApplyUnpaidStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkApplyUnpaid.Click
         If chkApplyUnpaid.Checked Then
-            IniFile.WriteIniValue(_settingsSection, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyUnpaid, CStr(1))
+            IniFile.WriteIniValue(_settingsFile, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyUnpaid, CStr(1))
         Else
-            IniFile.WriteIniValue(_settingsSection, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyUnpaid, CStr(0))
+            IniFile.WriteIniValue(_settingsFile, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyUnpaid, CStr(0))
         End If
     End Sub
 

@@ -81,19 +81,19 @@ Partial Public Class frmMainBill
         Select Case Me.cmbTabAlign.SelectedIndex
             Case 0
                 Me.SuperTabControl1.TabAlignment = eTabStripAlignment.Bottom
-                IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(6048)))
+                IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(6048)))
                 Exit Select
             Case 1
                 Me.SuperTabControl1.TabAlignment = eTabStripAlignment.Left
-                IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(6056)))
+                IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(6056)))
                 Exit Select
             Case 2
                 Me.SuperTabControl1.TabAlignment = eTabStripAlignment.Right
-                IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(6064)))
+                IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(6064)))
                 Exit Select
             Case 3
                 Me.SuperTabControl1.TabAlignment = eTabStripAlignment.Top
-                IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(6072)))
+                IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(6072)))
                 Exit Select
         End Select
     End Sub

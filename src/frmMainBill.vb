@@ -69,7 +69,7 @@ Partial Public Class frmMainBill
     ''' The INI file in the Config folder under the executable's folder. It is fixed once, when the
     ''' form is built.
     ''' </summary>
-    Dim _settingsSection As String = Application.StartupPath & "\Config\RoomPaymentLite.ini"
+    Dim _settingsFile As String = Application.StartupPath & "\Config\RoomPaymentLite.ini"
     ''' <summary>
     ''' A single bill report per form, created before the constructor body runs, so it exists before
     ''' any control does.

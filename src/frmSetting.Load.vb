@@ -6,41 +6,41 @@ Partial Public Class frmSetting
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Fills the settings screen from the file at _settingsSection. Every value is read by section
+    ''' Fills the settings screen from the file at _settingsFile. Every value is read by section
     ''' and key with an empty default, so an absent entry reaches the tests below as empty text.
     ''' </summary>
     Private Sub SettingsFormLoad(sender As Object, e As EventArgs) Handles Me.Load
         ' The path is built once here and reused for the existence check and every read and write
         ' below.
-        _settingsSection = SingletonHolder061.Invoke(IniFile.NormalizeLineEndings(DefaultDialogFactory.Invoke()), StringResourceTable.ReadString(10858))
+        _settingsFile = SingletonHolder061.Invoke(IniFile.NormalizeLineEndings(DefaultDialogFactory.Invoke()), StringResourceTable.ReadString(10858))
         Dim pt As Point
-        If ReceiptBox.InvokeInstance(Holder75.InvokeInstance(ApplicationHost.Computer), _settingsSection) Then
+        If ReceiptBox.InvokeInstance(Holder75.InvokeInstance(ApplicationHost.Computer), _settingsFile) Then
             ' Text fields 1 to 11 all come from one section. Each missing key shows as an empty
             ' box.
-            Holder67.Invoke(TextBox2, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6605), ""))
-            Holder67.Invoke(TextBox5, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6616), ""))
-            Holder67.Invoke(TextBox6, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6631), ""))
-            Holder67.Invoke(TextBox10, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6642), ""))
-            Holder67.Invoke(TextBox11, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6661), ""))
-            Holder67.Invoke(TextBox1, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(4770), ""))
-            Holder67.Invoke(TextBox3, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(4837), ""))
-            Holder67.Invoke(TextBox4, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(4929), ""))
-            Holder67.Invoke(TextBox7, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6682), ""))
-            Holder67.Invoke(TextBox8, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6697), ""))
-            Holder67.Invoke(TextBox9, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6712), ""))
+            Holder67.Invoke(TextBox2, IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6605), ""))
+            Holder67.Invoke(TextBox5, IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6616), ""))
+            Holder67.Invoke(TextBox6, IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6631), ""))
+            Holder67.Invoke(TextBox10, IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6642), ""))
+            Holder67.Invoke(TextBox11, IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6661), ""))
+            Holder67.Invoke(TextBox1, IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(4770), ""))
+            Holder67.Invoke(TextBox3, IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(4837), ""))
+            Holder67.Invoke(TextBox4, IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(4929), ""))
+            Holder67.Invoke(TextBox7, IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6682), ""))
+            Holder67.Invoke(TextBox8, IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6697), ""))
+            Holder67.Invoke(TextBox9, IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6712), ""))
             ' The stored text is converted to a number and compared for exact equality. A match
             ' gives the box one fixed state, and any other number gives the other.
-            If SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6727), "")) = EmbeddedResource.ReadDouble(8992) Then
+            If SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6727), "")) = EmbeddedResource.ReadDouble(8992) Then
                 CheckedHolder.InvokeInstance(CheckBox1, EmbeddedResource.ReadInt32(9000) <> 0)
             Else
                 CheckedHolder.InvokeInstance(CheckBox1, EmbeddedResource.ReadInt32(9004) <> 0)
             End If
-            If SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6750), "")) = EmbeddedResource.ReadDouble(9008) Then
+            If SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6750), "")) = EmbeddedResource.ReadDouble(9008) Then
                 CheckedHolder.InvokeInstance(CheckBox2, EmbeddedResource.ReadInt32(9016) <> 0)
             Else
                 CheckedHolder.InvokeInstance(CheckBox2, EmbeddedResource.ReadInt32(9020) <> 0)
             End If
-            If SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6777), "")) = EmbeddedResource.ReadDouble(9024) Then
+            If SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6777), "")) = EmbeddedResource.ReadDouble(9024) Then
                 CheckedHolder.InvokeInstance(CheckBox3, EmbeddedResource.ReadInt32(9032) <> 0)
             Else
                 CheckedHolder.InvokeInstance(CheckBox3, EmbeddedResource.ReadInt32(9036) <> 0)
@@ -48,60 +48,60 @@ Partial Public Class frmSetting
             ' When this key's stored text compared with an empty string gives the expected result,
             ' a value is written back to the file first. The read on the next test then sees that
             ' written value, so this write must stay ahead of it.
-            If Holder24.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6798), ""), "", EmbeddedResource.ReadInt32(9040) <> 0) = EmbeddedResource.ReadInt32(9044) Then
-                IniFile.WriteIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6798), Holder04.Invoke(EmbeddedResource.ReadInt32(9048)))
+            If Holder24.Invoke(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6798), ""), "", EmbeddedResource.ReadInt32(9040) <> 0) = EmbeddedResource.ReadInt32(9044) Then
+                IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6798), Holder04.Invoke(EmbeddedResource.ReadInt32(9048)))
             End If
-            If SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6798), "")) = EmbeddedResource.ReadDouble(9052) Then
+            If SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6798), "")) = EmbeddedResource.ReadDouble(9052) Then
                 CheckedHolder.InvokeInstance(CheckBox4, EmbeddedResource.ReadInt32(9060) <> 0)
             Else
                 CheckedHolder.InvokeInstance(CheckBox4, EmbeddedResource.ReadInt32(9064) <> 0)
             End If
             ' Fields 12 to 14 and the options that follow come from a second section.
-            Holder67.Invoke(TextBox15, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4971), ""))
-            Holder67.Invoke(TextBox16, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4980), ""))
-            Holder67.Invoke(TextBox17, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4989), ""))
+            Holder67.Invoke(TextBox15, IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4971), ""))
+            Holder67.Invoke(TextBox16, IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4980), ""))
+            Holder67.Invoke(TextBox17, IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4989), ""))
             ' Only three outcomes set CheckBox5: the empty-string comparison, or one of two
             ' numeric values. Any other stored value leaves the box in the state it already had on
             ' the form.
-            If Holder24.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6832), ""), "", EmbeddedResource.ReadInt32(9068) <> 0) = EmbeddedResource.ReadInt32(9072) Then
+            If Holder24.Invoke(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6832), ""), "", EmbeddedResource.ReadInt32(9068) <> 0) = EmbeddedResource.ReadInt32(9072) Then
                 CheckedHolder.InvokeInstance(CheckBox5, EmbeddedResource.ReadInt32(9076) <> 0)
-            ElseIf SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6832), "")) = EmbeddedResource.ReadDouble(9080) Then
+            ElseIf SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6832), "")) = EmbeddedResource.ReadDouble(9080) Then
                 CheckedHolder.InvokeInstance(CheckBox5, EmbeddedResource.ReadInt32(9088) <> 0)
-            ElseIf SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6832), "")) = EmbeddedResource.ReadDouble(9092) Then
+            ElseIf SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6832), "")) = EmbeddedResource.ReadDouble(9092) Then
                 CheckedHolder.InvokeInstance(CheckBox5, EmbeddedResource.ReadInt32(9100) <> 0)
             End If
             ' Same three-way rule as CheckBox5. A value that matches none of them leaves
             ' CheckBox6 as it was.
-            If Holder24.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6847), ""), "", EmbeddedResource.ReadInt32(9104) <> 0) = EmbeddedResource.ReadInt32(9108) Then
+            If Holder24.Invoke(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6847), ""), "", EmbeddedResource.ReadInt32(9104) <> 0) = EmbeddedResource.ReadInt32(9108) Then
                 CheckedHolder.InvokeInstance(CheckBox6, EmbeddedResource.ReadInt32(9112) <> 0)
-            ElseIf SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6847), "")) = EmbeddedResource.ReadDouble(9116) Then
+            ElseIf SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6847), "")) = EmbeddedResource.ReadDouble(9116) Then
                 CheckedHolder.InvokeInstance(CheckBox6, EmbeddedResource.ReadInt32(9124) <> 0)
-            ElseIf SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6847), "")) = EmbeddedResource.ReadDouble(9128) Then
+            ElseIf SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6847), "")) = EmbeddedResource.ReadDouble(9128) Then
                 CheckedHolder.InvokeInstance(CheckBox6, EmbeddedResource.ReadInt32(9136) <> 0)
             End If
             ' Same three-way rule again. An unmatched value leaves CheckBox7 as it was.
-            If Holder24.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6862), ""), "", EmbeddedResource.ReadInt32(9140) <> 0) = EmbeddedResource.ReadInt32(9144) Then
+            If Holder24.Invoke(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6862), ""), "", EmbeddedResource.ReadInt32(9140) <> 0) = EmbeddedResource.ReadInt32(9144) Then
                 CheckedHolder.InvokeInstance(CheckBox7, EmbeddedResource.ReadInt32(9148) <> 0)
-            ElseIf SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6862), "")) = EmbeddedResource.ReadDouble(9152) Then
+            ElseIf SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6862), "")) = EmbeddedResource.ReadDouble(9152) Then
                 CheckedHolder.InvokeInstance(CheckBox7, EmbeddedResource.ReadInt32(9160) <> 0)
-            ElseIf SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6862), "")) = EmbeddedResource.ReadDouble(9164) Then
+            ElseIf SingletonHolder096.Invoke(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6862), "")) = EmbeddedResource.ReadDouble(9164) Then
                 CheckedHolder.InvokeInstance(CheckBox7, EmbeddedResource.ReadInt32(9172) <> 0)
             End If
             ' The comparison result is folded to 1 or 0 and matched against a stored constant. On
             ' a match the saved text is shown; otherwise it shows the same fixed text used when no
             ' file exists.
-            If If(Holder24.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6877), ""), "", EmbeddedResource.ReadInt32(9176) <> 0) = EmbeddedResource.ReadInt32(9180), 1, 0) = EmbeddedResource.ReadInt32(9184) Then
-                Holder67.Invoke(TextBox12, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6877), ""))
+            If If(Holder24.Invoke(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6877), ""), "", EmbeddedResource.ReadInt32(9176) <> 0) = EmbeddedResource.ReadInt32(9180), 1, 0) = EmbeddedResource.ReadInt32(9184) Then
+                Holder67.Invoke(TextBox12, IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6877), ""))
             Else
                 Holder67.Invoke(TextBox12, StringResourceTable.ReadString(5599))
             End If
-            If If(Holder24.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6894), ""), "", EmbeddedResource.ReadInt32(9188) <> 0) = EmbeddedResource.ReadInt32(9192), 1, 0) = EmbeddedResource.ReadInt32(9196) Then
-                Holder67.Invoke(TextBox13, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6894), ""))
+            If If(Holder24.Invoke(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6894), ""), "", EmbeddedResource.ReadInt32(9188) <> 0) = EmbeddedResource.ReadInt32(9192), 1, 0) = EmbeddedResource.ReadInt32(9196) Then
+                Holder67.Invoke(TextBox13, IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6894), ""))
             Else
                 Holder67.Invoke(TextBox13, StringResourceTable.ReadString(5599))
             End If
-            If If(Holder24.Invoke(IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6911), ""), "", EmbeddedResource.ReadInt32(9200) <> 0) = EmbeddedResource.ReadInt32(9204), 1, 0) = EmbeddedResource.ReadInt32(9208) Then
-                Holder67.Invoke(TextBox14, IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6911), ""))
+            If If(Holder24.Invoke(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6911), ""), "", EmbeddedResource.ReadInt32(9200) <> 0) = EmbeddedResource.ReadInt32(9204), 1, 0) = EmbeddedResource.ReadInt32(9208) Then
+                Holder67.Invoke(TextBox14, IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(6911), ""))
             Else
                 Holder67.Invoke(TextBox14, StringResourceTable.ReadString(5599))
             End If
@@ -121,7 +121,7 @@ Partial Public Class frmSetting
             ' The logo setting is read from a different section than the fields above. When it
             ' passes the test, the stored text is handed to the form's own loader. Otherwise
             ' PictureBox1 gets an image from a path built on ImportContext.AppPath.
-            _storedText2 = IniFile.ReadIniValue(_settingsSection, StringResourceTable.ReadString(6989), StringResourceTable.ReadString(7004), "")
+            _storedText2 = IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6989), StringResourceTable.ReadString(7004), "")
             If If(Holder24.Invoke(_storedText2, "", EmbeddedResource.ReadInt32(9252) <> 0) = EmbeddedResource.ReadInt32(9256), 1, 0) = EmbeddedResource.ReadInt32(9260) Then
                 InstanceHolder040.InvokeInstance(Me, _storedText2)
             Else

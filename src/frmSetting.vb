@@ -93,7 +93,7 @@ Partial Public Class frmSetting
     Friend WithEvents picQRCode As System.Windows.Forms.PictureBox
     Friend WithEvents lblQRCode As System.Windows.Forms.Label
 
-    Dim _settingsSection As String
+    Dim _settingsFile As String
     Dim _storedText2 As String
     Dim _selectedFilePath As String
     Dim _currentPicturePath As String

@@ -9,7 +9,7 @@ Public Class OptionsTests
         Dim ini As String = Path.Combine(Path.GetTempPath(), "rpl-" & Guid.NewGuid().ToString("N") & ".ini")
         Try
             Using frm As New frmMainBill()
-                GetType(frmMainBill).GetField("_settingsSection", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, ini)
+                GetType(frmMainBill).GetField("_settingsFile", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, ini)
                 ' A click toggles the box, then its Click handler writes the new state.
                 Dim click = Sub(box As CheckBox) CallOn(box, GetType(Control), "OnClick", EventArgs.Empty)
                 click(frm.chkApplyPaid)
