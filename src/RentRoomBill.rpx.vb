@@ -33,7 +33,6 @@ Partial Public Class arRentRoomBill
                 PageValueSetter.Invoke(pageSettings, VoucherBox.Convert(EmbeddedResource.ReadSingle(11644)))
                 Holder70.Invoke(pageSettings, VoucherBox.Convert(EmbeddedResource.ReadSingle(11648)))
         End Select
-        pageSettings = PageSettingsDefaults.Value
         Singleton11.Invoke(Me.txtTitle, "")
         Singleton11.Invoke(Me.txtTel, "")
         Singleton11.Invoke(Me.txtAddress1, "")

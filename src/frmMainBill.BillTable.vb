@@ -36,7 +36,6 @@ Partial Public Class frmMainBill
         Dim column12 As DataColumn = InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4971), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
         Dim column13 As DataColumn = InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4980), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
         Dim column14 As DataColumn = InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4989), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
-        columns = DataColumnsHolder.Value
         Dim values As Object()
         ' The connection is opened only when its state equals the stored value. Otherwise it is
         ' used as it is.

@@ -18,13 +18,11 @@ Partial Public Class frmMainBill
         Dim ex As Exception
         Try
             ofd = Holder124.Execute()
-            Dim dlg As OpenFileDialog = ofd
-            DialogFilterSetter.Invoke(dlg, StringResourceTable.ReadString(8195))
-            DialogTitleSetter.Invoke(dlg, StringResourceTable.ReadString(8278))
-            LedgerVault.Invoke(dlg, StringResourceTable.ReadString(8309))
-            DialogPathSetter.Invoke(dlg, IniFile.NormalizeLineEndings(DefaultDialogFactory.Invoke()))
-            DialogCheckedSetter.Invoke(dlg, EmbeddedResource.ReadInt32(5660) <> 0)
-            dlg = OpenFileDialogHolder.Value
+            DialogFilterSetter.Invoke(ofd, StringResourceTable.ReadString(8195))
+            DialogTitleSetter.Invoke(ofd, StringResourceTable.ReadString(8278))
+            LedgerVault.Invoke(ofd, StringResourceTable.ReadString(8309))
+            DialogPathSetter.Invoke(ofd, IniFile.NormalizeLineEndings(DefaultDialogFactory.Invoke()))
+            DialogCheckedSetter.Invoke(ofd, EmbeddedResource.ReadInt32(5660) <> 0)
 
             Dim grid As DataGridViewX
             Dim periodTable As DataTable
@@ -63,7 +61,7 @@ Partial Public Class frmMainBill
                 Try
                     DepositSlot.Invoke(adapter, ImportContext.BillTable)
                 Finally
-                    If If(adapter Is AdapterHolder.Value, 1, 0) = EmbeddedResource.ReadInt32(5676) Then Singleton55.Invoke(adapter)
+                    If If(adapter Is Nothing, 1, 0) = EmbeddedResource.ReadInt32(5676) Then Singleton55.Invoke(adapter)
                 End Try
 
                 InstanceHolder027.Invoke(ControlContainer.Invoke(DepositGate.Invoke(Me)))
@@ -111,7 +109,6 @@ Partial Public Class frmMainBill
                         Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5760)), ReceiptSlot.Execute(Holder222.Execute(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4971))), StringResourceTable.ReadString(5599))))
                         Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5764)), ReceiptSlot.Execute(Holder222.Execute(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4980))), StringResourceTable.ReadString(5599))))
                         Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5768)), ReceiptSlot.Execute(Holder222.Execute(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4989))), StringResourceTable.ReadString(5599))))
-                        grid = DataGridHolder.Grid
                         ' Advances once per record, so the next record lands on the next row.
                         rowIndex += EmbeddedResource.ReadInt32(5772)
                     End While
@@ -133,7 +130,6 @@ Partial Public Class frmMainBill
                 periodTable = Holder38.Invoke(InstanceHolder103.Invoke(ImportContext.PeriodData), EmbeddedResource.ReadInt32(5780))
                 Holder28.Invoke(Label2, SingletonHolder061.Invoke("", StringConverter2.Invoke(InstanceHolder029.Invoke(ColumnCellGetter.Invoke(RowSource.Invoke(periodTable), EmbeddedResource.ReadInt32(5784)), StringResourceTable.ReadString(8429)))))
                 Holder67.Invoke(Label5, SingletonHolder061.Invoke("", StringConverter2.Invoke(InstanceHolder029.Invoke(ColumnCellGetter.Invoke(RowSource.Invoke(periodTable), EmbeddedResource.ReadInt32(5788)), StringResourceTable.ReadString(8448)))))
-                periodTable = DataTableHolder.Value
 
                 ' The bill amounts are recalculated only after the grid rows and period labels are
                 ' filled, because the calculation works on the loaded data.

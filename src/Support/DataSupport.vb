@@ -27,14 +27,6 @@ Public Class BoolTypeHandle
     End Function
 End Class
 
-Public Class DataColumnsHolder
-    Public Shared ReadOnly Property Value As DataColumnCollection
-        Get
-            Return Nothing
-        End Get
-    End Property
-End Class
-
 Public Class RowSource
     Public Shared Function Invoke(table As DataTable) As DataRowCollection
         Return table.Rows
@@ -81,14 +73,6 @@ Public Class Holder38
     Public Shared Function Invoke(tables As DataTableCollection, index As Integer) As DataTable
         Return tables(index)
     End Function
-End Class
-
-Public Class DataTableHolder
-    Public Shared ReadOnly Property Value As DataTable
-        Get
-            Return Nothing
-        End Get
-    End Property
 End Class
 
 Public Class Holder192
@@ -205,14 +189,6 @@ Public Class DataSetFiller
     End Sub
 End Class
 
-Public Class AdapterHolder
-    Public Shared ReadOnly Property Value As SQLiteDataAdapter
-        Get
-            Return Nothing
-        End Get
-    End Property
-End Class
-
 Public Class Singleton55
     Public Shared Sub Invoke(adapter As SQLiteDataAdapter)
         adapter.Dispose()
@@ -272,14 +248,6 @@ Public Class Holder34
     Public Shared Sub Invoke(cell As DataGridViewCell, value As Object)
         cell.Value = value
     End Sub
-End Class
-
-Public Class DataGridHolder
-    Public Shared ReadOnly Property Grid As DataGridViewX
-        Get
-            Return Nothing
-        End Get
-    End Property
 End Class
 
 ''' <summary>A flag field's text as a number; the form maps it to a Boolean.</summary>
@@ -347,14 +315,6 @@ Public Class DialogCheckedSetter
     Public Shared Sub Invoke(dialog As FileDialog, value As Boolean)
         dialog.CheckFileExists = value
     End Sub
-End Class
-
-Public Class OpenFileDialogHolder
-    Public Shared ReadOnly Property Value As OpenFileDialog
-        Get
-            Return Nothing
-        End Get
-    End Property
 End Class
 
 Public Class Singleton23

@@ -151,14 +151,6 @@ Public Class PageSettingsAccessor
     End Function
 End Class
 
-Public Class PageSettingsDefaults
-    Public Shared ReadOnly Property Value As PageSettings
-        Get
-            Return Nothing
-        End Get
-    End Property
-End Class
-
 Public Class Holder115
     Public Shared Sub Invoke(settings As PageSettings, value As Integer)
         settings.PaperKind = CType(value, System.Drawing.Printing.PaperKind)
