@@ -15,27 +15,26 @@ Partial Public Class frmMainBill
         Dim counter As Long
         Dim table As DataTable = DataTableFactory.Create()
         ImportContext.SqlText = StringResourceTable.ReadString(4687)
-        table = DataTableFactory.Create()
         Dim columns As DataColumnCollection = Holder73.Invoke(table)
         ' Each column name comes from the same resource key that is used to read the matching
         ' field in the loop. Changing a key here without changing it there breaks the pairing
         ' between column and field.
-        Dim column1 As DataColumn = InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4732), TypeFromHandleResolver.Create(StringTypeHandle.GetTypeHandle()))
-        Dim column2 As DataColumn = InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4757), TypeFromHandleResolver.Create(StringTypeHandle.GetTypeHandle()))
-        Dim column3 As DataColumn = InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4770), TypeFromHandleResolver.Create(StringTypeHandle.GetTypeHandle()))
+        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4732), TypeFromHandleResolver.Create(StringTypeHandle.GetTypeHandle()))
+        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4757), TypeFromHandleResolver.Create(StringTypeHandle.GetTypeHandle()))
+        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4770), TypeFromHandleResolver.Create(StringTypeHandle.GetTypeHandle()))
         ' Columns four to six, eight to ten and twelve to fourteen hold amounts as Double. Columns
         ' seven and eleven hold Boolean flags.
-        Dim column4 As DataColumn = InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4787), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
-        Dim column5 As DataColumn = InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4814), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
-        Dim column6 As DataColumn = InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4837), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
-        Dim column7 As DataColumn = InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4862), TypeFromHandleResolver.Create(BoolTypeHandle.GetTypeHandle()))
-        Dim column8 As DataColumn = InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4891), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
-        Dim column9 As DataColumn = InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4912), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
-        Dim column10 As DataColumn = InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4929), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
-        Dim column11 As DataColumn = InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4948), TypeFromHandleResolver.Create(BoolTypeHandle.GetTypeHandle()))
-        Dim column12 As DataColumn = InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4971), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
-        Dim column13 As DataColumn = InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4980), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
-        Dim column14 As DataColumn = InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4989), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4787), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4814), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4837), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4862), TypeFromHandleResolver.Create(BoolTypeHandle.GetTypeHandle()))
+        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4891), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4912), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4929), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4948), TypeFromHandleResolver.Create(BoolTypeHandle.GetTypeHandle()))
+        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4971), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4980), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4989), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
         Dim values As Object()
         ' The connection is opened only when its state equals the stored value. Otherwise it is
         ' used as it is.
@@ -70,7 +69,7 @@ Partial Public Class frmMainBill
                     values(EmbeddedResource.ReadInt32(3052)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4971)))
                     values(EmbeddedResource.ReadInt32(3056)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4980)))
                     values(EmbeddedResource.ReadInt32(3060)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4989)))
-                    Dim newRow As DataRow = Holder83.Invoke(rows, values)
+                    Holder83.Invoke(rows, values)
                 End If
                 counter = counter + EmbeddedResource.ReadInt32(3064)
             Loop

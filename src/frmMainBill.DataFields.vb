@@ -69,7 +69,7 @@ Partial Public Class frmMainBill
 
         ' The columns come from the result schema, so the check still works when the table has no
         ' rows.
-        Dim rowCount As Integer = sqlAdapter.Fill(dtTable)
+        sqlAdapter.Fill(dtTable)
 
         Dim colIndex As Integer = dtTable.Columns.IndexOf(fldName)
 

@@ -120,8 +120,6 @@ Partial Public Class frmMainBill
 
     Private Sub ValidateAmountKeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
 
-        Dim ind = dgvData.CurrentCellAddress.X
-
         Select Case dgvData.Columns(dgvData.CurrentCellAddress.X).HeaderText
             Case COLUMN_FIXED_RENTMONEY, _
                 COLUMN_CH_END, _

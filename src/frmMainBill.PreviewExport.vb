@@ -22,7 +22,6 @@ Partial Public Class frmMainBill
         End If
         Try
 
-            Dim sdf As New PdfExport
             Dim dlg As New SaveFileDialog
             With dlg
                 .DefaultExt = FileExtension.XLS
@@ -39,7 +38,6 @@ Partial Public Class frmMainBill
                 ' Only paper setting 0 exports; any other value ends without writing a file.
                 If PrintOption = 0 Then
                     Dim xls As New XlsExport
-                    Dim xlsx As New XlsExport
                     xls.Export(Me._currentBill.Document, dlg.FileName)
                     Process.Start(dlg.FileName)
                 End If
