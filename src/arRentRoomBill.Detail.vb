@@ -7,7 +7,7 @@ Partial Public Class arRentRoomBill
     ''' Fills one bill line per call. _copyCount picks which line comes next, and _amount keeps
     ''' the total across calls, so this handler must run once per printed line, in order.
     ''' </summary>
-    Private Sub DetailFormat2(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detail1.Format
+    Private Sub DetailFormat(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detail1.Format
         txtOld1.Text = CStr(_pageIndex) & StringResourceTable.ReadString(5629)
         Dim oldElectric, newElectric, oldWater, newWater As Integer
         Dim frm As frmMainBill = My.Forms.frmMainBill

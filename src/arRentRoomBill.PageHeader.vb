@@ -4,7 +4,7 @@ Imports RoomPaymentLite.Support
 Partial Public Class arRentRoomBill
 	Inherits DataDynamics.ActiveReports.ActiveReport
 
-	Private Sub DetailFormat(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader.Format
+	Private Sub PageHeaderTitleFormat(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader.Format
 		' A bill type matching none of these leaves the title as it was.
 		If SettingsState.BillType = EmbeddedResource.ReadInt32(12032) Then
 			Me.txtTitle.Text = ""

@@ -129,7 +129,7 @@ Partial Public Class frmMainBill
         Return False
     End Function
 
-    Private Sub HandleClick(ByVal sender As Object, ByVal e As EventArgs) Handles LabelItem3.Click
+    Private Sub OpenCalculator(ByVal sender As Object, ByVal e As EventArgs) Handles LabelItem3.Click
         ' This blocks until the calculator window is closed.
         Dim result As DialogResult = My.Forms.frmCalculator.ShowDialog()
     End Sub

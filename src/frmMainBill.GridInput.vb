@@ -199,7 +199,7 @@ Partial Public Class frmMainBill
 
 #Region "Visible Chanded"
 
-    Private Sub HandleBillEvent(sender As Object, e As EventArgs) Handles Viewer1.VisibleChanged
+    Private Sub Viewer1_VisibleChanged(sender As Object, e As EventArgs) Handles Viewer1.VisibleChanged
 
     End Sub
 

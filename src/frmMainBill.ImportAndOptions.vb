@@ -91,7 +91,7 @@ Partial Public Class frmMainBill
         Next
     End Sub
 
-    Private Sub HandleFirstShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFileName.KeyDown
+    Private Sub txtFileName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFileName.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Suppressing the key stops Enter from reaching the control, so focus moves instead.
             e.SuppressKeyPress = CTrue
@@ -105,7 +105,7 @@ Partial Public Class frmMainBill
         IniFile.WriteIniValue(_settingsFile, STR_MAINBILL_IniSection, STR_MAINBILL_IniKeyPrintReport, CStr(chkPrintBillReport.Checked))
     End Sub
 
-    Private Sub HandleSecondShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbMonth.KeyDown
+    Private Sub cmbMonth_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbMonth.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = CTrue
             SendKeys.Send(STR_MAINBILL_NextControlKey)
@@ -120,21 +120,21 @@ Partial Public Class frmMainBill
         End If
     End Sub
 
-    Private Sub HandleThirdShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbYear.KeyDown
+    Private Sub cmbYear_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbYear.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = CTrue
             SendKeys.Send(STR_MAINBILL_NextControlKey)
         End If
     End Sub
 
-    Private Sub HandleFourthShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbPaperSize.KeyDown
+    Private Sub cmbPaperSize_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbPaperSize.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = CTrue
             SendKeys.Send(STR_MAINBILL_NextControlKey)
         End If
     End Sub
 
-    Private Sub HandleFifthShortcutKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtpDatePrint.KeyDown
+    Private Sub dtpDatePrint_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtpDatePrint.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = CTrue
             SendKeys.Send(STR_MAINBILL_NextControlKey)
@@ -157,7 +157,7 @@ Partial Public Class frmMainBill
         End If
     End Sub
 
-    Private Sub DeleteSelectedGridRow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMoveUp.Click
+    Private Sub btnMoveUp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMoveUp.Click
         Dim iColumn As Integer
         Dim dgvRow As DataGridViewRow
         Dim iRow As Integer

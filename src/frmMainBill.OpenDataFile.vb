@@ -10,7 +10,7 @@ Partial Public Class frmMainBill
     ''' is reported to the user and not rethrown, so whatever was loaded before the failing step
     ''' stays on screen.
     ''' </summary>
-    Private Sub ImportBillFileClick2(sender As Object, e As EventArgs) Handles btnBrowse.Click
+    Private Sub OpenBillFileClick(sender As Object, e As EventArgs) Handles btnBrowse.Click
         Dim ofd As OpenFileDialog
         Dim reader As DataTableReader
         Dim rowIndex As Integer

@@ -154,6 +154,6 @@ Partial Public Class frmMainBill
     End Sub
 
     Private Sub OnRefreshRequested(sender As Object, e As EventArgs) Handles itemEdit.Click
-        Me.ImportBillFileClick2(sender, e)
+        Me.OpenBillFileClick(sender, e)
     End Sub
 End Class

@@ -7,7 +7,7 @@ Partial Public Class frmMainBill
     ''' <summary>
     ''' Moves the selected bill line one place down.
     ''' </summary>
-    Private Sub btDelItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMoveDown.Click
+    Private Sub btnMoveDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMoveDown.Click
 
         If dgvData.RowCount = 0 Then
 

@@ -16,7 +16,7 @@ Partial Class frmSetting
         SingletonHolder024.Invoke(Me)
     End Sub
 
-    Private Sub OnKeyPressAcceptA(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
+    Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
         ' AscW gives the UTF-16 code unit of the character, so the stored Int32 must be a code
         ' unit, not a code-page value from Asc. Each handler reads its own pair of Int32 values, 4
         ' bytes apart: 9420 for the key, then 9424 for the flag.
@@ -30,7 +30,7 @@ Partial Class frmSetting
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptB(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox5.KeyPress
+    Private Sub TextBox5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox5.KeyPress
         ' Works like the first key-press handler, with the key read at 9428 and the flag at 9432.
         If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9428) Then
             InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9432) <> 0)
@@ -38,42 +38,42 @@ Partial Class frmSetting
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptC(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox6.KeyPress
+    Private Sub TextBox6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox6.KeyPress
         If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9436) Then
             InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9440) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptD(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox7.KeyPress
+    Private Sub TextBox7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox7.KeyPress
         If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9444) Then
             InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9448) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptE(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox8.KeyPress
+    Private Sub TextBox8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox8.KeyPress
         If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9452) Then
             InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9456) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptF(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox9.KeyPress
+    Private Sub TextBox9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox9.KeyPress
         If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9460) Then
             InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9464) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptG(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox10.KeyPress
+    Private Sub TextBox10_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox10.KeyPress
         If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9468) Then
             InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9472) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyDownAcceptA(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox1.KeyDown
+    Private Sub CheckBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox1.KeyDown
         ' This handler runs on key down, not key press, so the value compared is not a character.
         ' CInt turns the result of TenantSlot.Run into an Integer for the comparison with the
         ' stored value read at 9476.
@@ -85,7 +85,7 @@ Partial Class frmSetting
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptOrConvertA(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
+    Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
         If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9484) Then
             InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9488) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
@@ -99,7 +99,7 @@ Partial Class frmSetting
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptOrConvertB(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3.KeyPress
+    Private Sub TextBox3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3.KeyPress
         If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9492) Then
             InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9496) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
@@ -110,14 +110,14 @@ Partial Class frmSetting
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptH(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox11.KeyPress
+    Private Sub TextBox11_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox11.KeyPress
         If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9500) Then
             InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9504) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptOrConvertC(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox4.KeyPress
+    Private Sub TextBox4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox4.KeyPress
         If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9508) Then
             InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9512) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
@@ -128,7 +128,7 @@ Partial Class frmSetting
         End If
     End Sub
 
-    Private Sub OnKeyDownAcceptB(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox2.KeyDown
+    Private Sub CheckBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox2.KeyDown
         ' Works like the first key-down handler, with the key read at 9516 and the flag at 9520.
         If CInt(TenantSlot.Run(e)) = EmbeddedResource.ReadInt32(9516) Then
             Holder96.Run(e, EmbeddedResource.ReadInt32(9520) <> 0)
@@ -136,56 +136,56 @@ Partial Class frmSetting
         End If
     End Sub
 
-    Private Sub OnKeyDownAcceptC(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox3.KeyDown
+    Private Sub CheckBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox3.KeyDown
         If CInt(TenantSlot.Run(e)) = EmbeddedResource.ReadInt32(9524) Then
             Holder96.Run(e, EmbeddedResource.ReadInt32(9528) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptI(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox15.KeyPress
+    Private Sub TextBox15_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox15.KeyPress
         If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9532) Then
             InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9536) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptJ(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox16.KeyPress
+    Private Sub TextBox16_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox16.KeyPress
         If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9540) Then
             InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9544) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyDownAcceptD(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox4.KeyDown
+    Private Sub CheckBox4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox4.KeyDown
         If CInt(TenantSlot.Run(e)) = EmbeddedResource.ReadInt32(9548) Then
             Holder96.Run(e, EmbeddedResource.ReadInt32(9552) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyDownAcceptE(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox5.KeyDown
+    Private Sub CheckBox5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox5.KeyDown
         If CInt(TenantSlot.Run(e)) = EmbeddedResource.ReadInt32(9556) Then
             Holder96.Run(e, EmbeddedResource.ReadInt32(9560) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptK(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox17.KeyPress
+    Private Sub TextBox17_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox17.KeyPress
         If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9564) Then
             InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9568) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyDownAcceptF(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox6.KeyDown
+    Private Sub CheckBox6_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox6.KeyDown
         If CInt(TenantSlot.Run(e)) = EmbeddedResource.ReadInt32(9572) Then
             Holder96.Run(e, EmbeddedResource.ReadInt32(9576) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptOrConvertD(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox12.KeyPress
+    Private Sub TextBox12_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox12.KeyPress
         If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9580) Then
             InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9584) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
@@ -195,7 +195,7 @@ Partial Class frmSetting
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptOrConvertE(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox13.KeyPress
+    Private Sub TextBox13_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox13.KeyPress
         If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9588) Then
             InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9592) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
@@ -205,7 +205,7 @@ Partial Class frmSetting
         End If
     End Sub
 
-    Private Sub OnKeyPressAcceptOrConvertF(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox14.KeyPress
+    Private Sub TextBox14_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox14.KeyPress
         If AscW(InstanceHolder132.Invoke(e)) = EmbeddedResource.ReadInt32(9596) Then
             InstanceHolder042.Invoke(e, EmbeddedResource.ReadInt32(9600) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
@@ -215,7 +215,7 @@ Partial Class frmSetting
         End If
     End Sub
 
-    Private Sub OnKeyDownAcceptG(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox7.KeyDown
+    Private Sub CheckBox7_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox7.KeyDown
         If CInt(TenantSlot.Run(e)) = EmbeddedResource.ReadInt32(9604) Then
             Holder96.Run(e, EmbeddedResource.ReadInt32(9608) <> 0)
             SingletonHolder084.Apply(StringResourceTable.ReadString(7783))
