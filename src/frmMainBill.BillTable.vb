@@ -15,67 +15,67 @@ Partial Public Class frmMainBill
         Dim counter As Long
         Dim table As DataTable = DataTableFactory.Create()
         ImportContext.SqlText = StringResourceTable.ReadString(4687)
-        Dim columns As DataColumnCollection = Holder73.Invoke(table)
+        Dim columns As DataColumnCollection = DataTableColumnsAccessor.Invoke(table)
         ' Each column name comes from the same resource key that is used to read the matching
         ' field in the loop. Changing a key here without changing it there breaks the pairing
         ' between column and field.
-        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4732), TypeFromHandleResolver.Create(StringTypeHandle.GetTypeHandle()))
-        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4757), TypeFromHandleResolver.Create(StringTypeHandle.GetTypeHandle()))
-        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4770), TypeFromHandleResolver.Create(StringTypeHandle.GetTypeHandle()))
+        DataColumnAdder.Invoke(columns, StringResourceTable.ReadString(4732), TypeFromHandleResolver.Create(StringTypeHandle.GetTypeHandle()))
+        DataColumnAdder.Invoke(columns, StringResourceTable.ReadString(4757), TypeFromHandleResolver.Create(StringTypeHandle.GetTypeHandle()))
+        DataColumnAdder.Invoke(columns, StringResourceTable.ReadString(4770), TypeFromHandleResolver.Create(StringTypeHandle.GetTypeHandle()))
         ' Columns four to six, eight to ten and twelve to fourteen hold amounts as Double. Columns
         ' seven and eleven hold Boolean flags.
-        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4787), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
-        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4814), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
-        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4837), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
-        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4862), TypeFromHandleResolver.Create(BoolTypeHandle.GetTypeHandle()))
-        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4891), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
-        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4912), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
-        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4929), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
-        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4948), TypeFromHandleResolver.Create(BoolTypeHandle.GetTypeHandle()))
-        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4971), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
-        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4980), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
-        InstanceHolder108.Invoke(columns, StringResourceTable.ReadString(4989), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        DataColumnAdder.Invoke(columns, StringResourceTable.ReadString(4787), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        DataColumnAdder.Invoke(columns, StringResourceTable.ReadString(4814), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        DataColumnAdder.Invoke(columns, StringResourceTable.ReadString(4837), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        DataColumnAdder.Invoke(columns, StringResourceTable.ReadString(4862), TypeFromHandleResolver.Create(BoolTypeHandle.GetTypeHandle()))
+        DataColumnAdder.Invoke(columns, StringResourceTable.ReadString(4891), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        DataColumnAdder.Invoke(columns, StringResourceTable.ReadString(4912), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        DataColumnAdder.Invoke(columns, StringResourceTable.ReadString(4929), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        DataColumnAdder.Invoke(columns, StringResourceTable.ReadString(4948), TypeFromHandleResolver.Create(BoolTypeHandle.GetTypeHandle()))
+        DataColumnAdder.Invoke(columns, StringResourceTable.ReadString(4971), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        DataColumnAdder.Invoke(columns, StringResourceTable.ReadString(4980), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
+        DataColumnAdder.Invoke(columns, StringResourceTable.ReadString(4989), TypeFromHandleResolver.Create(DoubleTypeHandle.GetTypeHandle()))
         Dim values As Object()
         ' The connection is opened only when its state equals the stored value. Otherwise it is
         ' used as it is.
-        If CInt(RoomVault.Invoke(ImportContext.Connection)) = EmbeddedResource.ReadInt32(2996) Then ConnectionOpener.Invoke(ImportContext.Connection)
+        If CInt(ConnectionStateGetter.Invoke(ImportContext.Connection)) = EmbeddedResource.ReadInt32(2996) Then ConnectionOpener.Invoke(ImportContext.Connection)
         ' The command takes the query text that was stored in the context before the columns were
         ' built.
         ImportContext.Command = CommandFactory.Create(ImportContext.SqlText, ImportContext.Connection)
         ImportContext.Reader = ReaderFactory.Invoke(ImportContext.Command)
         counter = EmbeddedResource.ReadInt32(3000)
         Try
-            Do While InstanceHolder119.Invoke(ImportContext.Reader)
+            Do While DataReaderAdvance.Invoke(ImportContext.Reader)
                 ' Records that fail this check add no row.
-                If Holder1122.Invoke(ImportContext.Reader) Then
-                    Dim rows As DataRowCollection = RowSource.Invoke(table)
+                If DataReaderRowsCheck.Invoke(ImportContext.Reader) Then
+                    Dim rows As DataRowCollection = DataTableRowsAccessor.Invoke(table)
                     ' The array size must cover every index written below. Each index must match the
                     ' position of its column in the table.
                     values = ObjectArrayFactory.NewArray(EmbeddedResource.ReadInt32(3004))
-                    values(EmbeddedResource.ReadInt32(3008)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4732)))
-                    values(EmbeddedResource.ReadInt32(3012)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4757)))
-                    values(EmbeddedResource.ReadInt32(3016)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4770)))
+                    values(EmbeddedResource.ReadInt32(3008)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4732)))
+                    values(EmbeddedResource.ReadInt32(3012)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4757)))
+                    values(EmbeddedResource.ReadInt32(3016)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4770)))
                     ' Amount fields are read as text and placed into Double columns.
-                    values(EmbeddedResource.ReadInt32(3020)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4787)))
-                    values(EmbeddedResource.ReadInt32(3024)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4814)))
-                    values(EmbeddedResource.ReadInt32(3028)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4837)))
+                    values(EmbeddedResource.ReadInt32(3020)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4787)))
+                    values(EmbeddedResource.ReadInt32(3024)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4814)))
+                    values(EmbeddedResource.ReadInt32(3028)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4837)))
                     ' Flag fields go through an extra conversion before they are placed in the Boolean
                     ' column.
-                    values(EmbeddedResource.ReadInt32(3032)) = Singleton14.Invoke(Me, SingletonHolder140.Invoke(StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4862)))))
-                    values(EmbeddedResource.ReadInt32(3036)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4891)))
-                    values(EmbeddedResource.ReadInt32(3040)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4912)))
-                    values(EmbeddedResource.ReadInt32(3044)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4929)))
-                    values(EmbeddedResource.ReadInt32(3048)) = Singleton14.Invoke(Me, SingletonHolder140.Invoke(StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4948)))))
-                    values(EmbeddedResource.ReadInt32(3052)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4971)))
-                    values(EmbeddedResource.ReadInt32(3056)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4980)))
-                    values(EmbeddedResource.ReadInt32(3060)) = StringConverter2.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4989)))
-                    Holder83.Invoke(rows, values)
+                    values(EmbeddedResource.ReadInt32(3032)) = NumberToBooleanConverter.Invoke(Me, TextToByteConverter.Invoke(ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4862)))))
+                    values(EmbeddedResource.ReadInt32(3036)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4891)))
+                    values(EmbeddedResource.ReadInt32(3040)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4912)))
+                    values(EmbeddedResource.ReadInt32(3044)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4929)))
+                    values(EmbeddedResource.ReadInt32(3048)) = NumberToBooleanConverter.Invoke(Me, TextToByteConverter.Invoke(ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4948)))))
+                    values(EmbeddedResource.ReadInt32(3052)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4971)))
+                    values(EmbeddedResource.ReadInt32(3056)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4980)))
+                    values(EmbeddedResource.ReadInt32(3060)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4989)))
+                    DataRowAdder.Invoke(rows, values)
                 End If
                 counter = counter + EmbeddedResource.ReadInt32(3064)
             Loop
         Finally
-            PaymentHolder.Invoke(ImportContext.Reader)
-            BillingGate.Invoke(ImportContext.Command)
+            DataReaderCloser.Invoke(ImportContext.Reader)
+            ObjectDisposer.Invoke(ImportContext.Command)
         End Try
         Return table
     End Function

@@ -9,9 +9,9 @@ Partial Public Class frmMainBill
         ' Only this one dialog result runs the shutdown steps, in this order. Every other answer
         ' goes to the Else branch.
         If answer = EmbeddedResource.ReadInt32(4580) Then
-            BillingGate.Invoke(Me)
-            SingletonHolder024.Invoke(Me)
-            Holder26.Invoke()
+            ObjectDisposer.Invoke(Me)
+            FinalizeSuppressor.Invoke(Me)
+            ApplicationExiter.Invoke()
         Else
             ' The close is cancelled only when the stored value is nonzero.
             e.Cancel = EmbeddedResource.ReadInt32(4584) <> 0
@@ -31,16 +31,16 @@ Partial Public Class frmMainBill
             Case 5
                 ExportBillToSqlite(sender, e)
             Case 7
-                UtilitySlot.Run(Me)
+                FormRepainter.Run(Me)
         End Select
 
     End Sub
 
     Private Sub LoadBillForm(sender As Object, e As EventArgs) Handles MyBase.Load
         ' CByte throws OverflowException unless the charset value is between 0 and 255.
-        Holder59.Invoke(New Font(StringResourceTable.ReadString(854), EmbeddedResource.ReadSingle(4592), CType(EmbeddedResource.ReadInt32(4596), FontStyle), CType(EmbeddedResource.ReadInt32(4600), GraphicsUnit), CByte(EmbeddedResource.ReadInt32(4604))))
-        InstanceHolder106.Apply(Me, TextBuilder.Invoke(StringResourceTable.ReadString(5755), ChargeCache.Apply(TitleSource.Invoke(), EmbeddedResource.ReadInt32(4608), EmbeddedResource.ReadInt32(4612)), StringResourceTable.ReadString(5891)))
-        HeaderSlot.Apply(pcbUserHead, GuestHolder.Invoke())
+        MainFormFontSetter.Invoke(New Font(StringResourceTable.ReadString(854), EmbeddedResource.ReadSingle(4592), CType(EmbeddedResource.ReadInt32(4596), FontStyle), CType(EmbeddedResource.ReadInt32(4600), GraphicsUnit), CByte(EmbeddedResource.ReadInt32(4604))))
+        FormTextSetter.Apply(Me, ThreeStringConcatenator.Invoke(StringResourceTable.ReadString(5755), MidTextExtractor.Apply(ProductVersionGetter.Invoke(), EmbeddedResource.ReadInt32(4608), EmbeddedResource.ReadInt32(4612)), StringResourceTable.ReadString(5891)))
+        PictureBoxImageApplier.Apply(pcbUserHead, InformationIconImageFactory.Invoke())
         WindowState = CType(EmbeddedResource.ReadInt32(4616), FormWindowState)
         Me.cmbPaperSize.Items.Add(StringResourceTable.ReadString(5926))
         Me.cmbPaperSize.Items.Add(StringResourceTable.ReadString(5963))
@@ -53,7 +53,7 @@ Partial Public Class frmMainBill
         End With
 
         InitializeBillGrid()
-        InvoiceVault.Invoke(Me)
+        FormRefresher.Invoke(Me)
         FillPeriodItems()
         ConfigureToolbar()
         ' The date is set after the lists and toolbar are built.
@@ -144,7 +144,7 @@ Partial Public Class frmMainBill
         Viewer1.Toolbar.ToolStrip.Items.Add(btnImages)
         If File.Exists(Path.Combine(ImportContext.AppFolder, StringResourceTable.ReadString(6367))) Then btnImages.Image = Image.FromFile(Path.Combine(ImportContext.AppFolder, StringResourceTable.ReadString(6367)))
         AddHandler btnImages.Click, AddressOf ExportBillAsImages
-        ViewerSwitch.Apply(ViewerPart.Apply(Viewer1), EmbeddedResource.ReadInt32(4676) <> 0)
+        ToolStripVisibleSetter.Apply(ViewerToolStripAccessor.Apply(Viewer1), EmbeddedResource.ReadInt32(4676) <> 0)
     End Sub
 
 End Class

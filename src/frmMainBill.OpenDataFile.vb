@@ -17,138 +17,138 @@ Partial Public Class frmMainBill
         Dim adapter As SQLiteDataAdapter
         Dim ex As Exception
         Try
-            ofd = Holder124.Execute()
+            ofd = OpenFileDialogFactory.Execute()
             DialogFilterSetter.Invoke(ofd, StringResourceTable.ReadString(8195))
             DialogTitleSetter.Invoke(ofd, StringResourceTable.ReadString(8278))
-            LedgerVault.Invoke(ofd, StringResourceTable.ReadString(8309))
-            DialogPathSetter.Invoke(ofd, IniFile.NormalizeLineEndings(DefaultDialogFactory.Invoke()))
-            DialogCheckedSetter.Invoke(ofd, EmbeddedResource.ReadInt32(5660) <> 0)
+            DialogFileNameSetter.Invoke(ofd, StringResourceTable.ReadString(8309))
+            DialogInitialDirectorySetter.Invoke(ofd, IniFile.NormalizeLineEndings(StartupPathGetter.Invoke()))
+            DialogCheckFileExistsSetter.Invoke(ofd, EmbeddedResource.ReadInt32(5660) <> 0)
 
             Dim grid As DataGridViewX
             Dim periodTable As DataTable
 
             ' Only the confirmed dialog result loads a file. Any other result skips straight to
             ' the period list refresh below.
-            If Singleton23.Invoke(ofd) = EmbeddedResource.ReadInt32(5664) Then
-                InvoiceVault.Invoke(Me)
-                Holder67.Invoke(txtFileName, Holder111.Invoke(ofd))
+            If CommonDialogShower.Invoke(ofd) = EmbeddedResource.ReadInt32(5664) Then
+                FormRefresher.Invoke(Me)
+                ControlTextSetter.Invoke(txtFileName, DialogFileNameGetter.Invoke(ofd))
 
                 ' Deals with the connection still held from a previous file before OpenDatabase
                 ' replaces it on ImportContext.
-                If If(UtilityVault.Execute(ImportContext.Connection), 1, 0) = EmbeddedResource.ReadInt32(5668) Then
+                If If(ConnectionAssignedChecker.Execute(ImportContext.Connection), 1, 0) = EmbeddedResource.ReadInt32(5668) Then
                     ConnectionCloser.Invoke(ImportContext.Connection)
-                    VoucherVault.Invoke(ImportContext.Connection)
+                    ConnectionDisposer.Invoke(ImportContext.Connection)
                 End If
 
-                ImportContext.OpenDatabase(Holder111.Invoke(ofd))
+                ImportContext.OpenDatabase(DialogFileNameGetter.Invoke(ofd))
 
                 ' The state is checked before the first query. Opening is skipped when the
                 ' connection is already in the matching state.
-                If RoomVault.Invoke(ImportContext.Connection) = EmbeddedResource.ReadInt32(5672) Then ConnectionOpener.Invoke(ImportContext.Connection)
+                If ConnectionStateGetter.Invoke(ImportContext.Connection) = EmbeddedResource.ReadInt32(5672) Then ConnectionOpener.Invoke(ImportContext.Connection)
 
                 ' Runs against the newly opened file, before its bill rows are read into
                 ' ImportContext.BillTable.
                 If ProcessBillPayment() Then
-                    DialogResultReader.Invoke(ApplicationHost.Forms.PaymentForm)
-                    SettingsFlusher.Execute()
+                    ModalFormShower.Invoke(ApplicationHost.Forms.PaymentForm)
+                    PendingEventsProcessor.Execute()
                 End If
 
                 ImportContext.BillTable = DataTableFactory.Create()
-                adapter = UtilityCache.Execute(StringResourceTable.ReadString(8314), ImportContext.Connection)
+                adapter = DataAdapterFactory.Execute(StringResourceTable.ReadString(8314), ImportContext.Connection)
 
                 ' The Finally step on the adapter runs whether or not filling the bill table
                 ' throws.
                 Try
-                    DepositSlot.Invoke(adapter, ImportContext.BillTable)
+                    DataTableFiller.Invoke(adapter, ImportContext.BillTable)
                 Finally
-                    If If(adapter Is Nothing, 1, 0) = EmbeddedResource.ReadInt32(5676) Then Singleton55.Invoke(adapter)
+                    If If(adapter Is Nothing, 1, 0) = EmbeddedResource.ReadInt32(5676) Then AdapterDisposer.Invoke(adapter)
                 End Try
 
-                InstanceHolder027.Invoke(ControlContainer.Invoke(DepositGate.Invoke(Me)))
+                GridRowsClearer.Invoke(GridRowsAccessor.Invoke(MainBillGridAccessor.Invoke(Me)))
 
-                reader = Holder192.Invoke(ImportContext.BillTable)
+                reader = TableReaderFactory.Invoke(ImportContext.BillTable)
                 rowIndex = EmbeddedResource.ReadInt32(5680)
 
                 If ReaderRowsCheck.Invoke(reader) Then
                     ' Rows are added up front, one per bill table row, because the loop below only
                     ' writes into existing rows by index and never adds any.
-                    RowsAdder.Invoke(ControlContainer.Invoke(DepositGate.Invoke(Me)), InstanceHolder054.Invoke(RowSource.Invoke(ImportContext.BillTable)))
+                    RowsAdder.Invoke(GridRowsAccessor.Invoke(MainBillGridAccessor.Invoke(Me)), DataRowCountGetter.Invoke(DataTableRowsAccessor.Invoke(ImportContext.BillTable)))
 
                     ' Each reader record is written to the grid row at rowIndex. Reader order and
                     ' grid row order must therefore match.
                     While ReaderAdvance.Invoke(reader)
-                        grid = DepositGate.Invoke(Me)
-                        Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5684)), StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4732))))
-                        Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5688)), SingletonHolder088.Invoke(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4757)))))
-                        ' Most fields go through Holder222 with one of two resource strings before
-                        ' ReceiptSlot. Each column keeps its own pairing, so moving a field means
+                        grid = MainBillGridAccessor.Invoke(Me)
+                        CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5684)), ObjectToStringConverter.Invoke(TableReaderFieldReader.Invoke(reader, StringResourceTable.ReadString(4732))))
+                        CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5688)), TextTrimmer.Invoke(ObjectToStringConverter.Invoke(TableReaderFieldReader.Invoke(reader, StringResourceTable.ReadString(4757)))))
+                        ' Most fields go through NumericTextFormatter with one of two resource strings before
+                        ' ValueTextFormatter. Each column keeps its own pairing, so moving a field means
                         ' moving its string too.
-                        Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5692)), ReceiptSlot.Execute(Holder222.Execute(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4770))), StringResourceTable.ReadString(5599))))
-                        Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5696)), ReceiptSlot.Execute(Holder222.Execute(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4787))), StringResourceTable.ReadString(8357))))
-                        Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5700)), ReceiptSlot.Execute(Holder222.Execute(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4814))), StringResourceTable.ReadString(8357))))
-                        Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5704)), ReceiptSlot.Execute(Holder222.Execute(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4837))), StringResourceTable.ReadString(5599))))
+                        CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5692)), ValueTextFormatter.Execute(NumericTextFormatter.Execute(ObjectToStringConverter.Invoke(TableReaderFieldReader.Invoke(reader, StringResourceTable.ReadString(4770))), StringResourceTable.ReadString(5599))))
+                        CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5696)), ValueTextFormatter.Execute(NumericTextFormatter.Execute(ObjectToStringConverter.Invoke(TableReaderFieldReader.Invoke(reader, StringResourceTable.ReadString(4787))), StringResourceTable.ReadString(8357))))
+                        CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5700)), ValueTextFormatter.Execute(NumericTextFormatter.Execute(ObjectToStringConverter.Invoke(TableReaderFieldReader.Invoke(reader, StringResourceTable.ReadString(4814))), StringResourceTable.ReadString(8357))))
+                        CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5704)), ValueTextFormatter.Execute(NumericTextFormatter.Execute(ObjectToStringConverter.Invoke(TableReaderFieldReader.Invoke(reader, StringResourceTable.ReadString(4837))), StringResourceTable.ReadString(5599))))
 
                         ' Every record takes exactly one of the two branches. A value that does
                         ' not equal the compared number falls to the Else write.
-                        If ValueConverter.Execute(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4862)))) = EmbeddedResource.ReadInt32(5708) Then
-                            Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5712)), EmbeddedResource.ReadInt32(5716) <> 0)
+                        If TextToIntegerConverter.Execute(ObjectToStringConverter.Invoke(TableReaderFieldReader.Invoke(reader, StringResourceTable.ReadString(4862)))) = EmbeddedResource.ReadInt32(5708) Then
+                            CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5712)), EmbeddedResource.ReadInt32(5716) <> 0)
                         Else
-                            Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5720)), EmbeddedResource.ReadInt32(5724) <> 0)
+                            CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5720)), EmbeddedResource.ReadInt32(5724) <> 0)
                         End If
 
-                        Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5728)), ReceiptSlot.Execute(Holder222.Execute(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4891))), StringResourceTable.ReadString(8357))))
-                        Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5732)), ReceiptSlot.Execute(Holder222.Execute(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4912))), StringResourceTable.ReadString(8357))))
-                        Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5736)), ReceiptSlot.Execute(Holder222.Execute(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4929))), StringResourceTable.ReadString(5599))))
+                        CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5728)), ValueTextFormatter.Execute(NumericTextFormatter.Execute(ObjectToStringConverter.Invoke(TableReaderFieldReader.Invoke(reader, StringResourceTable.ReadString(4891))), StringResourceTable.ReadString(8357))))
+                        CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5732)), ValueTextFormatter.Execute(NumericTextFormatter.Execute(ObjectToStringConverter.Invoke(TableReaderFieldReader.Invoke(reader, StringResourceTable.ReadString(4912))), StringResourceTable.ReadString(8357))))
+                        CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5736)), ValueTextFormatter.Execute(NumericTextFormatter.Execute(ObjectToStringConverter.Invoke(TableReaderFieldReader.Invoke(reader, StringResourceTable.ReadString(4929))), StringResourceTable.ReadString(5599))))
 
-                        If ValueConverter.Execute(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4948)))) = EmbeddedResource.ReadInt32(5740) Then
-                            Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5744)), EmbeddedResource.ReadInt32(5748) <> 0)
+                        If TextToIntegerConverter.Execute(ObjectToStringConverter.Invoke(TableReaderFieldReader.Invoke(reader, StringResourceTable.ReadString(4948)))) = EmbeddedResource.ReadInt32(5740) Then
+                            CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5744)), EmbeddedResource.ReadInt32(5748) <> 0)
                         Else
-                            Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5752)), EmbeddedResource.ReadInt32(5756) <> 0)
+                            CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5752)), EmbeddedResource.ReadInt32(5756) <> 0)
                         End If
 
-                        Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5760)), ReceiptSlot.Execute(Holder222.Execute(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4971))), StringResourceTable.ReadString(5599))))
-                        Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5764)), ReceiptSlot.Execute(Holder222.Execute(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4980))), StringResourceTable.ReadString(5599))))
-                        Holder34.Invoke(Singleton39.Invoke(InstanceHolder034.Invoke(ColumnAccessor2.Invoke(ControlContainer.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5768)), ReceiptSlot.Execute(Holder222.Execute(StringConverter2.Invoke(Holder55.Invoke(reader, StringResourceTable.ReadString(4989))), StringResourceTable.ReadString(5599))))
+                        CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5760)), ValueTextFormatter.Execute(NumericTextFormatter.Execute(ObjectToStringConverter.Invoke(TableReaderFieldReader.Invoke(reader, StringResourceTable.ReadString(4971))), StringResourceTable.ReadString(5599))))
+                        CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5764)), ValueTextFormatter.Execute(NumericTextFormatter.Execute(ObjectToStringConverter.Invoke(TableReaderFieldReader.Invoke(reader, StringResourceTable.ReadString(4980))), StringResourceTable.ReadString(5599))))
+                        CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5768)), ValueTextFormatter.Execute(NumericTextFormatter.Execute(ObjectToStringConverter.Invoke(TableReaderFieldReader.Invoke(reader, StringResourceTable.ReadString(4989))), StringResourceTable.ReadString(5599))))
                         ' Advances once per record, so the next record lands on the next row.
                         rowIndex += EmbeddedResource.ReadInt32(5772)
                     End While
                 End If
 
                 ' Runs after the loop whether or not the reader had any rows.
-                RoomGate.Invoke(reader)
+                TableReaderCloser.Invoke(reader)
 
                 ' The state is checked again before the period query, after the bill load has used
                 ' the connection.
-                If RoomVault.Invoke(ImportContext.Connection) = EmbeddedResource.ReadInt32(5776) Then ConnectionOpener.Invoke(ImportContext.Connection)
+                If ConnectionStateGetter.Invoke(ImportContext.Connection) = EmbeddedResource.ReadInt32(5776) Then ConnectionOpener.Invoke(ImportContext.Connection)
 
-                ImportContext.PeriodAdapter = UtilityCache.Execute(StringResourceTable.ReadString(8386), ImportContext.Connection)
-                ImportContext.PeriodData = AccountSlot.Execute()
+                ImportContext.PeriodAdapter = DataAdapterFactory.Execute(StringResourceTable.ReadString(8386), ImportContext.Connection)
+                ImportContext.PeriodData = DataSetFactory.Execute()
                 DataSetFiller.Invoke(ImportContext.PeriodAdapter, ImportContext.PeriodData)
 
                 ' Both labels are read from rows of the first period table fetched by index. The
                 ' labels depend on that table having those rows.
-                periodTable = Holder38.Invoke(InstanceHolder103.Invoke(ImportContext.PeriodData), EmbeddedResource.ReadInt32(5780))
-                Holder28.Invoke(Label2, SingletonHolder061.Invoke("", StringConverter2.Invoke(InstanceHolder029.Invoke(ColumnCellGetter.Invoke(RowSource.Invoke(periodTable), EmbeddedResource.ReadInt32(5784)), StringResourceTable.ReadString(8429)))))
-                Holder67.Invoke(Label5, SingletonHolder061.Invoke("", StringConverter2.Invoke(InstanceHolder029.Invoke(ColumnCellGetter.Invoke(RowSource.Invoke(periodTable), EmbeddedResource.ReadInt32(5788)), StringResourceTable.ReadString(8448)))))
+                periodTable = DataTableByIndexGetter.Invoke(DataSetTablesAccessor.Invoke(ImportContext.PeriodData), EmbeddedResource.ReadInt32(5780))
+                ControlTextSetter.Invoke(Label2, TwoStringConcatenator.Invoke("", ObjectToStringConverter.Invoke(DataRowFieldGetter.Invoke(DataRowByIndexGetter.Invoke(DataTableRowsAccessor.Invoke(periodTable), EmbeddedResource.ReadInt32(5784)), StringResourceTable.ReadString(8429)))))
+                ControlTextSetter.Invoke(Label5, TwoStringConcatenator.Invoke("", ObjectToStringConverter.Invoke(DataRowFieldGetter.Invoke(DataRowByIndexGetter.Invoke(DataTableRowsAccessor.Invoke(periodTable), EmbeddedResource.ReadInt32(5788)), StringResourceTable.ReadString(8448)))))
 
                 ' The bill amounts are recalculated only after the grid rows and period labels are
                 ' filled, because the calculation works on the loaded data.
-                BillingGate.Invoke(ImportContext.PeriodAdapter)
+                ObjectDisposer.Invoke(ImportContext.PeriodAdapter)
                 CalculateBillAmounts()
             End If
 
             ' These run even when the dialog was cancelled, so the period list is refreshed on
             ' every call.
-            InstanceHolder076.Invoke(txtYear, cmbYear)
+            ControlTextCopier.Invoke(txtYear, cmbYear)
             FillPeriodItems()
-            InvoiceVault.Invoke(Me)
+            FormRefresher.Invoke(Me)
         Catch exc As Exception
-            ' The exception is passed on before the message box is shown. After that, BillingRef
+            ' The exception is passed on before the message box is shown. After that, ProjectErrorClearer
             ' runs instead of the exception being rethrown.
-            SingletonHolder136.Execute(exc)
+            ProjectErrorSetter.Execute(exc)
             ex = exc
-            MessageBoxService.Show(InstanceHolder005.Invoke(ex), StringResourceTable.ReadString(6475), CType(EmbeddedResource.ReadInt32(5792), MessageBoxButtons), CType(EmbeddedResource.ReadInt32(5796), MessageBoxIcon))
-            BillingRef.Execute()
+            MessageBoxService.Show(ExceptionMessageGetter.Invoke(ex), StringResourceTable.ReadString(6475), CType(EmbeddedResource.ReadInt32(5792), MessageBoxButtons), CType(EmbeddedResource.ReadInt32(5796), MessageBoxIcon))
+            ProjectErrorClearer.Execute()
         End Try
     End Sub
 End Class

@@ -112,56 +112,56 @@ Partial Public Class frmMainBill
             ' key is then rewritten from the control's own value, so the file holds what was
             ' actually applied.
             If IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), "") = "" Then
-                ReceiptCache.SetValue(cmbPaperSize, EmbeddedResource.ReadInt32(5032))
+                ComboBoxSelectedIndexSetter.SetValue(cmbPaperSize, EmbeddedResource.ReadInt32(5032))
                 IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), CStr(ToStringConverter.GetValue(cmbPaperSize)))
             ElseIf CDbl(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), "")) = EmbeddedResource.ReadDouble(5036) Then
-                ReceiptCache.SetValue(cmbPaperSize, EmbeddedResource.ReadInt32(5044))
+                ComboBoxSelectedIndexSetter.SetValue(cmbPaperSize, EmbeddedResource.ReadInt32(5044))
                 IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), CStr(ToStringConverter.GetValue(cmbPaperSize)))
             Else
                 ' CInt rounds fractional text to the nearest integer, with halves going to
                 ' even. For example, "2.5" gives 2 and "3.5" gives 4.
-                ReceiptCache.SetValue(cmbPaperSize, CInt(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), "")))
+                ComboBoxSelectedIndexSetter.SetValue(cmbPaperSize, CInt(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), "")))
             End If
 
             ' An empty key sets the toggle but writes nothing back, unlike the keys around it.
             ' A value matching neither table number leaves chkPrintCopy unchanged.
             If IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "") = "" Then
-                ToggleBox.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5056) <> 0)
+                CheckBoxValueSetter.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5056) <> 0)
             ElseIf CDbl(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "")) = EmbeddedResource.ReadDouble(5060) Then
-                ToggleBox.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5068) <> 0)
+                CheckBoxValueSetter.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5068) <> 0)
             ElseIf CDbl(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "")) = EmbeddedResource.ReadDouble(5072) Then
-                ToggleBox.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5080) <> 0)
+                CheckBoxValueSetter.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5080) <> 0)
             End If
             If IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "") = "" Then
-                ToggleBox.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5092) <> 0)
+                CheckBoxValueSetter.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5092) <> 0)
             ElseIf CDbl(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "")) = EmbeddedResource.ReadDouble(5096) Then
-                ToggleBox.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5104) <> 0)
+                CheckBoxValueSetter.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5104) <> 0)
             ElseIf CDbl(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "")) = EmbeddedResource.ReadDouble(5108) Then
-                ToggleBox.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5116) <> 0)
+                CheckBoxValueSetter.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5116) <> 0)
             End If
 
             ' Each recognised value sets three things together: the tab strip alignment, a
             ' rewritten key value and cmbTabAlign. Keep them in step when adding a case.
             If IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), "") = "" Then
-                LedgerBox.SetAlignment(SuperTabControl1, CType(EmbeddedResource.ReadInt32(5128), eTabStripAlignment))
+                TabAlignmentSetter.SetAlignment(SuperTabControl1, CType(EmbeddedResource.ReadInt32(5128), eTabStripAlignment))
                 IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(5132)))
-                ReceiptCache.SetValue(cmbTabAlign, EmbeddedResource.ReadInt32(5136))
+                ComboBoxSelectedIndexSetter.SetValue(cmbTabAlign, EmbeddedResource.ReadInt32(5136))
             ElseIf CDbl(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), "")) = EmbeddedResource.ReadDouble(5140) Then
-                LedgerBox.SetAlignment(SuperTabControl1, CType(EmbeddedResource.ReadInt32(5148), eTabStripAlignment))
+                TabAlignmentSetter.SetAlignment(SuperTabControl1, CType(EmbeddedResource.ReadInt32(5148), eTabStripAlignment))
                 IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(5152)))
-                ReceiptCache.SetValue(cmbTabAlign, EmbeddedResource.ReadInt32(5156))
+                ComboBoxSelectedIndexSetter.SetValue(cmbTabAlign, EmbeddedResource.ReadInt32(5156))
             ElseIf CDbl(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), "")) = EmbeddedResource.ReadDouble(5160) Then
-                LedgerBox.SetAlignment(SuperTabControl1, CType(EmbeddedResource.ReadInt32(5168), eTabStripAlignment))
+                TabAlignmentSetter.SetAlignment(SuperTabControl1, CType(EmbeddedResource.ReadInt32(5168), eTabStripAlignment))
                 IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(5172)))
-                ReceiptCache.SetValue(cmbTabAlign, EmbeddedResource.ReadInt32(5176))
+                ComboBoxSelectedIndexSetter.SetValue(cmbTabAlign, EmbeddedResource.ReadInt32(5176))
             ElseIf CDbl(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), "")) = EmbeddedResource.ReadDouble(5180) Then
-                LedgerBox.SetAlignment(SuperTabControl1, CType(EmbeddedResource.ReadInt32(5188), eTabStripAlignment))
+                TabAlignmentSetter.SetAlignment(SuperTabControl1, CType(EmbeddedResource.ReadInt32(5188), eTabStripAlignment))
                 IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(5192)))
-                ReceiptCache.SetValue(cmbTabAlign, EmbeddedResource.ReadInt32(5196))
+                ComboBoxSelectedIndexSetter.SetValue(cmbTabAlign, EmbeddedResource.ReadInt32(5196))
             ElseIf CDbl(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), "")) = EmbeddedResource.ReadDouble(5200) Then
-                LedgerBox.SetAlignment(SuperTabControl1, CType(EmbeddedResource.ReadInt32(5208), eTabStripAlignment))
+                TabAlignmentSetter.SetAlignment(SuperTabControl1, CType(EmbeddedResource.ReadInt32(5208), eTabStripAlignment))
                 IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6966), CStr(EmbeddedResource.ReadInt32(5212)))
-                ReceiptCache.SetValue(cmbTabAlign, EmbeddedResource.ReadInt32(5216))
+                ComboBoxSelectedIndexSetter.SetValue(cmbTabAlign, EmbeddedResource.ReadInt32(5216))
             End If
 
             ' This reads a third section. ReportText is assigned only on this path, so when

@@ -32,7 +32,7 @@ Partial Public Class frmMainBill
             CalculateBillAmounts()
         End If
         ' This runs for every column, not only after a removal.
-        InstanceHolder076.Invoke(txtYear, cmbYear)
+        ControlTextCopier.Invoke(txtYear, cmbYear)
     End Sub
 
     ''' <summary>
@@ -49,12 +49,12 @@ Partial Public Class frmMainBill
             If dgvData.Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(4164)).Value = (EmbeddedResource.ReadInt32(4168) <> 0) Then
                 firstCharge = CDbl(dgvData.Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(4176)).Value)
             Else
-                firstCharge = CDbl(Holder44.Invoke(Holder202.Invoke(dgvData.Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(4180)).Value, dgvData.Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(4184)).Value), dgvData.Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(4188)).Value))
+                firstCharge = CDbl(ObjectMultiplier.Invoke(ObjectSubtractor.Invoke(dgvData.Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(4180)).Value, dgvData.Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(4184)).Value), dgvData.Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(4188)).Value))
             End If
             If dgvData.Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(4192)).Value = (EmbeddedResource.ReadInt32(4196) <> 0) Then
                 secondCharge = CDbl(dgvData.Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(4204)).Value)
             Else
-                secondCharge = CDbl(Holder44.Invoke(Holder202.Invoke(dgvData.Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(4208)).Value, dgvData.Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(4212)).Value), dgvData.Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(4216)).Value))
+                secondCharge = CDbl(ObjectMultiplier.Invoke(ObjectSubtractor.Invoke(dgvData.Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(4208)).Value, dgvData.Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(4212)).Value), dgvData.Rows(rowIndex).Cells(EmbeddedResource.ReadInt32(4216)).Value))
             End If
             ' The extra cells are converted even when a switch below replaces them, so they must
             ' still hold convertible values.

@@ -3,7 +3,7 @@ Partial Public Class frmSetting
 
     Private Sub FilterKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         ' The range check's result is passed back with the same event args.
-        Support.InstanceHolder042.Invoke(e, Support.IniFile.IsInRange(Support.CharConverter.Convert(Support.InstanceHolder132.Invoke(e))))
+        Support.KeyPressHandledSetter.Invoke(e, Support.IniFile.IsInRange(Support.CharCodeConverter.Convert(Support.KeyCharGetter.Invoke(e))))
     End Sub
 
 End Class

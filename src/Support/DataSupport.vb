@@ -9,13 +9,13 @@ Public Class DataTableFactory
     End Function
 End Class
 
-Public Class Holder73
+Public Class DataTableColumnsAccessor
     Public Shared Function Invoke(table As DataTable) As DataColumnCollection
         Return table.Columns
     End Function
 End Class
 
-Public Class InstanceHolder108
+Public Class DataColumnAdder
     Public Shared Function Invoke(columns As DataColumnCollection, name As String, type As Type) As DataColumn
         Return columns.Add(name, type)
     End Function
@@ -27,55 +27,55 @@ Public Class BoolTypeHandle
     End Function
 End Class
 
-Public Class RowSource
+Public Class DataTableRowsAccessor
     Public Shared Function Invoke(table As DataTable) As DataRowCollection
         Return table.Rows
     End Function
 End Class
 
-Public Class Holder83
+Public Class DataRowAdder
     Public Shared Function Invoke(rows As DataRowCollection, values As Object()) As DataRow
         Return rows.Add(values)
     End Function
 End Class
 
-Public Class InstanceHolder054
+Public Class DataRowCountGetter
     Public Shared Function Invoke(rows As DataRowCollection) As Integer
         Return rows.Count
     End Function
 End Class
 
-Public Class ColumnCellGetter
+Public Class DataRowByIndexGetter
     Public Shared Function Invoke(rows As DataRowCollection, index As Integer) As DataRow
         Return rows(index)
     End Function
 End Class
 
-Public Class InstanceHolder029
+Public Class DataRowFieldGetter
     Public Shared Function Invoke(row As DataRow, name As String) As Object
         Return row(name)
     End Function
 End Class
 
-Public Class AccountSlot
+Public Class DataSetFactory
     Public Shared Function Execute() As DataSet
         Return New DataSet()
     End Function
 End Class
 
-Public Class InstanceHolder103
+Public Class DataSetTablesAccessor
     Public Shared Function Invoke(data As DataSet) As DataTableCollection
         Return data.Tables
     End Function
 End Class
 
-Public Class Holder38
+Public Class DataTableByIndexGetter
     Public Shared Function Invoke(tables As DataTableCollection, index As Integer) As DataTable
         Return tables(index)
     End Function
 End Class
 
-Public Class Holder192
+Public Class TableReaderFactory
     Public Shared Function Invoke(table As DataTable) As DataTableReader
         Return table.CreateDataReader()
     End Function
@@ -93,19 +93,19 @@ Public Class ReaderAdvance
     End Function
 End Class
 
-Public Class Holder55
+Public Class TableReaderFieldReader
     Public Shared Function Invoke(reader As DataTableReader, name As String) As Object
         Return reader(name)
     End Function
 End Class
 
-Public Class RoomGate
+Public Class TableReaderCloser
     Public Shared Sub Invoke(reader As DataTableReader)
         reader.Close()
     End Sub
 End Class
 
-Public Class RoomVault
+Public Class ConnectionStateGetter
     Public Shared Function Invoke(connection As SQLiteConnection) As ConnectionState
         Return connection.State
     End Function
@@ -123,13 +123,13 @@ Public Class ConnectionCloser
     End Sub
 End Class
 
-Public Class VoucherVault
+Public Class ConnectionDisposer
     Public Shared Sub Invoke(connection As SQLiteConnection)
         connection.Dispose()
     End Sub
 End Class
 
-Public Class UtilityVault
+Public Class ConnectionAssignedChecker
     Public Shared Function Execute(connection As SQLiteConnection) As Boolean
         Return connection IsNot Nothing
     End Function
@@ -147,13 +147,13 @@ Public Class ReaderFactory
     End Function
 End Class
 
-Public Class InstanceHolder119
+Public Class DataReaderAdvance
     Public Shared Function Invoke(reader As SQLiteDataReader) As Boolean
         Return reader.Read()
     End Function
 End Class
 
-Public Class Holder1122
+Public Class DataReaderRowsCheck
     Public Shared Function Invoke(reader As SQLiteDataReader) As Boolean
         Return reader.HasRows
     End Function
@@ -165,19 +165,19 @@ Public Class FieldReader
     End Function
 End Class
 
-Public Class PaymentHolder
+Public Class DataReaderCloser
     Public Shared Sub Invoke(reader As SQLiteDataReader)
         reader.Close()
     End Sub
 End Class
 
-Public Class UtilityCache
+Public Class DataAdapterFactory
     Public Shared Function Execute(sql As String, connection As SQLiteConnection) As SQLiteDataAdapter
         Return New SQLiteDataAdapter(sql, connection)
     End Function
 End Class
 
-Public Class DepositSlot
+Public Class DataTableFiller
     Public Shared Sub Invoke(adapter As SQLiteDataAdapter, table As DataTable)
         adapter.Fill(table)
     End Sub
@@ -189,26 +189,26 @@ Public Class DataSetFiller
     End Sub
 End Class
 
-Public Class Singleton55
+Public Class AdapterDisposer
     Public Shared Sub Invoke(adapter As SQLiteDataAdapter)
         adapter.Dispose()
     End Sub
 End Class
 
 ''' <summary>Disposes what it is given: a command, an adapter or a window.</summary>
-Public Class BillingGate
+Public Class ObjectDisposer
     Public Shared Sub Invoke(value As IDisposable)
         value.Dispose()
     End Sub
 End Class
 
-Public Class ControlContainer
+Public Class GridRowsAccessor
     Public Shared Function Invoke(grid As DataGridView) As DataGridViewRowCollection
         Return grid.Rows
     End Function
 End Class
 
-Public Class InstanceHolder027
+Public Class GridRowsClearer
     Public Shared Sub Invoke(rows As DataGridViewRowCollection)
         rows.Clear()
     End Sub
@@ -220,19 +220,19 @@ Public Class RowsAdder
     End Sub
 End Class
 
-Public Class ColumnAccessor2
+Public Class GridRowByIndexGetter
     Public Shared Function Invoke(rows As DataGridViewRowCollection, index As Integer) As DataGridViewRow
         Return rows(index)
     End Function
 End Class
 
-Public Class InstanceHolder034
+Public Class GridRowCellsAccessor
     Public Shared Function Invoke(row As DataGridViewRow) As DataGridViewCellCollection
         Return row.Cells
     End Function
 End Class
 
-Public Class Singleton39
+Public Class GridCellByIndexGetter
     Public Shared Function Invoke(cells As DataGridViewCellCollection, index As Integer) As DataGridViewCell
         Return cells(index)
     End Function
@@ -244,44 +244,44 @@ Public Class CellValueGetter
     End Function
 End Class
 
-Public Class Holder34
+Public Class CellValueSetter
     Public Shared Sub Invoke(cell As DataGridViewCell, value As Object)
         cell.Value = value
     End Sub
 End Class
 
 ''' <summary>A flag field's text as a number; the form maps it to a Boolean.</summary>
-Public Class Singleton14
+Public Class NumberToBooleanConverter
     Public Shared Function Invoke(form As frmMainBill, value As Byte) As Boolean
         Return form.Number2Boolean(value)
     End Function
 End Class
 
-Public Class ValueConverter
+Public Class TextToIntegerConverter
     Public Shared Function Execute(value As String) As Integer
         Return CInt(value)
     End Function
 End Class
 
-Public Class Holder222
+Public Class NumericTextFormatter
     Public Shared Function Execute(value As String, format As String) As String
         Return Strings.Format(Conversion.Val(value), format)
     End Function
 End Class
 
-Public Class Holder202
+Public Class ObjectSubtractor
     Public Shared Function Invoke(endValue As Object, startValue As Object) As Object
         Return Operators.SubtractObject(endValue, startValue)
     End Function
 End Class
 
-Public Class Holder44
+Public Class ObjectMultiplier
     Public Shared Function Invoke(quantity As Object, price As Object) As Object
         Return Operators.MultiplyObject(quantity, price)
     End Function
 End Class
 
-Public Class Holder124
+Public Class OpenFileDialogFactory
     Public Shared Function Execute() As OpenFileDialog
         Return New OpenFileDialog()
     End Function
@@ -299,62 +299,62 @@ Public Class DialogTitleSetter
     End Sub
 End Class
 
-Public Class LedgerVault
+Public Class DialogFileNameSetter
     Public Shared Sub Invoke(dialog As FileDialog, value As String)
         dialog.FileName = value
     End Sub
 End Class
 
-Public Class DialogPathSetter
+Public Class DialogInitialDirectorySetter
     Public Shared Sub Invoke(dialog As FileDialog, value As String)
         dialog.InitialDirectory = value
     End Sub
 End Class
 
-Public Class DialogCheckedSetter
+Public Class DialogCheckFileExistsSetter
     Public Shared Sub Invoke(dialog As FileDialog, value As Boolean)
         dialog.CheckFileExists = value
     End Sub
 End Class
 
-Public Class Singleton23
+Public Class CommonDialogShower
     Public Shared Function Invoke(dialog As CommonDialog) As DialogResult
         Return dialog.ShowDialog()
     End Function
 End Class
 
-Public Class Holder111
+Public Class DialogFileNameGetter
     Public Shared Function Invoke(dialog As FileDialog) As String
         Return dialog.FileName
     End Function
 End Class
 
-Public Class DialogResultReader
+Public Class ModalFormShower
     Public Shared Function Invoke(form As Form) As DialogResult
         Return form.ShowDialog()
     End Function
 End Class
 
 ''' <summary>Lets the window finish what is pending after a settings dialog.</summary>
-Public Class SettingsFlusher
+Public Class PendingEventsProcessor
     Public Shared Sub Execute()
         Application.DoEvents()
     End Sub
 End Class
 
-Public Class SingletonHolder136
+Public Class ProjectErrorSetter
     Public Shared Sub Execute(ex As Exception)
         ProjectData.SetProjectError(ex)
     End Sub
 End Class
 
-Public Class BillingRef
+Public Class ProjectErrorClearer
     Public Shared Sub Execute()
         ProjectData.ClearProjectError()
     End Sub
 End Class
 
-Public Class InstanceHolder005
+Public Class ExceptionMessageGetter
     Public Shared Function Invoke(ex As Exception) As String
         Return ex.Message
     End Function
@@ -366,19 +366,13 @@ Public Class MessageBoxService
     End Function
 End Class
 
-Public Class Holder28
+Public Class ControlTextSetter
     Public Shared Sub Invoke(control As Control, value As String)
         control.Text = value
     End Sub
 End Class
 
-Public Class Holder67
-    Public Shared Sub Invoke(control As Control, value As String)
-        control.Text = value
-    End Sub
-End Class
-
-Public Class InstanceHolder076
+Public Class ControlTextCopier
     Public Shared Sub Invoke(target As Control, source As Control)
         target.Text = source.Text
     End Sub

@@ -2,20 +2,20 @@ Imports DevComponents.DotNetBar.Controls
 
 Namespace Support
 ''' <summary>The main window's bills grid.</summary>
-Public Class DepositGate
+Public Class MainBillGridAccessor
     Public Shared Function Invoke(form As frmMainBill) As DataGridViewX
         Return form.dgvData
     End Function
 End Class
 
 ''' <summary>Repaints the main window.</summary>
-Public Class InvoiceVault
+Public Class FormRefresher
     Public Shared Sub Invoke(form As Form)
         form.Refresh()
     End Sub
 End Class
 
-Public Class InstanceHolder006
+Public Class GridColumnsAccessor
     Public Shared Function Invoke(grid As DataGridView) As DataGridViewColumnCollection
         Return grid.Columns
     End Function
@@ -39,31 +39,31 @@ Public Class ColumnArrayFactory
     End Function
 End Class
 
-Public Class Holder114
+Public Class GridColumnByIndexGetter
     Public Shared Function Invoke(columns As DataGridViewColumnCollection, index As Integer) As DataGridViewColumn
         Return columns(index)
     End Function
 End Class
 
-Public Class InstanceHolder141
+Public Class GridAllowUserToAddRowsSetter
     Public Shared Sub Invoke(grid As DataGridView, value As Boolean)
         grid.AllowUserToAddRows = value
     End Sub
 End Class
 
-Public Class LeaseGate
+Public Class GridAllowUserToDeleteRowsSetter
     Public Shared Sub Invoke(grid As DataGridView, value As Boolean)
         grid.AllowUserToDeleteRows = value
     End Sub
 End Class
 
-Public Class Holder56
+Public Class GridAllowUserToResizeRowsSetter
     Public Shared Sub Invoke(grid As DataGridView, value As Boolean)
         grid.AllowUserToResizeRows = value
     End Sub
 End Class
 
-Public Class InstanceHolder092
+Public Class GridMultiSelectSetter
     Public Shared Sub Invoke(grid As DataGridView, value As Boolean)
         grid.MultiSelect = value
     End Sub
@@ -93,49 +93,49 @@ Public Class GridFontSetter
     End Sub
 End Class
 
-Public Class OccupancyBox
+Public Class FontFactory
     Public Shared Function Create(familyName As String, emSize As Single) As Font
         Return New Font(familyName, emSize)
     End Function
 End Class
 
-Public Class Singleton51
+Public Class GridRowTemplateAccessor
     Public Shared Function Invoke(grid As DataGridView) As DataGridViewRow
         Return grid.RowTemplate
     End Function
 End Class
 
-Public Class InstanceHolder122
+Public Class RowHeightSetter
     Public Shared Sub Invoke(row As DataGridViewRow, value As Integer)
         row.Height = value
     End Sub
 End Class
 
-Public Class Holder121
+Public Class RowMinimumHeightSetter
     Public Shared Sub Invoke(row As DataGridViewRow, value As Integer)
         row.MinimumHeight = value
     End Sub
 End Class
 
-Public Class Holder77
+Public Class GridColumnHeadersHeightSetter
     Public Shared Sub Invoke(grid As DataGridView, value As Integer)
         grid.ColumnHeadersHeight = value
     End Sub
 End Class
 
-Public Class Singleton18
+Public Class GridAutoSizeColumnsModeSetter
     Public Shared Sub Invoke(grid As DataGridView, value As DataGridViewAutoSizeColumnsMode)
         grid.AutoSizeColumnsMode = value
     End Sub
 End Class
 
-Public Class Holder88
+Public Class GridAlternatingRowsStyleAccessor
     Public Shared Function Invoke(grid As DataGridView) As DataGridViewCellStyle
         Return grid.AlternatingRowsDefaultCellStyle
     End Function
 End Class
 
-Public Class Singleton06
+Public Class GridColumnHeadersStyleAccessor
     Public Shared Function Invoke(grid As DataGridView) As DataGridViewCellStyle
         Return grid.ColumnHeadersDefaultCellStyle
     End Function
@@ -147,49 +147,49 @@ Public Class GridCellStyleAccessor
     End Function
 End Class
 
-Public Class MeterHolder
+Public Class CellStyleBackColorSetter
     Public Shared Sub Invoke(style As DataGridViewCellStyle, value As Color)
         style.BackColor = value
     End Sub
 End Class
 
-Public Class Singleton04
+Public Class CellStyleForeColorSetter
     Public Shared Sub Invoke(style As DataGridViewCellStyle, value As Color)
         style.ForeColor = value
     End Sub
 End Class
 
-Public Class VoucherSlot
+Public Class CellStyleSelectionBackColorSetter
     Public Shared Sub Invoke(style As DataGridViewCellStyle, value As Color)
         style.SelectionBackColor = value
     End Sub
 End Class
 
-Public Class Holder82
+Public Class CellStyleFontSetter
     Public Shared Sub Invoke(style As DataGridViewCellStyle, value As Font)
         style.Font = value
     End Sub
 End Class
 
-Public Class PaymentCache
+Public Class ControlLightColorFactory
     Public Shared Function Create() As Color
         Return SystemColors.ControlLight
     End Function
 End Class
 
-Public Class BillingCache
+Public Class ControlColorFactory
     Public Shared Function Create() As Color
         Return SystemColors.Control
     End Function
 End Class
 
-Public Class AlternateBackColorFactory
+Public Class ControlTextColorFactory
     Public Shared Function Create() As Color
         Return SystemColors.ControlText
     End Function
 End Class
 
-Public Class WalletSlot
+Public Class TextBoxColumnFactory
     Public Shared Function Create() As DataGridViewTextBoxColumn
         Return New DataGridViewTextBoxColumn()
     End Function
@@ -213,37 +213,37 @@ Public Class IntegerInputColumnFactory
     End Function
 End Class
 
-Public Class SingletonHolder093
+Public Class ButtonXColumnFactory
     Public Shared Function Create() As DataGridViewButtonXColumn
         Return New DataGridViewButtonXColumn()
     End Function
 End Class
 
-Public Class ReservationCache
+Public Class ColumnNameSetter
     Public Shared Sub Invoke(column As DataGridViewColumn, value As String)
         column.Name = value
     End Sub
 End Class
 
-Public Class RoomSlot
+Public Class ColumnHeaderTextSetter
     Public Shared Sub Invoke(column As DataGridViewColumn, value As String)
         column.HeaderText = value
     End Sub
 End Class
 
-Public Class InstanceHolder013
+Public Class ColumnReadOnlySetter
     Public Shared Sub Invoke(column As DataGridViewColumn, value As Boolean)
         column.ReadOnly = value
     End Sub
 End Class
 
-Public Class ButtonStateController
+Public Class ColumnVisibleSetter
     Public Shared Sub Invoke(column As DataGridViewColumn, value As Boolean)
         column.Visible = value
     End Sub
 End Class
 
-Public Class PaymentSlot
+Public Class ColumnDisplayIndexSetter
     Public Shared Sub Invoke(column As DataGridViewColumn, value As Integer)
         column.DisplayIndex = value
     End Sub
@@ -261,7 +261,7 @@ Public Class ColumnMinimumWidthSetter
     End Sub
 End Class
 
-Public Class InstanceHolder057
+Public Class ColumnValueTypeSetter
     Public Shared Sub Invoke(column As DataGridViewColumn, value As Type)
         column.ValueType = value
     End Sub
@@ -273,37 +273,25 @@ Public Class HeaderCellAccessor
     End Function
 End Class
 
-Public Class MeterSlot
+Public Class CellStyleAccessor
     Public Shared Function Invoke(cell As DataGridViewCell) As DataGridViewCellStyle
         Return cell.Style
     End Function
 End Class
 
-Public Class Holder42
+Public Class ColumnDefaultCellStyleAccessor
     Public Shared Function Invoke(column As DataGridViewColumn) As DataGridViewCellStyle
         Return column.DefaultCellStyle
     End Function
 End Class
 
-Public Class InstanceHolder117
-    Public Shared Function Invoke(column As DataGridViewColumn) As DataGridViewCellStyle
-        Return column.DefaultCellStyle
-    End Function
-End Class
-
-Public Class ButtonHeaderCellStyleAccessor
-    Public Shared Function Invoke(column As DataGridViewColumn) As DataGridViewCellStyle
-        Return column.DefaultCellStyle
-    End Function
-End Class
-
-Public Class Holder104
+Public Class CellStyleAlignmentSetter
     Public Shared Sub Invoke(style As DataGridViewCellStyle, value As DataGridViewContentAlignment)
         style.Alignment = value
     End Sub
 End Class
 
-Public Class Singleton07
+Public Class CellStyleWrapModeSetter
     Public Shared Sub Invoke(style As DataGridViewCellStyle, value As DataGridViewTriState)
         style.WrapMode = value
     End Sub
@@ -315,13 +303,13 @@ Public Class CellStyleFormatSetter
     End Sub
 End Class
 
-Public Class Holder79
+Public Class DoubleDisplayFormatSetter
     Public Shared Sub Invoke(column As DataGridViewDoubleInputColumn, value As String)
         column.DisplayFormat = value
     End Sub
 End Class
 
-Public Class DoubleValueSetter
+Public Class DoubleMinSetter
     Public Shared Sub Invoke(column As DataGridViewDoubleInputColumn, value As Double)
         column.MinValue = value
     End Sub
@@ -339,7 +327,7 @@ Public Class ButtonColumnTextSetter
     End Sub
 End Class
 
-Public Class UtilityBox
+Public Class ButtonColumnUseTextSetter
     Public Shared Sub Invoke(column As DataGridViewButtonColumn, value As Boolean)
         column.UseColumnTextForButtonValue = value
     End Sub

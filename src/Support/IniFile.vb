@@ -21,22 +21,22 @@ Module IniFile
         ' The API writes into this string in place, so it must be filled to its full size
         ' beforehand; its length is passed as the size limit, and longer values come back cut
         ' short.
-        Dim buffer As String = Holder172.Invoke(EmbeddedResource.ReadInt32(9772))
+        Dim buffer As String = SpaceTextFactory.Invoke(EmbeddedResource.ReadInt32(9772))
         ' The returned count is the number of characters copied, without the terminating null; for
         ' a missing key it is the length of defaultValue.
-        length = GetPrivateProfileString(section, key, defaultValue, buffer, Proxy01.Invoke(buffer), fileName)
+        length = GetPrivateProfileString(section, key, defaultValue, buffer, TextLengthGetter.Invoke(buffer), fileName)
         ' Only the first length characters were written by the API, so the rest of the buffer must
         ' not reach the caller.
-        Return DepositCache.Invoke(buffer, CInt(length))
+        Return LeftTextTaker.Invoke(buffer, CInt(length))
     End Function
 
     Public Function NormalizeLineEndings(value As String) As String
-        value = Proxy02.Invoke(value)
+        value = TextTrimmer.Invoke(value)
         ' Nested calls run innermost first, so each replacement sees the output of the one before,
         ' and all three map to the same replacement text.
-        Dim result As String = InstanceHolder019.Invoke(InstanceHolder019.Invoke(InstanceHolder019.Invoke(value, StringResourceTable.ReadString(13478), StringResourceTable.ReadString(6563)), StringResourceTable.ReadString(13499), StringResourceTable.ReadString(6563)), StringResourceTable.ReadString(13524), StringResourceTable.ReadString(6563))
-        If If(Holder24.Invoke(Holder11.Invoke(result, EmbeddedResource.ReadInt32(9776)), StringResourceTable.ReadString(6563), EmbeddedResource.ReadInt32(9780) <> 0) = EmbeddedResource.ReadInt32(9784), 1, 0) = EmbeddedResource.ReadInt32(9788) Then
-            result = SingletonHolder061.Invoke(result, StringResourceTable.ReadString(6563))
+        Dim result As String = TextReplacer.Invoke(TextReplacer.Invoke(TextReplacer.Invoke(value, StringResourceTable.ReadString(13478), StringResourceTable.ReadString(6563)), StringResourceTable.ReadString(13499), StringResourceTable.ReadString(6563)), StringResourceTable.ReadString(13524), StringResourceTable.ReadString(6563))
+        If If(TextComparer.Invoke(RightTextTaker.Invoke(result, EmbeddedResource.ReadInt32(9776)), StringResourceTable.ReadString(6563), EmbeddedResource.ReadInt32(9780) <> 0) = EmbeddedResource.ReadInt32(9784), 1, 0) = EmbeddedResource.ReadInt32(9788) Then
+            result = TwoStringConcatenator.Invoke(result, StringResourceTable.ReadString(6563))
         End If
         Return result
     End Function
@@ -61,7 +61,7 @@ Module IniFile
             If value = EmbeddedResource.ReadInt32(9856) Then
                 ' The comparison method comes from a stored integer and must be a defined
                 ' CompareMethod value.
-                If Holder37.Invoke(text, StringResourceTable.ReadString(5629), CType(EmbeddedResource.ReadInt32(9860), CompareMethod)) > EmbeddedResource.ReadInt32(9864) Then
+                If TextPositionFinder.Invoke(text, StringResourceTable.ReadString(5629), CType(EmbeddedResource.ReadInt32(9860), CompareMethod)) > EmbeddedResource.ReadInt32(9864) Then
                     r = EmbeddedResource.ReadInt32(9868) <> 0
                 End If
             ElseIf Not (If(Not (value <> EmbeddedResource.ReadInt32(9872) AndAlso value <> EmbeddedResource.ReadInt32(9876)), EmbeddedResource.ReadInt32(9884), EmbeddedResource.ReadInt32(9880)) <> 0) Then
@@ -80,9 +80,9 @@ Module IniFile
         Dim i, u As Byte
         Dim c, s, e, r As String
         Dim args As Object()
-        If Proxy03.Invoke(value) < EmbeddedResource.ReadDouble(9896) Then
+        If LeadingNumberParser.Invoke(value) < EmbeddedResource.ReadDouble(9896) Then
             bIsCharEntity = EmbeddedResource.ReadInt32(9904) <> 0
-            value = InstanceHolder019.Invoke(value, StringResourceTable.ReadString(6580), "")
+            value = TextReplacer.Invoke(value, StringResourceTable.ReadString(6580), "")
         End If
         e = String.Empty
         r = ""
@@ -98,72 +98,72 @@ Module IniFile
         strEntity(EmbeddedResource.ReadInt32(9936)) = StringResourceTable.ReadString(13594)
         ' When the separator is present, value is split into c and s; otherwise all of value
         ' becomes c and s gets a fixed value.
-        If If(Holder37.Invoke(value, StringResourceTable.ReadString(5629), CType(EmbeddedResource.ReadInt32(9940), CompareMethod)) = EmbeddedResource.ReadInt32(9944), 1, 0) = EmbeddedResource.ReadInt32(9948) Then
-            temp = SingletonHolder111.Invoke(value, StringResourceTable.ReadString(5629), EmbeddedResource.ReadInt32(9952), CType(EmbeddedResource.ReadInt32(9956), CompareMethod))
+        If If(TextPositionFinder.Invoke(value, StringResourceTable.ReadString(5629), CType(EmbeddedResource.ReadInt32(9940), CompareMethod)) = EmbeddedResource.ReadInt32(9944), 1, 0) = EmbeddedResource.ReadInt32(9948) Then
+            temp = TextSplitter.Invoke(value, StringResourceTable.ReadString(5629), EmbeddedResource.ReadInt32(9952), CType(EmbeddedResource.ReadInt32(9956), CompareMethod))
             args = ObjectArrayFactory.NewArray(EmbeddedResource.ReadInt32(9960))
             args(EmbeddedResource.ReadInt32(9964)) = EmbeddedResource.ReadInt32(9968)
-            c = SingletonHolder050.Invoke(SingletonHolder035.Invoke(Holder112.Invoke(temp, args, NameListHolder.Value)))
+            c = ObjectToStringConverter.Invoke(ObjectToDoubleConverter.Invoke(LateIndexGetter.Invoke(temp, args, NoArgumentNames.Value)))
             args = ObjectArrayFactory.NewArray(EmbeddedResource.ReadInt32(9972))
             args(EmbeddedResource.ReadInt32(9976)) = EmbeddedResource.ReadInt32(9980)
-            s = Holder68.Invoke(Holder112.Invoke(temp, args, NameListHolder.Value))
+            s = ObjectToStringConverter.Invoke(LateIndexGetter.Invoke(temp, args, NoArgumentNames.Value))
         Else
-            c = SingletonHolder050.Invoke(SingletonHolder096.Invoke(value))
-            s = Holder04.Invoke(EmbeddedResource.ReadInt32(9984))
+            c = ObjectToStringConverter.Invoke(LeadingNumberParser.Invoke(value))
+            s = IntegerToStringConverter.Invoke(EmbeddedResource.ReadInt32(9984))
         End If
-        If If(Proxy01.Invoke(c) < EmbeddedResource.ReadInt32(9988), 1, 0) = EmbeddedResource.ReadInt32(9992) Then
+        If If(TextLengthGetter.Invoke(c) < EmbeddedResource.ReadInt32(9988), 1, 0) = EmbeddedResource.ReadInt32(9992) Then
             ' CByte throws OverflowException when this difference is negative or above 255, so c
             ' must be short enough and not shorter than the subtracted count.
-            u = CByte(Proxy01.Invoke(c) - EmbeddedResource.ReadInt32(9996))
+            u = CByte(TextLengthGetter.Invoke(c) - EmbeddedResource.ReadInt32(9996))
             For i = EmbeddedResource.ReadInt32(10000) To u Step EmbeddedResource.ReadInt32(10024)
-                If If(SingletonHolder096.Invoke(Proxy04.Invoke(c, i, EmbeddedResource.ReadInt32(10004))) = EmbeddedResource.ReadDouble(10008), 1, 0) = EmbeddedResource.ReadInt32(10016) Then
+                If If(LeadingNumberParser.Invoke(MidTextTaker.Invoke(c, i, EmbeddedResource.ReadInt32(10004))) = EmbeddedResource.ReadDouble(10008), 1, 0) = EmbeddedResource.ReadInt32(10016) Then
                     ' The index u - i falls as i moves right, so the last digit gets the lowest
                     ' slot and each earlier digit the next one up.
-                    e = TextBuilder.Invoke(e, DigitToText(SingletonHolder140.Invoke(Proxy04.Invoke(c, i, EmbeddedResource.ReadInt32(10020)))), strEntity(u - i))
+                    e = ThreeStringConcatenator.Invoke(e, DigitToText(TextToByteConverter.Invoke(MidTextTaker.Invoke(c, i, EmbeddedResource.ReadInt32(10020)))), strEntity(u - i))
                 End If
             Next
-            e = SingletonHolder061.Invoke(e, StringResourceTable.ReadString(13594))
+            e = TwoStringConcatenator.Invoke(e, StringResourceTable.ReadString(13594))
         End If
-        c = SingletonHolder088.Invoke(Holder11.Invoke(c, EmbeddedResource.ReadInt32(10028)))
-        For i = EmbeddedResource.ReadInt32(10032) To Proxy01.Invoke(c) Step EmbeddedResource.ReadInt32(10056)
-            If If(SingletonHolder096.Invoke(Proxy04.Invoke(c, i, EmbeddedResource.ReadInt32(10036))) = EmbeddedResource.ReadDouble(10040), 1, 0) = EmbeddedResource.ReadInt32(10048) Then
-                e = TextBuilder.Invoke(e, DigitToText(SingletonHolder140.Invoke(Proxy04.Invoke(c, i, EmbeddedResource.ReadInt32(10052)))), strEntity(Proxy01.Invoke(c) - i))
+        c = TextTrimmer.Invoke(RightTextTaker.Invoke(c, EmbeddedResource.ReadInt32(10028)))
+        For i = EmbeddedResource.ReadInt32(10032) To TextLengthGetter.Invoke(c) Step EmbeddedResource.ReadInt32(10056)
+            If If(LeadingNumberParser.Invoke(MidTextTaker.Invoke(c, i, EmbeddedResource.ReadInt32(10036))) = EmbeddedResource.ReadDouble(10040), 1, 0) = EmbeddedResource.ReadInt32(10048) Then
+                e = ThreeStringConcatenator.Invoke(e, DigitToText(TextToByteConverter.Invoke(MidTextTaker.Invoke(c, i, EmbeddedResource.ReadInt32(10052)))), strEntity(TextLengthGetter.Invoke(c) - i))
             End If
         Next
-        If Proxy01.Invoke(c) > EmbeddedResource.ReadInt32(10060) And Holder24.Invoke(Holder11.Invoke(e, EmbeddedResource.ReadInt32(10064)), StringResourceTable.ReadString(13603), EmbeddedResource.ReadInt32(10068) <> 0) = EmbeddedResource.ReadInt32(10072) Then
-            e = SingletonHolder061.Invoke(Proxy04.Invoke(e, EmbeddedResource.ReadInt32(10076), Proxy01.Invoke(e) - EmbeddedResource.ReadInt32(10080)), StringResourceTable.ReadString(13614))
+        If TextLengthGetter.Invoke(c) > EmbeddedResource.ReadInt32(10060) And TextComparer.Invoke(RightTextTaker.Invoke(e, EmbeddedResource.ReadInt32(10064)), StringResourceTable.ReadString(13603), EmbeddedResource.ReadInt32(10068) <> 0) = EmbeddedResource.ReadInt32(10072) Then
+            e = TwoStringConcatenator.Invoke(MidTextTaker.Invoke(e, EmbeddedResource.ReadInt32(10076), TextLengthGetter.Invoke(e) - EmbeddedResource.ReadInt32(10080)), StringResourceTable.ReadString(13614))
         End If
-        If If(SingletonHolder096.Invoke(s) = EmbeddedResource.ReadDouble(10084), 1, 0) = EmbeddedResource.ReadInt32(10092) Then
-            If Proxy01.Invoke(s) = EmbeddedResource.ReadInt32(10096) Then
-                r = TextBuilder.Invoke(r, DigitToText(SingletonHolder140.Invoke(Proxy04.Invoke(s, EmbeddedResource.ReadInt32(10100), EmbeddedResource.ReadInt32(10104)))), StringResourceTable.ReadString(13553))
+        If If(LeadingNumberParser.Invoke(s) = EmbeddedResource.ReadDouble(10084), 1, 0) = EmbeddedResource.ReadInt32(10092) Then
+            If TextLengthGetter.Invoke(s) = EmbeddedResource.ReadInt32(10096) Then
+                r = ThreeStringConcatenator.Invoke(r, DigitToText(TextToByteConverter.Invoke(MidTextTaker.Invoke(s, EmbeddedResource.ReadInt32(10100), EmbeddedResource.ReadInt32(10104)))), StringResourceTable.ReadString(13553))
             Else
-                For i = EmbeddedResource.ReadInt32(10108) To Proxy01.Invoke(s) Step EmbeddedResource.ReadInt32(10132)
-                    If If(SingletonHolder096.Invoke(Proxy04.Invoke(s, i, EmbeddedResource.ReadInt32(10112))) = EmbeddedResource.ReadDouble(10116), 1, 0) = EmbeddedResource.ReadInt32(10124) Then
-                        r = TextBuilder.Invoke(r, DigitToText(SingletonHolder140.Invoke(Proxy04.Invoke(s, i, EmbeddedResource.ReadInt32(10128)))), strEntity(Proxy01.Invoke(s) - i))
+                For i = EmbeddedResource.ReadInt32(10108) To TextLengthGetter.Invoke(s) Step EmbeddedResource.ReadInt32(10132)
+                    If If(LeadingNumberParser.Invoke(MidTextTaker.Invoke(s, i, EmbeddedResource.ReadInt32(10112))) = EmbeddedResource.ReadDouble(10116), 1, 0) = EmbeddedResource.ReadInt32(10124) Then
+                        r = ThreeStringConcatenator.Invoke(r, DigitToText(TextToByteConverter.Invoke(MidTextTaker.Invoke(s, i, EmbeddedResource.ReadInt32(10128)))), strEntity(TextLengthGetter.Invoke(s) - i))
                     End If
                 Next
             End If
         End If
-        If Holder24.Invoke(e, "", EmbeddedResource.ReadInt32(10136) <> 0) = EmbeddedResource.ReadInt32(10140) Then
+        If TextComparer.Invoke(e, "", EmbeddedResource.ReadInt32(10136) <> 0) = EmbeddedResource.ReadInt32(10140) Then
             e = StringResourceTable.ReadString(13623)
         End If
-        If If(SingletonHolder096.Invoke(s) = EmbeddedResource.ReadDouble(10144), 1, 0) = EmbeddedResource.ReadInt32(10152) Then
-            e = Proxy05.Invoke(e, StringResourceTable.ReadString(12145), r, StringResourceTable.ReadString(13634))
+        If If(LeadingNumberParser.Invoke(s) = EmbeddedResource.ReadDouble(10144), 1, 0) = EmbeddedResource.ReadInt32(10152) Then
+            e = FourStringConcatenator.Invoke(e, StringResourceTable.ReadString(12145), r, StringResourceTable.ReadString(13634))
         Else
-            e = SingletonHolder061.Invoke(e, StringResourceTable.ReadString(13647))
+            e = TwoStringConcatenator.Invoke(e, StringResourceTable.ReadString(13647))
         End If
         ' Each replacement works on the previous one's output, so reordering these four lines can
         ' change the text.
-        e = Proxy06.Invoke(e, StringResourceTable.ReadString(13662), StringResourceTable.ReadString(13553), EmbeddedResource.ReadInt32(10156), EmbeddedResource.ReadInt32(10160), CType(EmbeddedResource.ReadInt32(10164), CompareMethod))
-        e = Proxy06.Invoke(e, StringResourceTable.ReadString(13679), StringResourceTable.ReadString(13696), EmbeddedResource.ReadInt32(10168), EmbeddedResource.ReadInt32(10172), CType(EmbeddedResource.ReadInt32(10176), CompareMethod))
-        e = Proxy06.Invoke(e, StringResourceTable.ReadString(13711), StringResourceTable.ReadString(13724), EmbeddedResource.ReadInt32(10180), EmbeddedResource.ReadInt32(10184), CType(EmbeddedResource.ReadInt32(10188), CompareMethod))
-        e = Proxy06.Invoke(e, StringResourceTable.ReadString(13737), StringResourceTable.ReadString(13756), EmbeddedResource.ReadInt32(10192), EmbeddedResource.ReadInt32(10196), CType(EmbeddedResource.ReadInt32(10200), CompareMethod))
-        If Holder24.Invoke(e, StringResourceTable.ReadString(13647), EmbeddedResource.ReadInt32(10204) <> 0) = EmbeddedResource.ReadInt32(10208) Then
-            e = SingletonHolder061.Invoke(StringResourceTable.ReadString(13623), e)
+        e = RangedTextReplacer.Invoke(e, StringResourceTable.ReadString(13662), StringResourceTable.ReadString(13553), EmbeddedResource.ReadInt32(10156), EmbeddedResource.ReadInt32(10160), CType(EmbeddedResource.ReadInt32(10164), CompareMethod))
+        e = RangedTextReplacer.Invoke(e, StringResourceTable.ReadString(13679), StringResourceTable.ReadString(13696), EmbeddedResource.ReadInt32(10168), EmbeddedResource.ReadInt32(10172), CType(EmbeddedResource.ReadInt32(10176), CompareMethod))
+        e = RangedTextReplacer.Invoke(e, StringResourceTable.ReadString(13711), StringResourceTable.ReadString(13724), EmbeddedResource.ReadInt32(10180), EmbeddedResource.ReadInt32(10184), CType(EmbeddedResource.ReadInt32(10188), CompareMethod))
+        e = RangedTextReplacer.Invoke(e, StringResourceTable.ReadString(13737), StringResourceTable.ReadString(13756), EmbeddedResource.ReadInt32(10192), EmbeddedResource.ReadInt32(10196), CType(EmbeddedResource.ReadInt32(10200), CompareMethod))
+        If TextComparer.Invoke(e, StringResourceTable.ReadString(13647), EmbeddedResource.ReadInt32(10204) <> 0) = EmbeddedResource.ReadInt32(10208) Then
+            e = TwoStringConcatenator.Invoke(StringResourceTable.ReadString(13623), e)
         End If
         If If(bIsCharEntity, 1, 0) = EmbeddedResource.ReadInt32(10212) Then
             Return e
         Else
-            Return SingletonHolder061.Invoke(StringResourceTable.ReadString(13773), e)
+            Return TwoStringConcatenator.Invoke(StringResourceTable.ReadString(13773), e)
         End If
     End Function
 
@@ -200,7 +200,7 @@ Module IniFile
         ' GDI+ reports an unrecognised image format as OutOfMemoryException, so only that case is
         ' treated as not an image; other exceptions, such as a missing file, reach the caller.
         Try
-            Dim image As Image = SingletonHolder044.Invoke(fileName)
+            Dim image As Image = ImageFileLoader.Invoke(fileName)
             image.Dispose()
         Catch ex As OutOfMemoryException
             Return EmbeddedResource.ReadInt32(10216) <> 0

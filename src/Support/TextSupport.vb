@@ -1,31 +1,19 @@
 Imports Microsoft.VisualBasic.CompilerServices
 
 Namespace Support
-Public Class StringConverter2
+Public Class ObjectToStringConverter
     Public Shared Function Invoke(value As Object) As String
         Return Conversions.ToString(value)
     End Function
 End Class
 
-Public Class Holder68
-    Public Shared Function Invoke(value As Object) As String
-        Return Conversions.ToString(value)
-    End Function
-End Class
-
-Public Class SingletonHolder050
-    Public Shared Function Invoke(value As Object) As String
-        Return Conversions.ToString(value)
-    End Function
-End Class
-
-Public Class SingletonHolder035
+Public Class ObjectToDoubleConverter
     Public Shared Function Invoke(value As Object) As Double
         Return Conversions.ToDouble(value)
     End Function
 End Class
 
-Public Class Holder04
+Public Class IntegerToStringConverter
     Public Shared Function Invoke(value As Integer) As String
         Return Conversions.ToString(value)
     End Function
@@ -41,127 +29,115 @@ Public Class ToStringConverter
     End Function
 End Class
 
-Public Class SingletonHolder096
+Public Class LeadingNumberParser
     Public Shared Function Invoke(value As String) As Double
         Return Conversion.Val(value)
     End Function
 End Class
 
-Public Class Proxy03
-    Public Shared Function Invoke(value As String) As Double
-        Return Conversion.Val(value)
-    End Function
-End Class
-
-Public Class SingletonHolder140
+Public Class TextToByteConverter
     Public Shared Function Invoke(value As String) As Byte
         Return CByte(value)
     End Function
 End Class
 
-Public Class Proxy01
+Public Class TextLengthGetter
     Public Shared Function Invoke(value As String) As Integer
         Return Strings.Len(value)
     End Function
 End Class
 
-Public Class Proxy02
+Public Class TextTrimmer
     Public Shared Function Invoke(value As String) As String
         Return Strings.Trim(value)
     End Function
 End Class
 
-Public Class SingletonHolder088
-    Public Shared Function Invoke(value As String) As String
-        Return Strings.Trim(value)
-    End Function
-End Class
-
-Public Class Proxy04
+Public Class MidTextTaker
     Public Shared Function Invoke(value As String, start As Integer, length As Integer) As String
         Return Strings.Mid(value, start, length)
     End Function
 End Class
 
-Public Class ChargeCache
+Public Class MidTextExtractor
     Public Shared Function Apply(value As String, start As Integer, length As Integer) As String
         Return Strings.Mid(value, start, length)
     End Function
 End Class
 
-Public Class DepositCache
+Public Class LeftTextTaker
     Public Shared Function Invoke(value As String, length As Integer) As String
         Return Strings.Left(value, length)
     End Function
 End Class
 
-Public Class Holder11
+Public Class RightTextTaker
     Public Shared Function Invoke(value As String, length As Integer) As String
         Return Strings.Right(value, length)
     End Function
 End Class
 
-Public Class Holder172
+Public Class SpaceTextFactory
     Public Shared Function Invoke(length As Integer) As String
         Return Strings.Space(length)
     End Function
 End Class
 
-Public Class SingletonHolder061
+Public Class TwoStringConcatenator
     Public Shared Function Invoke(first As String, second As String) As String
         Return String.Concat(first, second)
     End Function
 End Class
 
-Public Class TextBuilder
+Public Class ThreeStringConcatenator
     Public Shared Function Invoke(first As String, second As String, third As String) As String
         Return String.Concat(first, second, third)
     End Function
 End Class
 
-Public Class Proxy05
+Public Class FourStringConcatenator
     Public Shared Function Invoke(first As String, second As String, third As String, fourth As String) As String
         Return String.Concat(first, second, third, fourth)
     End Function
 End Class
 
-Public Class InstanceHolder019
+Public Class TextReplacer
     Public Shared Function Invoke(value As String, find As String, replacement As String) As String
         Return Strings.Replace(value, find, replacement)
     End Function
 End Class
 
-Public Class Proxy06
+Public Class RangedTextReplacer
     Public Shared Function Invoke(value As String, find As String, replacement As String, start As Integer, count As Integer, compare As CompareMethod) As String
         Return Strings.Replace(value, find, replacement, start, count, compare)
     End Function
 End Class
 
-Public Class Holder37
+Public Class TextPositionFinder
     Public Shared Function Invoke(value As String, find As String, compare As CompareMethod) As Integer
         Return Strings.InStr(value, find, compare)
     End Function
 End Class
 
-Public Class SingletonHolder111
+Public Class TextSplitter
     Public Shared Function Invoke(value As String, delimiter As String, limit As Integer, compare As CompareMethod) As String()
         Return Strings.Split(value, delimiter, limit, compare)
     End Function
 End Class
 
-Public Class Holder24
+Public Class TextComparer
     Public Shared Function Invoke(left As String, right As String, textCompare As Boolean) As Integer
         Return Operators.CompareString(left, right, textCompare)
     End Function
 End Class
 
-Public Class Holder112
+Public Class LateIndexGetter
     Public Shared Function Invoke(instance As Object, arguments As Object(), argumentNames As String()) As Object
         Return NewLateBinding.LateIndexGet(instance, arguments, argumentNames)
     End Function
 End Class
 
-Public Class NameListHolder
+Public Class NoArgumentNames
     Public Shared ReadOnly Property Value As String()
         Get
             Return Nothing
@@ -181,13 +157,13 @@ Public Class StringArrayFactory
     End Function
 End Class
 
-Public Class Holder212
+Public Class CurrentTimeGetter
     Public Shared Function Invoke() As Date
         Return DateTime.Now
     End Function
 End Class
 
-Public Class ReceiptSlot
+Public Class ValueTextFormatter
     Public Shared Function Invoke(value As Object, format As String) As String
         Return Strings.Format(value, format)
     End Function
@@ -201,110 +177,98 @@ Public Class ReceiptSlot
     End Function
 End Class
 
-Public Class ObjectIndex
-    Public Shared Function Invoke(value As Object) As String
-        Return Conversions.ToString(value)
-    End Function
-End Class
-
-Public Class ObjectMath
-    Public Shared Function Invoke(value As String) As Double
-        Return Conversion.Val(value)
-    End Function
-End Class
-
-Public Class Holder91
+Public Class NumberRounder
     Public Shared Function Invoke(value As Double) As Double
         Return Math.Round(value)
     End Function
 End Class
 
-Public Class DefaultDialogFactory
+Public Class StartupPathGetter
     Public Shared Function Invoke() As String
         Return Application.StartupPath
     End Function
 End Class
 
-Public Class TitleSource
+Public Class ProductVersionGetter
     Public Shared Function Invoke() As String
         Return Application.ProductVersion
     End Function
 End Class
 
-Public Class InstanceHolder106
+Public Class FormTextSetter
     Public Shared Sub Apply(form As Form, value As String)
         form.Text = value
     End Sub
 End Class
 
-Public Class Holder59
+Public Class MainFormFontSetter
     Public Shared Sub Invoke(value As Font)
         ApplicationHost.Forms.MainForm.Font = value
     End Sub
 End Class
 
-Public Class HeaderSlot
+Public Class PictureBoxImageApplier
     Public Shared Sub Apply(picture As PictureBox, value As Image)
         picture.Image = value
     End Sub
 End Class
 
-Public Class GuestHolder
+Public Class InformationIconImageFactory
     Public Shared Function Invoke() As Image
         Return SystemIcons.Information.ToBitmap()
     End Function
 End Class
 
-Public Class SingletonHolder044
+Public Class ImageFileLoader
     Public Shared Function Invoke(fileName As String) As Image
         Return Image.FromFile(fileName)
     End Function
 End Class
 
-Public Class ReceiptCache
+Public Class ComboBoxSelectedIndexSetter
     Public Shared Sub SetValue(list As ComboBox, value As Integer)
         list.SelectedIndex = value
     End Sub
 End Class
 
-Public Class ToggleBox
+Public Class CheckBoxValueSetter
     Public Shared Sub SetValue(box As CheckBox, value As Boolean)
         box.Checked = value
     End Sub
 End Class
 
-Public Class LedgerBox
+Public Class TabAlignmentSetter
     Public Shared Sub SetAlignment(tabs As DevComponents.DotNetBar.SuperTabControl, value As DevComponents.DotNetBar.eTabStripAlignment)
         tabs.TabAlignment = value
     End Sub
 End Class
 
-Public Class ViewerPart
+Public Class ViewerToolStripAccessor
     Public Shared Function Apply(viewer As DataDynamics.ActiveReports.Viewer.Viewer) As ToolStrip
         Return viewer.Toolbar.ToolStrip
     End Function
 End Class
 
-Public Class ViewerSwitch
+Public Class ToolStripVisibleSetter
     Public Shared Sub Apply(strip As ToolStrip, value As Boolean)
         strip.Visible = value
     End Sub
 End Class
 
 ''' <summary>The closing steps' last call: the finalizer of what was disposed is not needed.</summary>
-Public Class SingletonHolder024
+Public Class FinalizeSuppressor
     Public Shared Sub Invoke(value As Object)
         GC.SuppressFinalize(value)
     End Sub
 End Class
 
-Public Class Holder26
+Public Class ApplicationExiter
     Public Shared Sub Invoke()
         Application.Exit()
     End Sub
 End Class
 
-Public Class UtilitySlot
+Public Class FormRepainter
     Public Shared Sub Run(form As Form)
         form.Refresh()
     End Sub
