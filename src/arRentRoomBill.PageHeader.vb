@@ -37,7 +37,7 @@ Partial Public Class arRentRoomBill
 
 	Private Sub PageHeaderFormat(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader.Format
 		lblAmount.Text = Format(_amount, StringResourceTable.ReadString(20776))
-		txtAmountText.Text = StringResourceTable.ReadString(21014) & IniFile.ParseDelimitedValue(CStr(_amount)) & StringResourceTable.ReadString(10686)
+		txtAmountText.Text = StringResourceTable.ReadString(21014) & IniFile.AmountToWords(CStr(_amount)) & StringResourceTable.ReadString(10686)
 		txtMuniName.Text = SettingsModule.Settings.CompanyName
 		txtAddress1.Text = SettingsModule.Settings.CompanyAddress
 		txtTel.Text = SettingsModule.Settings.CompanyPhone

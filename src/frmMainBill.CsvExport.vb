@@ -19,7 +19,7 @@ Partial Public Class frmMainBill
         With sfd
             .Filter = StringResourceTable.ReadString(8120)
             .Title = StringResourceTable.ReadString(8149)
-            .FileName = IniFile.NormalizeLineEndings(StartupPathGetter.Invoke())
+            .FileName = IniFile.NormalizeFolderPath(StartupPathGetter.Invoke())
             .CheckFileExists = False
         End With
         Dim q = From x In dgvData.Columns.Cast(Of DataGridViewColumn)() Select x.HeaderText

@@ -12,7 +12,7 @@ Partial Public Class frmMainBill
                 .Filter = "JSON|*.json"
                 .Title = "اختار الملف"
                 .FileName = StringResourceTable.ReadString(8309)
-                .InitialDirectory = IniFile.NormalizeLineEndings(Application.StartupPath)
+                .InitialDirectory = IniFile.NormalizeFolderPath(Application.StartupPath)
                 ' Only existing files can be chosen, so SQLite is never handed a new path to
                 ' create as an empty database.
                 .CheckFileExists = True

@@ -21,7 +21,7 @@ Partial Public Class frmMainBill
             DialogFilterSetter.Invoke(ofd, StringResourceTable.ReadString(8195))
             DialogTitleSetter.Invoke(ofd, StringResourceTable.ReadString(8278))
             DialogFileNameSetter.Invoke(ofd, StringResourceTable.ReadString(8309))
-            DialogInitialDirectorySetter.Invoke(ofd, IniFile.NormalizeLineEndings(StartupPathGetter.Invoke()))
+            DialogInitialDirectorySetter.Invoke(ofd, IniFile.NormalizeFolderPath(StartupPathGetter.Invoke()))
             DialogCheckFileExistsSetter.Invoke(ofd, EmbeddedResource.ReadInt32(5660) <> 0)
 
             Dim grid As DataGridViewX

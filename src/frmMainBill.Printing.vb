@@ -77,7 +77,7 @@ Partial Public Class frmMainBill
                 .Filter = " PDF |*.pdf"
                 .Title = "Export to PDF"
                 .FileName = ""
-                .InitialDirectory = IniFile.NormalizeLineEndings(Application.StartupPath)
+                .InitialDirectory = IniFile.NormalizeFolderPath(Application.StartupPath)
                 ' Restores the working directory after the dialog closes.
                 .RestoreDirectory = True
             End With

@@ -12,7 +12,7 @@ Partial Public Class frmSetting
     Private Sub SettingsFormLoad(sender As Object, e As EventArgs) Handles Me.Load
         ' The path is built once here and reused for the existence check and every read and write
         ' below.
-        _settingsFile = TwoStringConcatenator.Invoke(IniFile.NormalizeLineEndings(StartupPathGetter.Invoke()), StringResourceTable.ReadString(10858))
+        _settingsFile = TwoStringConcatenator.Invoke(IniFile.NormalizeFolderPath(StartupPathGetter.Invoke()), StringResourceTable.ReadString(10858))
         Dim pt As Point
         If FileExistsChecker.InvokeInstance(ComputerFileSystemAccessor.InvokeInstance(ApplicationHost.Computer), _settingsFile) Then
             ' Text fields 1 to 11 all come from one section. Each missing key shows as an empty

@@ -30,7 +30,7 @@ Module IniFile
         Return LeftTextTaker.Invoke(buffer, CInt(length))
     End Function
 
-    Public Function NormalizeLineEndings(value As String) As String
+    Public Function NormalizeFolderPath(value As String) As String
         value = TextTrimmer.Invoke(value)
         ' Nested calls run innermost first, so each replacement sees the output of the one before,
         ' and all three map to the same replacement text.
@@ -71,31 +71,31 @@ Module IniFile
         Return r
     End Function
 
-    Public Function ParseDelimitedValue(value As String) As String
+    Public Function AmountToWords(value As String) As String
         Dim temp As Object
-        Dim strEntity As String()
-        Dim bIsCharEntity As Boolean = EmbeddedResource.ReadInt32(9892) <> 0
+        Dim placeNames As String()
+        Dim signFlag As Boolean = EmbeddedResource.ReadInt32(9892) <> 0
         ' i and u are Byte, so every loop bound and index built from them must stay within 0 to
         ' 255.
         Dim i, u As Byte
         Dim c, s, e, r As String
         Dim args As Object()
         If LeadingNumberParser.Invoke(value) < EmbeddedResource.ReadDouble(9896) Then
-            bIsCharEntity = EmbeddedResource.ReadInt32(9904) <> 0
+            signFlag = EmbeddedResource.ReadInt32(9904) <> 0
             value = TextReplacer.Invoke(value, StringResourceTable.ReadString(6580), "")
         End If
         e = String.Empty
         r = ""
-        ' strEntity is indexed by a digit's distance from the end of its part, so a part longer
+        ' placeNames is indexed by a digit's distance from the end of its part, so a part longer
         ' than the array allows raises IndexOutOfRangeException in the loops below.
-        strEntity = StringArrayFactory.NewArray(EmbeddedResource.ReadInt32(9908))
-        strEntity(EmbeddedResource.ReadInt32(9912)) = ""
-        strEntity(EmbeddedResource.ReadInt32(9916)) = StringResourceTable.ReadString(13553)
-        strEntity(EmbeddedResource.ReadInt32(9920)) = StringResourceTable.ReadString(13560)
-        strEntity(EmbeddedResource.ReadInt32(9924)) = StringResourceTable.ReadString(13569)
-        strEntity(EmbeddedResource.ReadInt32(9928)) = StringResourceTable.ReadString(13576)
-        strEntity(EmbeddedResource.ReadInt32(9932)) = StringResourceTable.ReadString(13587)
-        strEntity(EmbeddedResource.ReadInt32(9936)) = StringResourceTable.ReadString(13594)
+        placeNames = StringArrayFactory.NewArray(EmbeddedResource.ReadInt32(9908))
+        placeNames(EmbeddedResource.ReadInt32(9912)) = ""
+        placeNames(EmbeddedResource.ReadInt32(9916)) = StringResourceTable.ReadString(13553)
+        placeNames(EmbeddedResource.ReadInt32(9920)) = StringResourceTable.ReadString(13560)
+        placeNames(EmbeddedResource.ReadInt32(9924)) = StringResourceTable.ReadString(13569)
+        placeNames(EmbeddedResource.ReadInt32(9928)) = StringResourceTable.ReadString(13576)
+        placeNames(EmbeddedResource.ReadInt32(9932)) = StringResourceTable.ReadString(13587)
+        placeNames(EmbeddedResource.ReadInt32(9936)) = StringResourceTable.ReadString(13594)
         ' When the separator is present, value is split into c and s; otherwise all of value
         ' becomes c and s gets a fixed value.
         If If(TextPositionFinder.Invoke(value, StringResourceTable.ReadString(5629), CType(EmbeddedResource.ReadInt32(9940), CompareMethod)) = EmbeddedResource.ReadInt32(9944), 1, 0) = EmbeddedResource.ReadInt32(9948) Then
@@ -118,7 +118,7 @@ Module IniFile
                 If If(LeadingNumberParser.Invoke(MidTextTaker.Invoke(c, i, EmbeddedResource.ReadInt32(10004))) = EmbeddedResource.ReadDouble(10008), 1, 0) = EmbeddedResource.ReadInt32(10016) Then
                     ' The index u - i falls as i moves right, so the last digit gets the lowest
                     ' slot and each earlier digit the next one up.
-                    e = ThreeStringConcatenator.Invoke(e, DigitToText(TextToByteConverter.Invoke(MidTextTaker.Invoke(c, i, EmbeddedResource.ReadInt32(10020)))), strEntity(u - i))
+                    e = ThreeStringConcatenator.Invoke(e, DigitToText(TextToByteConverter.Invoke(MidTextTaker.Invoke(c, i, EmbeddedResource.ReadInt32(10020)))), placeNames(u - i))
                 End If
             Next
             e = TwoStringConcatenator.Invoke(e, StringResourceTable.ReadString(13594))
@@ -126,7 +126,7 @@ Module IniFile
         c = TextTrimmer.Invoke(RightTextTaker.Invoke(c, EmbeddedResource.ReadInt32(10028)))
         For i = EmbeddedResource.ReadInt32(10032) To TextLengthGetter.Invoke(c) Step EmbeddedResource.ReadInt32(10056)
             If If(LeadingNumberParser.Invoke(MidTextTaker.Invoke(c, i, EmbeddedResource.ReadInt32(10036))) = EmbeddedResource.ReadDouble(10040), 1, 0) = EmbeddedResource.ReadInt32(10048) Then
-                e = ThreeStringConcatenator.Invoke(e, DigitToText(TextToByteConverter.Invoke(MidTextTaker.Invoke(c, i, EmbeddedResource.ReadInt32(10052)))), strEntity(TextLengthGetter.Invoke(c) - i))
+                e = ThreeStringConcatenator.Invoke(e, DigitToText(TextToByteConverter.Invoke(MidTextTaker.Invoke(c, i, EmbeddedResource.ReadInt32(10052)))), placeNames(TextLengthGetter.Invoke(c) - i))
             End If
         Next
         If TextLengthGetter.Invoke(c) > EmbeddedResource.ReadInt32(10060) And TextComparer.Invoke(RightTextTaker.Invoke(e, EmbeddedResource.ReadInt32(10064)), StringResourceTable.ReadString(13603), EmbeddedResource.ReadInt32(10068) <> 0) = EmbeddedResource.ReadInt32(10072) Then
@@ -138,7 +138,7 @@ Module IniFile
             Else
                 For i = EmbeddedResource.ReadInt32(10108) To TextLengthGetter.Invoke(s) Step EmbeddedResource.ReadInt32(10132)
                     If If(LeadingNumberParser.Invoke(MidTextTaker.Invoke(s, i, EmbeddedResource.ReadInt32(10112))) = EmbeddedResource.ReadDouble(10116), 1, 0) = EmbeddedResource.ReadInt32(10124) Then
-                        r = ThreeStringConcatenator.Invoke(r, DigitToText(TextToByteConverter.Invoke(MidTextTaker.Invoke(s, i, EmbeddedResource.ReadInt32(10128)))), strEntity(TextLengthGetter.Invoke(s) - i))
+                        r = ThreeStringConcatenator.Invoke(r, DigitToText(TextToByteConverter.Invoke(MidTextTaker.Invoke(s, i, EmbeddedResource.ReadInt32(10128)))), placeNames(TextLengthGetter.Invoke(s) - i))
                     End If
                 Next
             End If
@@ -160,7 +160,7 @@ Module IniFile
         If TextComparer.Invoke(e, StringResourceTable.ReadString(13647), EmbeddedResource.ReadInt32(10204) <> 0) = EmbeddedResource.ReadInt32(10208) Then
             e = TwoStringConcatenator.Invoke(StringResourceTable.ReadString(13623), e)
         End If
-        If If(bIsCharEntity, 1, 0) = EmbeddedResource.ReadInt32(10212) Then
+        If If(signFlag, 1, 0) = EmbeddedResource.ReadInt32(10212) Then
             Return e
         Else
             Return TwoStringConcatenator.Invoke(StringResourceTable.ReadString(13773), e)
@@ -169,7 +169,7 @@ Module IniFile
 
     Public Function DigitToText(digit As Byte) As String
         ' Any byte outside 0 to 9 matches no Case and returns String.Empty, so a non-digit adds
-        ' nothing but its strEntity entry.
+        ' nothing but its placeNames entry.
         Dim result As String = String.Empty
         Select Case digit
             Case 0
