@@ -14,7 +14,7 @@ Partial Public Class arRentRoomBill
         PaperKindSetter.Invoke(pageSettings, EmbeddedResource.ReadInt32(11588))
         ' Only print options 0 and 1 have a case. Any other value keeps only the setting applied
         ' just above.
-        Select Case ToStringConverter.Invoke(ApplicationHost.Forms.MainForm.PrintOption)
+        Select Case ObjectToStringConverter.Invoke(ApplicationHost.Forms.MainForm.PrintOption)
             Case 0
                 LeftMarginSetter.Invoke(MarginsAccessor.Invoke(pageSettings), SingleConverter.Convert(EmbeddedResource.ReadSingle(11592)))
                 RightMarginSetter.Invoke(MarginsAccessor.Invoke(pageSettings), EmbeddedResource.ReadSingle(11596))

@@ -31,7 +31,7 @@ Partial Public Class frmMainBill
             Case 5
                 ExportBillToSqlite(sender, e)
             Case 7
-                FormRepainter.Run(Me)
+                FormRefresher.Invoke(Me)
         End Select
 
     End Sub
@@ -39,8 +39,8 @@ Partial Public Class frmMainBill
     Private Sub LoadBillForm(sender As Object, e As EventArgs) Handles MyBase.Load
         ' CByte throws OverflowException unless the charset value is between 0 and 255.
         MainFormFontSetter.Invoke(New Font(StringResourceTable.ReadString(854), EmbeddedResource.ReadSingle(4592), CType(EmbeddedResource.ReadInt32(4596), FontStyle), CType(EmbeddedResource.ReadInt32(4600), GraphicsUnit), CByte(EmbeddedResource.ReadInt32(4604))))
-        FormTextSetter.Apply(Me, ThreeStringConcatenator.Invoke(StringResourceTable.ReadString(5755), MidTextExtractor.Apply(ProductVersionGetter.Invoke(), EmbeddedResource.ReadInt32(4608), EmbeddedResource.ReadInt32(4612)), StringResourceTable.ReadString(5891)))
-        PictureBoxImageApplier.Apply(pcbUserHead, InformationIconImageFactory.Invoke())
+        FormTextSetter.Apply(Me, ThreeStringConcatenator.Invoke(StringResourceTable.ReadString(5755), MidTextTaker.Invoke(ProductVersionGetter.Invoke(), EmbeddedResource.ReadInt32(4608), EmbeddedResource.ReadInt32(4612)), StringResourceTable.ReadString(5891)))
+        PictureBoxImageSetter.InvokeInstance(pcbUserHead, InformationIconImageFactory.Invoke())
         WindowState = CType(EmbeddedResource.ReadInt32(4616), FormWindowState)
         Me.cmbPaperSize.Items.Add(StringResourceTable.ReadString(5926))
         Me.cmbPaperSize.Items.Add(StringResourceTable.ReadString(5963))

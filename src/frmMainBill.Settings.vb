@@ -113,10 +113,10 @@ Partial Public Class frmMainBill
             ' actually applied.
             If IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), "") = "" Then
                 ComboBoxSelectedIndexSetter.SetValue(cmbPaperSize, EmbeddedResource.ReadInt32(5032))
-                IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), CStr(ToStringConverter.GetValue(cmbPaperSize)))
+                IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), CStr(ComboBoxSelectedIndexGetter.GetValue(cmbPaperSize)))
             ElseIf CDbl(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), "")) = EmbeddedResource.ReadDouble(5036) Then
                 ComboBoxSelectedIndexSetter.SetValue(cmbPaperSize, EmbeddedResource.ReadInt32(5044))
-                IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), CStr(ToStringConverter.GetValue(cmbPaperSize)))
+                IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6928), CStr(ComboBoxSelectedIndexGetter.GetValue(cmbPaperSize)))
             Else
                 ' CInt rounds fractional text to the nearest integer, with halves going to
                 ' even. For example, "2.5" gives 2 and "3.5" gives 4.
@@ -126,18 +126,18 @@ Partial Public Class frmMainBill
             ' An empty key sets the toggle but writes nothing back, unlike the keys around it.
             ' A value matching neither table number leaves chkPrintCopy unchanged.
             If IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "") = "" Then
-                CheckBoxValueSetter.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5056) <> 0)
+                CheckBoxCheckedSetter.InvokeInstance(chkPrintCopy, EmbeddedResource.ReadInt32(5056) <> 0)
             ElseIf CDbl(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "")) = EmbeddedResource.ReadDouble(5060) Then
-                CheckBoxValueSetter.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5068) <> 0)
+                CheckBoxCheckedSetter.InvokeInstance(chkPrintCopy, EmbeddedResource.ReadInt32(5068) <> 0)
             ElseIf CDbl(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "")) = EmbeddedResource.ReadDouble(5072) Then
-                CheckBoxValueSetter.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5080) <> 0)
+                CheckBoxCheckedSetter.InvokeInstance(chkPrintCopy, EmbeddedResource.ReadInt32(5080) <> 0)
             End If
             If IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "") = "" Then
-                CheckBoxValueSetter.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5092) <> 0)
+                CheckBoxCheckedSetter.InvokeInstance(chkPrintCopy, EmbeddedResource.ReadInt32(5092) <> 0)
             ElseIf CDbl(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "")) = EmbeddedResource.ReadDouble(5096) Then
-                CheckBoxValueSetter.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5104) <> 0)
+                CheckBoxCheckedSetter.InvokeInstance(chkPrintCopy, EmbeddedResource.ReadInt32(5104) <> 0)
             ElseIf CDbl(IniFile.ReadIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6947), "")) = EmbeddedResource.ReadDouble(5108) Then
-                CheckBoxValueSetter.SetValue(chkPrintCopy, EmbeddedResource.ReadInt32(5116) <> 0)
+                CheckBoxCheckedSetter.InvokeInstance(chkPrintCopy, EmbeddedResource.ReadInt32(5116) <> 0)
             End If
 
             ' Each recognised value sets three things together: the tab strip alignment, a

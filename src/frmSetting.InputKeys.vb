@@ -6,7 +6,7 @@ Partial Class frmSetting
     Private Sub OnSettingFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Runs on every load of the form. If this call throws, the error comes out of the Load
         ' event.
-        FormRepainter.Run(Me)
+        FormRefresher.Invoke(Me)
     End Sub
 
     Private Sub OnSettingFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed

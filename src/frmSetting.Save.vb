@@ -65,9 +65,9 @@ Partial Public Class frmSetting
             IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6592), StringResourceTable.ReadString(6798), IntegerToStringConverter.Invoke(EmbeddedResource.ReadInt32(9344)))
         End If
 
-        IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4971), TrimmedTextFormatter.Format(ControlTextGetter.GetValue(TextBox15)))
-        IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4980), TrimmedTextFormatter.Format(ControlTextGetter.GetValue(TextBox16)))
-        IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4989), TrimmedTextFormatter.Format(ControlTextGetter.GetValue(TextBox17)))
+        IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4971), TextTrimmer.Invoke(ControlTextGetter.GetValue(TextBox15)))
+        IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4980), TextTrimmer.Invoke(ControlTextGetter.GetValue(TextBox16)))
+        IniFile.WriteIniValue(_settingsFile, StringResourceTable.ReadString(6823), StringResourceTable.ReadString(4989), TextTrimmer.Invoke(ControlTextGetter.GetValue(TextBox17)))
 
         c = CheckBoxCheckedGetter.IsChecked(CheckBox5)
         If c Then
@@ -107,7 +107,7 @@ Partial Public Class frmSetting
         Dim formResult As DialogResult = ModalFormShower.Invoke(ApplicationHost.Forms.MainForm)
         PendingEventsProcessor.Execute()
         SettingsState.IsChanged = EmbeddedResource.ReadInt32(9408) <> 0
-        FormRepainter.Run(Me)
+        FormRefresher.Invoke(Me)
         Dim dgre As DialogResult = MessageBoxService.Show(StringResourceTable.ReadString(12659), StringResourceTable.ReadString(9414), CType(EmbeddedResource.ReadInt32(9412), MessageBoxButtons), CType(EmbeddedResource.ReadInt32(9416), MessageBoxIcon))
     End Sub
 

@@ -389,9 +389,9 @@ Partial Class frmSetting
         '
         'Button1
         '
-        ControlBackColorSetter.Apply(Me.Button1, SystemControlColor.GetValue())
+        ControlBackColorSetter.Apply(Me.Button1, ControlColorFactory.Create())
         Me.Button1.Font = New System.Drawing.Font(StringResourceTable.ReadString(1179), EmbeddedResource.ReadSingle(7760), CType(EmbeddedResource.ReadInt32(7764), System.Drawing.FontStyle), CType(EmbeddedResource.ReadInt32(7768), System.Drawing.GraphicsUnit), CByte(EmbeddedResource.ReadInt32(7772)))
-        Me.Button1.ForeColor = SystemControlTextColor.GetValue()
+        Me.Button1.ForeColor = ControlTextColorFactory.Create()
         Me.Button1.Image = CType(resources.GetObject(StringResourceTable.ReadString(11810)), System.Drawing.Image)
         Me.Button1.Location = New System.Drawing.Point(EmbeddedResource.ReadInt32(7776), EmbeddedResource.ReadInt32(7780))
         Me.Button1.Margin = New System.Windows.Forms.Padding(EmbeddedResource.ReadInt32(7784))
@@ -405,9 +405,9 @@ Partial Class frmSetting
         '
         'Button2
         '
-        ControlBackColorSetter.Apply(Me.Button2, SystemControlColor.GetValue())
+        ControlBackColorSetter.Apply(Me.Button2, ControlColorFactory.Create())
         Me.Button2.Font = New System.Drawing.Font(StringResourceTable.ReadString(1179), EmbeddedResource.ReadSingle(7812), CType(EmbeddedResource.ReadInt32(7816), System.Drawing.FontStyle), CType(EmbeddedResource.ReadInt32(7820), System.Drawing.GraphicsUnit), CByte(EmbeddedResource.ReadInt32(7824)))
-        Me.Button2.ForeColor = SystemControlTextColor.GetValue()
+        Me.Button2.ForeColor = ControlTextColorFactory.Create()
         Me.Button2.Image = CType(resources.GetObject(StringResourceTable.ReadString(11863)), System.Drawing.Image)
         Me.Button2.Location = New System.Drawing.Point(EmbeddedResource.ReadInt32(7828), EmbeddedResource.ReadInt32(7832))
         Me.Button2.Margin = New System.Windows.Forms.Padding(EmbeddedResource.ReadInt32(7836))
@@ -462,9 +462,9 @@ Partial Class frmSetting
         '
         'Button3
         '
-        ControlBackColorSetter.Apply(Me.Button3, SystemControlColor.GetValue())
+        ControlBackColorSetter.Apply(Me.Button3, ControlColorFactory.Create())
         Me.Button3.Font = New System.Drawing.Font(StringResourceTable.ReadString(854), EmbeddedResource.ReadSingle(7928), CType(EmbeddedResource.ReadInt32(7932), System.Drawing.FontStyle), CType(EmbeddedResource.ReadInt32(7936), System.Drawing.GraphicsUnit), CByte(EmbeddedResource.ReadInt32(7940)))
-        Me.Button3.ForeColor = SystemControlTextColor.GetValue()
+        Me.Button3.ForeColor = ControlTextColorFactory.Create()
         Me.Button3.Location = New System.Drawing.Point(EmbeddedResource.ReadInt32(7944), EmbeddedResource.ReadInt32(7948))
         Me.Button3.Name = StringResourceTable.ReadString(12008)
         Me.Button3.Size = New System.Drawing.Size(EmbeddedResource.ReadInt32(7952), EmbeddedResource.ReadInt32(7956))
@@ -474,9 +474,9 @@ Partial Class frmSetting
         '
         'Button4
         '
-        ControlBackColorSetter.Apply(Me.Button4, SystemControlColor.GetValue())
+        ControlBackColorSetter.Apply(Me.Button4, ControlColorFactory.Create())
         Me.Button4.Font = New System.Drawing.Font(StringResourceTable.ReadString(854), EmbeddedResource.ReadSingle(7968), CType(EmbeddedResource.ReadInt32(7972), System.Drawing.FontStyle), CType(EmbeddedResource.ReadInt32(7976), System.Drawing.GraphicsUnit), CByte(EmbeddedResource.ReadInt32(7980)))
-        Me.Button4.ForeColor = SystemControlTextColor.GetValue()
+        Me.Button4.ForeColor = ControlTextColorFactory.Create()
         Me.Button4.Location = New System.Drawing.Point(EmbeddedResource.ReadInt32(7984), EmbeddedResource.ReadInt32(7988))
         Me.Button4.Name = StringResourceTable.ReadString(12044)
         Me.Button4.Size = New System.Drawing.Size(EmbeddedResource.ReadInt32(7992), EmbeddedResource.ReadInt32(7996))

@@ -13,12 +13,6 @@ Public Class LeadingNumberToIntegerConverter
     End Function
 End Class
 
-Public Class TrimmedTextFormatter
-    Public Shared Function Format(value As String) As String
-        Return Strings.Trim(value)
-    End Function
-End Class
-
 Public Class CheckBoxCheckedGetter
     Public Shared Function IsChecked(box As CheckBox) As Boolean
         Return box.Checked
@@ -91,22 +85,10 @@ Public Class ControlLocationSetter
     End Sub
 End Class
 
-Public Class SystemControlColor
-    Public Shared Function GetValue() As Color
-        Return SystemColors.Control
-    End Function
-End Class
-
 Public Class ControlBackColorSetter
     Public Shared Sub Apply(control As Control, value As Color)
         control.BackColor = value
     End Sub
-End Class
-
-Public Class SystemControlTextColor
-    Public Shared Function GetValue() As Color
-        Return SystemColors.ControlText
-    End Function
 End Class
 
 Public Class ZoomSizeModeProvider

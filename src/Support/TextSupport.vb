@@ -19,11 +19,7 @@ Public Class IntegerToStringConverter
     End Function
 End Class
 
-Public Class ToStringConverter
-    Public Shared Function Invoke(value As Object) As String
-        Return Conversions.ToString(value)
-    End Function
-
+Public Class ComboBoxSelectedIndexGetter
     Public Shared Function GetValue(list As ComboBox) As Integer
         Return list.SelectedIndex
     End Function
@@ -55,12 +51,6 @@ End Class
 
 Public Class MidTextTaker
     Public Shared Function Invoke(value As String, start As Integer, length As Integer) As String
-        Return Strings.Mid(value, start, length)
-    End Function
-End Class
-
-Public Class MidTextExtractor
-    Public Shared Function Apply(value As String, start As Integer, length As Integer) As String
         Return Strings.Mid(value, start, length)
     End Function
 End Class
@@ -168,10 +158,6 @@ Public Class ValueTextFormatter
         Return Strings.Format(value, format)
     End Function
 
-    Public Shared Function Execute(value As Object) As String
-        Return Conversions.ToString(value)
-    End Function
-
     Public Shared Function ValueOrDefault(value As String, defaultValue As String) As String
         Return If(value = "", defaultValue, value)
     End Function
@@ -207,12 +193,6 @@ Public Class MainFormFontSetter
     End Sub
 End Class
 
-Public Class PictureBoxImageApplier
-    Public Shared Sub Apply(picture As PictureBox, value As Image)
-        picture.Image = value
-    End Sub
-End Class
-
 Public Class InformationIconImageFactory
     Public Shared Function Invoke() As Image
         Return SystemIcons.Information.ToBitmap()
@@ -228,12 +208,6 @@ End Class
 Public Class ComboBoxSelectedIndexSetter
     Public Shared Sub SetValue(list As ComboBox, value As Integer)
         list.SelectedIndex = value
-    End Sub
-End Class
-
-Public Class CheckBoxValueSetter
-    Public Shared Sub SetValue(box As CheckBox, value As Boolean)
-        box.Checked = value
     End Sub
 End Class
 
@@ -268,9 +242,4 @@ Public Class ApplicationExiter
     End Sub
 End Class
 
-Public Class FormRepainter
-    Public Shared Sub Run(form As Form)
-        form.Refresh()
-    End Sub
-End Class
 End Namespace
