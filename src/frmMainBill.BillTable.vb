@@ -42,7 +42,7 @@ Partial Public Class frmMainBill
         ' The command takes the query text that was stored in the context before the columns were
         ' built.
         ImportContext.Command = CommandFactory.Create(ImportContext.SqlText, ImportContext.Connection)
-        ImportContext.Reader = ReaderFactory.Invoke(ImportContext.Command)
+        ImportContext.Reader = DataReaderFactory.Invoke(ImportContext.Command)
         counter = EmbeddedResource.ReadInt32(3000)
         Try
             Do While DataReaderAdvance.Invoke(ImportContext.Reader)
@@ -52,23 +52,23 @@ Partial Public Class frmMainBill
                     ' The array size must cover every index written below. Each index must match the
                     ' position of its column in the table.
                     values = ObjectArrayFactory.NewArray(EmbeddedResource.ReadInt32(3004))
-                    values(EmbeddedResource.ReadInt32(3008)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4732)))
-                    values(EmbeddedResource.ReadInt32(3012)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4757)))
-                    values(EmbeddedResource.ReadInt32(3016)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4770)))
+                    values(EmbeddedResource.ReadInt32(3008)) = ObjectToStringConverter.Invoke(DataReaderFieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4732)))
+                    values(EmbeddedResource.ReadInt32(3012)) = ObjectToStringConverter.Invoke(DataReaderFieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4757)))
+                    values(EmbeddedResource.ReadInt32(3016)) = ObjectToStringConverter.Invoke(DataReaderFieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4770)))
                     ' Amount fields are read as text and placed into Double columns.
-                    values(EmbeddedResource.ReadInt32(3020)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4787)))
-                    values(EmbeddedResource.ReadInt32(3024)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4814)))
-                    values(EmbeddedResource.ReadInt32(3028)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4837)))
+                    values(EmbeddedResource.ReadInt32(3020)) = ObjectToStringConverter.Invoke(DataReaderFieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4787)))
+                    values(EmbeddedResource.ReadInt32(3024)) = ObjectToStringConverter.Invoke(DataReaderFieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4814)))
+                    values(EmbeddedResource.ReadInt32(3028)) = ObjectToStringConverter.Invoke(DataReaderFieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4837)))
                     ' Flag fields go through an extra conversion before they are placed in the Boolean
                     ' column.
-                    values(EmbeddedResource.ReadInt32(3032)) = NumberToBooleanConverter.Invoke(Me, TextToByteConverter.Invoke(ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4862)))))
-                    values(EmbeddedResource.ReadInt32(3036)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4891)))
-                    values(EmbeddedResource.ReadInt32(3040)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4912)))
-                    values(EmbeddedResource.ReadInt32(3044)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4929)))
-                    values(EmbeddedResource.ReadInt32(3048)) = NumberToBooleanConverter.Invoke(Me, TextToByteConverter.Invoke(ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4948)))))
-                    values(EmbeddedResource.ReadInt32(3052)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4971)))
-                    values(EmbeddedResource.ReadInt32(3056)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4980)))
-                    values(EmbeddedResource.ReadInt32(3060)) = ObjectToStringConverter.Invoke(FieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4989)))
+                    values(EmbeddedResource.ReadInt32(3032)) = NumberToBooleanConverter.Invoke(Me, TextToByteConverter.Invoke(ObjectToStringConverter.Invoke(DataReaderFieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4862)))))
+                    values(EmbeddedResource.ReadInt32(3036)) = ObjectToStringConverter.Invoke(DataReaderFieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4891)))
+                    values(EmbeddedResource.ReadInt32(3040)) = ObjectToStringConverter.Invoke(DataReaderFieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4912)))
+                    values(EmbeddedResource.ReadInt32(3044)) = ObjectToStringConverter.Invoke(DataReaderFieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4929)))
+                    values(EmbeddedResource.ReadInt32(3048)) = NumberToBooleanConverter.Invoke(Me, TextToByteConverter.Invoke(ObjectToStringConverter.Invoke(DataReaderFieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4948)))))
+                    values(EmbeddedResource.ReadInt32(3052)) = ObjectToStringConverter.Invoke(DataReaderFieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4971)))
+                    values(EmbeddedResource.ReadInt32(3056)) = ObjectToStringConverter.Invoke(DataReaderFieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4980)))
+                    values(EmbeddedResource.ReadInt32(3060)) = ObjectToStringConverter.Invoke(DataReaderFieldReader.Invoke(ImportContext.Reader, StringResourceTable.ReadString(4989)))
                     DataRowAdder.Invoke(rows, values)
                 End If
                 counter = counter + EmbeddedResource.ReadInt32(3064)

@@ -69,14 +69,14 @@ Partial Public Class frmMainBill
                 reader = TableReaderFactory.Invoke(ImportContext.BillTable)
                 rowIndex = EmbeddedResource.ReadInt32(5680)
 
-                If ReaderRowsCheck.Invoke(reader) Then
+                If TableReaderRowsCheck.Invoke(reader) Then
                     ' Rows are added up front, one per bill table row, because the loop below only
                     ' writes into existing rows by index and never adds any.
                     RowsAdder.Invoke(GridRowsAccessor.Invoke(MainBillGridAccessor.Invoke(Me)), DataRowCountGetter.Invoke(DataTableRowsAccessor.Invoke(ImportContext.BillTable)))
 
                     ' Each reader record is written to the grid row at rowIndex. Reader order and
                     ' grid row order must therefore match.
-                    While ReaderAdvance.Invoke(reader)
+                    While TableReaderAdvance.Invoke(reader)
                         grid = MainBillGridAccessor.Invoke(Me)
                         CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5684)), ObjectToStringConverter.Invoke(TableReaderFieldReader.Invoke(reader, StringResourceTable.ReadString(4732))))
                         CellValueSetter.Invoke(GridCellByIndexGetter.Invoke(GridRowCellsAccessor.Invoke(GridRowByIndexGetter.Invoke(GridRowsAccessor.Invoke(grid), rowIndex)), EmbeddedResource.ReadInt32(5688)), TextTrimmer.Invoke(ObjectToStringConverter.Invoke(TableReaderFieldReader.Invoke(reader, StringResourceTable.ReadString(4757)))))

@@ -81,13 +81,13 @@ Public Class TableReaderFactory
     End Function
 End Class
 
-Public Class ReaderRowsCheck
+Public Class TableReaderRowsCheck
     Public Shared Function Invoke(reader As DataTableReader) As Boolean
         Return reader.HasRows
     End Function
 End Class
 
-Public Class ReaderAdvance
+Public Class TableReaderAdvance
     Public Shared Function Invoke(reader As DataTableReader) As Boolean
         Return reader.Read()
     End Function
@@ -141,7 +141,7 @@ Public Class CommandFactory
     End Function
 End Class
 
-Public Class ReaderFactory
+Public Class DataReaderFactory
     Public Shared Function Invoke(command As SQLiteCommand) As SQLiteDataReader
         Return command.ExecuteReader()
     End Function
@@ -159,7 +159,7 @@ Public Class DataReaderRowsCheck
     End Function
 End Class
 
-Public Class FieldReader
+Public Class DataReaderFieldReader
     Public Shared Function Invoke(reader As SQLiteDataReader, name As String) As Object
         Return reader(name)
     End Function
