@@ -25,7 +25,7 @@ Partial Public Class frmMainBill
             Case 0
                 LoadBillGrid(StringResourceTable.ReadString(5545))
             Case 2
-                ValidateEntry(StringResourceTable.ReadString(5580))
+                RemoveCurrentRow(StringResourceTable.ReadString(5580))
             Case 4
                 GenerateRoomBills(sender, e)
             Case 5

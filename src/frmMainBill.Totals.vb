@@ -25,7 +25,7 @@ Partial Public Class frmMainBill
         Return LastRow
     End Function
 
-    Private Sub ValidateEntry(ByVal columnName As String)
+    Private Sub RemoveCurrentRow(ByVal columnName As String)
         ' Without a current row, or on the uncommitted new row, there is nothing to remove.
         If columnName = StringResourceTable.ReadString(5580) AndAlso dgvData.CurrentRow IsNot Nothing AndAlso Not dgvData.CurrentRow.IsNewRow Then
             dgvData.Rows.Remove(dgvData.CurrentRow)
@@ -90,7 +90,7 @@ Partial Public Class frmMainBill
                 ' leaves.
                 dgvData.CurrentCell = dgvData(EmbeddedResource.ReadInt32(4292), dgvData.Rows.Count - EmbeddedResource.ReadInt32(4296))
             Case 2
-                ValidateEntry(dgvData.Columns(e.ColumnIndex).Name)
+                RemoveCurrentRow(dgvData.Columns(e.ColumnIndex).Name)
         End Select
     End Sub
 
